@@ -1,0 +1,23 @@
+''' <summary>
+''' These classes declare no members, so instances carry no state.
+''' </summary>
+Class clsZDownloadColls
+End Class
+Class clsZDownloadColl
+End Class
+Class clsZDownloadFileDescriptions
+End Class
+Class clsZDownloadFileDescription
+End Class
+Class clsZDownloadDpM
+End Class
+Class clsZDownloadDpMEntry
+End Class
+Class clsZDownloadFiles
+End Class
+Class clsZDownloadFile
+End Class
+Class clsZDownloadHTMLPages
+End Class
+Class clsZDownloadHTMLPage
+End Class

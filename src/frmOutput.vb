@@ -1,0 +1,3 @@
+Partial Class frmOutput
+
+End Class

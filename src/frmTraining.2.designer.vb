@@ -1,0 +1,64 @@
+Partial Class frmTraining
+	Inherits System.Windows.Forms.Form
+#Region "Vom Windows Form-Designer generierter Code "
+	Public WithEvents _cmdAddInfo_3 As System.Windows.Forms.Button
+    Public WithEvents _cmdAddInfo_1 As System.Windows.Forms.Button
+    Public WithEvents cmdLearned As System.Windows.Forms.Button
+    Public WithEvents cmdLearned2 As System.Windows.Forms.Button
+    Public WithEvents _cmdAddSent_0 As System.Windows.Forms.Button
+	Public WithEvents _cmdAddSent_2 As System.Windows.Forms.Button
+	Public WithEvents _cmdAddInfo_0 As System.Windows.Forms.Button
+	Public WithEvents _cmdAddInfo_2 As System.Windows.Forms.Button
+	Public WithEvents f3dControls As System.Windows.Forms.Panel
+	Public WithEvents picDrag As System.Windows.Forms.PictureBox
+    Public WithEvents _vsbText_3 As System.Windows.Forms.VScrollBar
+	Public WithEvents _picText_3 As System.Windows.Forms.PictureBox
+	Public WithEvents picAvi As System.Windows.Forms.PictureBox
+	Public WithEvents cmdExamEval As System.Windows.Forms.Button
+	Public WithEvents _lblLinInfoVert_5 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoVert_4 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoVert_3 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoVert_2 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoVert_1 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoVert_0 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoHor_5 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoHor_4 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoHor_3 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoHor_2 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoHor_1 As System.Windows.Forms.Label
+	Public WithEvents _lblLinInfoHor_0 As System.Windows.Forms.Label
+	Public WithEvents _lblInfoCapt_5 As System.Windows.Forms.Label
+	Public WithEvents _lblInfoCapt_4 As System.Windows.Forms.Label
+	Public WithEvents _lblInfoCapt_3 As System.Windows.Forms.Label
+	Public WithEvents _lblInfoCapt_2 As System.Windows.Forms.Label
+	Public WithEvents _lblInfoCapt_0 As System.Windows.Forms.Label
+	Public WithEvents _lblInfoCapt_1 As System.Windows.Forms.Label
+	Public WithEvents _lblInfo_5 As System.Windows.Forms.Label
+	Public WithEvents _lblInfo_0 As System.Windows.Forms.Label
+	Public WithEvents _lblInfo_4 As System.Windows.Forms.Label
+	Public WithEvents _lblInfo_2 As System.Windows.Forms.Label
+	Public WithEvents _lblInfo_1 As System.Windows.Forms.Label
+	Public WithEvents _lblInfo_3 As System.Windows.Forms.Label
+	Public WithEvents lblShpInfo As System.Windows.Forms.Label
+	Public WithEvents f3dInfo As System.Windows.Forms.Panel
+    Public WithEvents _vsbText_1 As System.Windows.Forms.VScrollBar
+	Public WithEvents _vsbText_0 As System.Windows.Forms.VScrollBar
+	Public WithEvents _picText_0 As System.Windows.Forms.PictureBox
+	Public WithEvents picSpecialChar As System.Windows.Forms.PictureBox
+	Public WithEvents _picText_1 As System.Windows.Forms.PictureBox
+	Public WithEvents tmrExam As System.Windows.Forms.Timer
+	Public WithEvents tmrSuper As System.Windows.Forms.Timer
+    Public WithEvents lblAnswerLines As System.Windows.Forms.Label
+    Public WithEvents imgBitmap As System.Windows.Forms.PictureBox
+    Public WithEvents cmdAddInfo As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+	Public WithEvents cmdAddSent As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
+    Public WithEvents lblInfo As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Public WithEvents lblInfoCapt As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+	Public WithEvents lblLinInfoHor As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+	Public WithEvents lblLinInfoVert As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Public WithEvents mnuFontMap As Microsoft.VisualBasic.Compatibility.VB6.MenuItemArray
+    Public WithEvents mnuStyle As Microsoft.VisualBasic.Compatibility.VB6.MenuItemArray
+    Public WithEvents picText As Microsoft.VisualBasic.Compatibility.VB6.PictureBoxArray
+	Public WithEvents vsbText As Microsoft.VisualBasic.Compatibility.VB6.VScrollBarArray
+#End Region 
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmTraining
+	Inherits System.Windows.Forms.Form
+	
+End Class
