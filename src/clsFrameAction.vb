@@ -6,6 +6,7 @@ Friend Class clsFrameAction
         PerformTask
         PerformTaskNewCont
         CorrectEntry
+        ContEnsure
     End Enum
     Private meintType As menuType
     Private meintTask As clsTaskFrame.menuType

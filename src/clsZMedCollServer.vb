@@ -3,11 +3,11 @@ Class clsZMedCollServer
     Friend Const mstrFOLDER_MP3 As String = "Audio_MP3"
     '
     Private meintMT As genuMT = genuMT.Aud
-    Private mISOLang As clsISOLang
+    Private mISOLang As clsMediaCollKnown.menuLang
     Private mstrBasePath As String
     Friend mMediaColl As clsMediaColl()
 
-    Friend Sub New(vstrBasePath As String, vISOLang As clsISOLang, veintSource As frmMediaCompose.menuSource)
+    Friend Sub New(vstrBasePath As String, vISOLang As clsMediaCollKnown.menuLang, veintSource As frmMediaCompose.menuSource)
 
         mstrBasePath = vstrBasePath
         Call AddDirSep(mstrBasePath)
@@ -31,8 +31,8 @@ Class clsZMedCollServer
 
         ' Only V6 collection files of this media type and language match the pattern.
         Dim astr() As String = SecureGetFiles(vstrPath,
-             clsMediaCollInfo.FileNameBitOfMedType(meintMT) & "_" &
-             clsMediaCollInfo.FileNameBitOfLang(mISOLang) & "*" & gstrSUFFIX_MI(genuVersion.V6))
+             clsMediaCollKnown.FileNameBitOfMedType(meintMT) & "_" &
+             clsMediaCollKnown.FileNameBitOfLang(mISOLang) & "*" & gstrSUFFIX_MI(genuVersion.V6))
         Dim aobjMedColl() As clsMediaColl
         Dim i As Integer
 

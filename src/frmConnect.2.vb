@@ -7,6 +7,7 @@ Partial Friend Class frmConnect
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
+        CreateArraysAndObjects()
         ' The control arrays can only be filled after InitializeComponent has created the
         ' labels. The loop below reads indices 0 to 5.
         lblImgInfoCapt(0) = _lblImgInfoCapt_0

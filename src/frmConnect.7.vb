@@ -592,7 +592,7 @@ Partial Friend Class frmConnect
 
 
         Me.SuspendLayout() 'This has to be done for all conditions - otherwise, AskNextVoc() will be bothered
-        For k = 1 To 2 * mshoThisConQu
+        For k = 1 To CShort(2 * mshoThisConQu)
             ' Visible is set only when it changes, which avoids needless layout work.
             If picText.Item(mshoPicOfHalf(k)).Visible <> mblnViewNow(k) Then picText.Item(mshoPicOfHalf(k)).Visible = mblnViewNow(k)
         Next k
@@ -795,7 +795,7 @@ Partial Friend Class frmConnect
             combinedString = New System.Text.StringBuilder
 
             ' View mode stores one shown flag per half, 2 * mshoThisConQu entries.
-            For j = 1 To 2 * mshoThisConQu
+            For j = 1 To CShort(2 * mshoThisConQu)
                 combinedString.Append(DataStr(mblnViewGen(j)) & "/")
             Next
             mScreens.mScreen(mintIScreen).mstrLinkLrSum = combinedString.ToString

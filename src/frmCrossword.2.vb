@@ -104,6 +104,8 @@ Partial Friend Class frmCrossword
 		' Activated fires every time the form gets focus. The setup below must run only once.
 		If mblnActivated Then Exit Sub
 		mblnActivated = True
+		' A unit shown without a grid (a new or a continued one) gets its puzzle built here.
+		If mField.mintWidth = 0 Then CreatePuzzle()
 
 		OptionsSet()
 
@@ -345,7 +347,7 @@ Partial Friend Class frmCrossword
 					If vintTill >= 0 And vintTill < Len(vstrSentenceMatrix) Then
 						' Keeps the first vintTill positions and sets the rest to "0". An
 						' out-of-range vintTill leaves the matrix unchanged.
-						vstrSentenceMatrix = Left(vstrSentenceMatrix, vintTill) & New String("0"c, Len(vstrSentenceMatrix) - vintTill)
+						vstrSentenceMatrix = Strings.Left(vstrSentenceMatrix, vintTill) & New String("0"c, Len(vstrSentenceMatrix) - vintTill)
 					End If
 				Case 2
 					'Wörter bis vorige Abf vollständig

@@ -7,10 +7,6 @@ Partial Friend Class frmDBEdit
 	Inherits System.Windows.Forms.Form
 	
 	
-	''' <summary>
-	''' Lower bound for msngDisplaySizeFac when shrinking it with cmdDisplaySmaller.
-	''' </summary>
-	Private Const msngDISPLAY_SIZE_FAC_MIN As Single = 0.2!
 	
 	
 
@@ -22,28 +18,28 @@ Partial Friend Class frmDBEdit
 
 #Region "Mnemotechnik-Menü"
 	
-    Friend Sub mmuZKeyInfoWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Sub mmuZKeyInfoWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmuZKeyInfoWrite.Click
     End Sub
 	
-    Friend Sub mmuZWordsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Sub mmuZWordsRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmuZWordsRead.Click
     End Sub
 	
-    Friend Sub mmuZWordsWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Sub mmuZWordsWrite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmuZWordsWrite.Click
     End Sub
 
-    Friend Sub mmuZSHebrewToBwhebb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Sub mmuZSHebrewToBwhebb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmuZSHebrewToBwHebb.Click
     End Sub
 
-    Friend Sub mmuZSGreekToBwGrkl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Sub mmuZSGreekToBwGrkl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmuZSGreekToBwGrkl.Click
     End Sub
 
-    Friend Sub mmuZGreekToBwGrkl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Sub mmuZGreekToBwGrkl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmuZGreekToBwGrkl.Click
     End Sub
 
 #End Region
 
 #Region "Ereignisbehandlungs-Unterprogramme (Steuerelement-Ereignisse)"
-	Private Sub chkApplyFilter_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub chkApplyFilter_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkApplyFilter.CheckStateChanged
 		
 		'execute only if not changing or being changed by program code:
 		If mblnInitializeDone Then
@@ -72,7 +68,7 @@ Partial Friend Class frmDBEdit
 		End If
 	End Sub
 	
-	Private Sub chkEmpty_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub chkEmpty_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkEmpty.CheckStateChanged
 		' Skips changes made by program code, whether during initialisation, while chkEmpty is
 		' being set, or while mintChanging > 0.
 		If Not mblnInitializeDone Or mblnChangingChkEmpty Or (mintChanging <> 0) Then Exit Sub
@@ -82,7 +78,7 @@ Partial Friend Class frmDBEdit
 		cmdShow_Click(cmdShow, New System.EventArgs())
 	End Sub
 	
-	Private Sub ChkShow_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub ChkShow_CheckStateChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkVok1.CheckStateChanged, chkAdd1.CheckStateChanged, chkMed1.CheckStateChanged, chkView1.CheckStateChanged, chkTab.CheckStateChanged, chkSearch.CheckStateChanged
 		'execute only if not changing or being changed by program code:
 		If mblnInitializeDone Then
 			If mintChanging <> 0 Then Exit Sub
@@ -94,7 +90,7 @@ Partial Friend Class frmDBEdit
 		End If
 	End Sub
 	
-	Private Sub cmdHeightLarger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdHeightLarger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHeightLarger.Click
 		
 		' The range of the RTF height factor is 0.5 to 5. At the upper end the click only plays
 		' the error sound.
@@ -109,7 +105,7 @@ Partial Friend Class frmDBEdit
 		End If
 	End Sub
 	
-	Private Sub cmdHeightNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdHeightNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHeightNormal.Click
 		' Nothing is redrawn when the factor is already 1.
 		If msngRTFHeightFac <> 1 Then
 			FocusSetAway()
@@ -118,7 +114,7 @@ Partial Friend Class frmDBEdit
 		End If
 	End Sub
 	
-	Private Sub cmdHeightSmaller_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdHeightSmaller_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHeightSmaller.Click
 		
 		If msngRTFHeightFac <= 0.5! Then
 			clsAudio.PlayErrorSound()
@@ -130,7 +126,7 @@ Partial Friend Class frmDBEdit
 		End If
 	End Sub
 
-	Private Sub cmdAddEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdAddEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddEntry.Click
 		Dim lngID As Integer
 		
 		
@@ -152,7 +148,7 @@ Partial Friend Class frmDBEdit
 		ShowCurVoc(True, Nothing, 0)
 	End Sub
 
-	Private Sub mmuEditAddCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub mmuEditAddCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mmuEditAddCopy.Click
 		Dim lngID As Integer
 
 
@@ -175,7 +171,7 @@ Partial Friend Class frmDBEdit
 		ShowCurVoc(True, Nothing, 0)
 	End Sub
 	
-	Private Sub cmdAddLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdAddLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddLine.Click
 		Dim blnError As Boolean
 		Dim objVEntry As clsVEntry
 		
@@ -246,7 +242,7 @@ Partial Friend Class frmDBEdit
 		End If
 	End Sub
 
-	Private Sub cmdAddSort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdAddSort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddSort.Click
 		Dim intSty As Integer
 		
 
@@ -269,7 +265,7 @@ Partial Friend Class frmDBEdit
         End With
 	End Sub
 	
-	Private Sub cmdAddGap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdAddGap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddGap.Click
 		Dim intSty As Integer
 
 
@@ -295,7 +291,7 @@ Partial Friend Class frmDBEdit
         End With
 	End Sub
 	
-	Private Sub cmdDeleteEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdDeleteEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteEntry.Click
 
         Try
 
@@ -374,7 +370,7 @@ Partial Friend Class frmDBEdit
 	End Sub
 
 
-    Private Sub cmdRemoveLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdRemoveLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveLine.Click
         Dim blnError As Boolean
         Dim intPart As Integer
         Dim objVEntry As clsVEntry
@@ -455,7 +451,7 @@ Partial Friend Class frmDBEdit
         End If
     End Sub
 
-    Private Sub cmdRemoveGap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdRemoveGap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveGap.Click
         Dim intSty As Integer
 
         With clsCurEntry.mFocEntry
@@ -478,20 +474,20 @@ Partial Friend Class frmDBEdit
         End With
     End Sub
 
-    Private Sub cmdChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdChange.Click
         ' The button shares the menu command's code path, so both behave the same.
         Me.mmuChange_Click(mmuChange, New System.EventArgs())
     End Sub
 
-	Private Sub cmdDict_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdDict_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDict.Click
 		gfrmFrame.mmuDict_Click(gfrmFrame.mmuDict, New System.EventArgs())
 	End Sub
 	
-    Private Sub cmdFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFilter.Click
         mmuFilter_Click(mmuFilter, New System.EventArgs())
     End Sub
 	
-    Private Sub cmdSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSettings_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSettings.Click
         ' Options are read before the settings window opens, and the form is activated again after
         ' it closes.
         OptionsGet()
@@ -499,11 +495,11 @@ Partial Friend Class frmDBEdit
         ActivateForm()
     End Sub
 	
-    Private Sub cmdSort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSort.Click
         mmuSort_Click(mmuSort, New System.EventArgs)
     End Sub
 
-    Private Sub cmdView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdView.Click
         mmuView_Click(mmuView, New System.EventArgs)
     End Sub
 	
@@ -512,7 +508,7 @@ Partial Friend Class frmDBEdit
         mmuOK_Click(Nothing, Nothing)
     End Sub
 	
-	Private Sub cmdDisplayLarger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub cmdDisplayLarger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDisplayLarger.Click
         ' The display factor grows by steps of 1.2. The button refuses to grow it further once the
         ' factor has reached 5.
         If msngDisplaySizeFac >= 5 Then
@@ -523,12 +519,12 @@ Partial Friend Class frmDBEdit
         End If
     End Sub
 
-    Private Sub cmdDisplayNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDisplayNormal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDisplayNormal.Click
         FocusSetAway()
         SetDisplaySizeFac(1)
     End Sub
 
-    Private Sub cmdDisplaySmaller_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDisplaySmaller_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDisplaySmaller.Click
         ' Shrinks by steps of 1.2 down to msngDISPLAY_SIZE_FAC_MIN; for example, 0.24 / 1.2 = 0.2,
         ' after which further clicks only play the error sound.
         If msngDisplaySizeFac <= msngDISPLAY_SIZE_FAC_MIN Then
@@ -539,7 +535,7 @@ Partial Friend Class frmDBEdit
         End If
     End Sub
 
-    Private Sub cmdTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTable.Click
         Dim s As New System.Text.StringBuilder
 
         s.Append(Ty("Um Tabellen einzugeben, schalten Sie zunächst die 'Vorschau' ein; setzen Sie den Cursor dann in die kleinen Eingabefelder vor den Vokabeln oder Sätzen, die in der Tabelle stehen sollen, und drücken Sie die Taste > (sie wird automatisch zu » umgewandelt).§00721§") & " ")
@@ -565,7 +561,7 @@ Partial Friend Class frmDBEdit
 
 #Region "Kategorien-Dgvs"
 
-    Private Sub dgvCat_CancelRowEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.QuestionEventArgs)
+    Private Sub dgvCat_CancelRowEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.QuestionEventArgs) Handles dgvCat_1.CancelRowEdit, dgvCat_2.CancelRowEdit, dgvCat_3.CancelRowEdit
         Dim lngDgv As Short
         Dim V As clsVirtualDgvCat
 
@@ -592,7 +588,7 @@ Partial Friend Class frmDBEdit
         End If
     End Sub
 
-    Private Sub dgvCat_CellValueNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs)
+    Private Sub dgvCat_CellValueNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs) Handles dgvCat_1.CellValueNeeded, dgvCat_2.CellValueNeeded, dgvCat_3.CellValueNeeded
         Dim lngDgv As Short
         Dim V As clsVirtualDgvCat
 
@@ -622,7 +618,7 @@ Partial Friend Class frmDBEdit
         End With
     End Sub
 
-    Private Sub dgvCat_CellValuePushed(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs)
+    Private Sub dgvCat_CellValuePushed(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs) Handles dgvCat_1.CellValuePushed, dgvCat_2.CellValuePushed, dgvCat_3.CellValuePushed
         Dim lngDgv As Short
         Dim V As clsVirtualDgvCat
 
@@ -653,7 +649,7 @@ Partial Friend Class frmDBEdit
         End With
     End Sub
 
-    Private Sub dgvCat_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub dgvCat_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvCat_1.DataError, dgvCat_2.DataError, dgvCat_3.DataError
         Dim lngDgv As Short
         Dim V As clsVirtualDgvCat
 
@@ -678,7 +674,7 @@ Partial Friend Class frmDBEdit
         'Name: Exception, Value: System.FormatException
     End Sub
 
-    Private Sub dgvCat_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub dgvCat_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgvCat_1.KeyPress, dgvCat_2.KeyPress, dgvCat_3.KeyPress
         Dim lngDgv As Short
         Dim V As clsVirtualDgvCat
 
@@ -708,7 +704,7 @@ Partial Friend Class frmDBEdit
         If CType(sender, DataGridView).CurrentCell IsNot Nothing AndAlso CType(sender, DataGridView).CurrentCell.ReadOnly Then V.DisplayReadOnlyErrorMsg(CType(sender, DataGridView).Columns(CType(sender, DataGridView).CurrentCell.ColumnIndex).Name)
     End Sub
 
-    Private Sub dgvCat_NewRowNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs)
+    Private Sub dgvCat_NewRowNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvCat_1.NewRowNeeded, dgvCat_2.NewRowNeeded, dgvCat_3.NewRowNeeded
         Dim lngDgv As Short
         Dim V As clsVirtualDgvCat
 
@@ -731,7 +727,7 @@ Partial Friend Class frmDBEdit
         V.mintRowInEdit = CType(sender, DataGridView).Rows.Count - 1
     End Sub
 
-    Private Sub dgvCat_RowDirtyStateNeeded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.QuestionEventArgs)
+    Private Sub dgvCat_RowDirtyStateNeeded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.QuestionEventArgs) Handles dgvCat_1.RowDirtyStateNeeded, dgvCat_2.RowDirtyStateNeeded, dgvCat_3.RowDirtyStateNeeded
         Dim lngDgv As Short
         Dim V As clsVirtualDgvCat
 
@@ -752,7 +748,7 @@ Partial Friend Class frmDBEdit
     ''' place. The change flag is read before any branch runs, because RowValidated() clears the
     ''' edit state.
     ''' </summary>
-    Private Sub dgvCat_RowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvCat_RowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCat_1.RowValidated, dgvCat_2.RowValidated, dgvCat_3.RowValidated
         'if the single edit values differ from the column values, write the edit values
         'into the column at the RowIndex; else leave the column as it is;
         'if therefore the InHerent values differ, change the InRtf of the edit RTB,
@@ -851,7 +847,7 @@ Partial Friend Class frmDBEdit
         End If
     End Sub
 
-    Private Sub dgvCat_UserDeletingRow(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs)
+    Private Sub dgvCat_UserDeletingRow(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles dgvCat_1.UserDeletingRow, dgvCat_2.UserDeletingRow, dgvCat_3.UserDeletingRow
         Dim dgv As DataGridView
         Dim intDgv As Short
         Dim V As clsVirtualDgvCat
@@ -935,7 +931,7 @@ Partial Friend Class frmDBEdit
 
 #Region "vokDgv"
 
-    Private Sub dgvVoc_CancelRowEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.QuestionEventArgs)
+    Private Sub dgvVoc_CancelRowEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.QuestionEventArgs) Handles dgvVoc.CancelRowEdit
         'EDIT-ROW-MOD AT THE END OF dgvVoc_RowValidated():
         'if this is an empty vok added at the end of vokTable, print
         'the content of the edit entry to the cell:
@@ -953,7 +949,7 @@ Partial Friend Class frmDBEdit
         End If
     End Sub
 
-    Private Sub dgvVoc_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub dgvVoc_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvVoc.CellBeginEdit
         ' RowCount - 1 is the new-row placeholder. Cancelling here keeps it from entering edit
         ' mode when no new entry is allowed.
         If e.RowIndex = dgvVoc.RowCount - 1 Then
@@ -966,7 +962,7 @@ Partial Friend Class frmDBEdit
         End If
     End Sub
 
-    Private Sub dgvVoc_CellValueNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs)
+    Private Sub dgvVoc_CellValueNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs) Handles dgvVoc.CellValueNeeded
 
         If mVirtualDgvVoc Is Nothing Then Exit Sub
 
@@ -987,7 +983,7 @@ Partial Friend Class frmDBEdit
         End With
     End Sub
 
-    Private Sub dgvVoc_CellValuePushed(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs)
+    Private Sub dgvVoc_CellValuePushed(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs) Handles dgvVoc.CellValuePushed
 
         If mVirtualDgvVoc Is Nothing Then Exit Sub
 

@@ -1,7 +1,6 @@
 Partial Friend Class frmDBEdit
     Inherits System.Windows.Forms.Form
 
-    Private Const msngDISPLAY_SIZE_FAC_MIN As Single = 0.2!
 
     'für jeden Eingabebereich (eigene Gruppe der Eingaben "Vokabel", ...: Feld-, Text- oder RichTextBoxen, jeweils mit Label)
     'ein Panel (Frame 3D) erzeugen, in das diese Feld-/Text-/RichTextBoxen mit Label eingetragen werden:

@@ -1193,7 +1193,7 @@ Partial Friend Class frmDBEdit
         If gResults.intSort(RowNr) = 0 Then
             'If shared then add to results
             'Select the common Selection
-            gResults.Result(RowNr) = 1
+            gResults(RowNr) = 1
             gResults.intSort(RowNr) = RowNr
         End If
 

@@ -183,6 +183,8 @@ Friend Class frmMemo
         ' Works only when a start or continue was requested. The start flag is cleared at once.
         ' The continue flag decides about a new deal and new scores, and is cleared at the end.
         If Not gNotify.Train_mblnStartUnit And Not gNotify.Train_mblnContinueUnit Then Exit Sub
+        ' A continued unit in a window without a board (a new one) is dealt anew like a new unit.
+        If mCards.mintXYCards = 0 Then gNotify.Train_mblnContinueUnit = False
 		mblnPicCardClear = True
         gNotify.Train_mblnStartUnit = False
         MousePointerHourglass()

@@ -86,7 +86,7 @@ Partial Friend Class frmTextFile
 				intHomeIComma = Len(vstrCurText)
 				If intHomeIComma > 0 Then
 					' Letzten Buchstaben der Hauptfunktion (Wendung) finden:
-					Do While intHomeIComma > 1 And Mid(vstrCurText, intHomeIComma, 1) = vbNullChar Or Mid(vstrCurText, intHomeIComma, 1) = Chr(1)
+					Do While intHomeIComma > 1 AndAlso (Mid(vstrCurText, intHomeIComma, 1) = vbNullChar Or Mid(vstrCurText, intHomeIComma, 1) = Chr(1))
 						intHomeIComma = intHomeIComma - 1
 					Loop
 					' Phrases ending in . ! ? ¡ or ¿ are never split at separators. Only Case Else

@@ -511,7 +511,7 @@ Partial Friend Class frmTutUnit
 		End If
 	End Sub
 
-	Private Sub picBox_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+	Private Sub picBox_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles picBox.MouseMove
 		gTutorial.StatusReset(lblDoNextCapt, lblDoNext)
 	End Sub
 

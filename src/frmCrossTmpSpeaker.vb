@@ -1,0 +1,4 @@
+Friend Class frmCrossTmpSpeaker
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,3 @@
+Friend Module modTypes
+
+End Module

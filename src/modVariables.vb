@@ -1,0 +1,3 @@
+Friend Module modVariables
+
+End Module

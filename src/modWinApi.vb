@@ -1,0 +1,3 @@
+Friend Module modWinApi
+
+End Module

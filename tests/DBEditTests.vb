@@ -1,0 +1,293 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' The editor frmDBEdit, opened as the main window opens it (Edit / Vokabeln bearbeiten), on a
+''' small vocabulary file that each test writes: entries Haus/house, Maus/mouse, Baum/tree with
+''' the text category "Thema".
+''' </summary>
+Public Class DBEditTests
+    Implements IDisposable
+
+    Private ReadOnly mstrDir As String
+    Private ReadOnly mstrFile As String
+    Private mfrm As frmDBEdit
+    ' Texts of the message boxes that the watcher answered
+    Private ReadOnly mlstMessages As New List(Of String)
+
+    Public Sub New()
+        mstrDir = Path.Combine(Path.GetTempPath(), "DBEditTests_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(mstrDir)
+        mstrFile = Path.Combine(mstrDir, "Test.vt3")
+
+        CreateGlobals()
+        gVF.Clear()
+        gVF.mdtabVoc.Columns.Add("Thema", GetType(String))
+        Dim tabThema As New DataTable("Thema")
+        tabThema.Columns.Add("Thema_Nr", GetType(Integer))
+        tabThema.Columns.Add("Thema", GetType(String))
+        tabThema.Columns.Add("Min", GetType(String))
+        tabThema.Columns.Add("Max", GetType(String))
+        tabThema.Rows.Add(1, "Tiere", "", "")
+        gVF.mdset.Tables.Add(tabThema)
+        AddRow(1, "Haus", "house", "Wohnen")
+        AddRow(2, "Maus", "mouse", "Tiere")
+        AddRow(3, "Baum", "tree", "Natur")
+        ' Empty, so that loading offers every column (the category too).
+        gVF.mstrAllowEditVoc = ""
+        gVF.mstrAllowSort = ""
+        Assert.True(gVF.Save(mstrFile))
+    End Sub
+
+    Private Shared Sub AddRow(ByVal vintNr As Integer, ByVal vstr1 As String, ByVal vstr2 As String, ByVal vstrThema As String)
+        Dim drow As DataRow = gVF.mdtabVoc.NewRow()
+        drow("Nr") = vintNr
+        drow("L1") = EntryText(vstr1)
+        drow("L2") = EntryText(vstr2)
+        drow("Thema") = vstrThema
+        drow("DateCreated") = Date.Today
+        drow("DateChanged") = Date.Today
+        gVF.mdtabVoc.Rows.Add(drow)
+        gVF.VocCaptRefresh(drow, 1)
+        gVF.VocCaptRefresh(drow, 2)
+    End Sub
+
+    Private Shared Function EntryText(ByVal vstrWord As String) As String
+        Return vbCrLf & "[ent]" & vbCrLf & " [wrd]" & vbCrLf & "  [lin]" & vstrWord & "[/lin]" & vbCrLf & " [/wrd]" & vbCrLf & "[/ent]"
+    End Function
+
+    ' Opens the file and the editor as the user does.
+    Private Sub OpenEditor()
+        Vokabeltrainer.My.MyProject.Forms.frmDBEdit = Nothing
+        gfrmFrame = New frmFrame
+        Assert.Equal(genuVFOpenError.None, gAct.LoadVT3VF(mstrFile))
+        gfrmFrame.Show()
+        gfrmFrame.mmuEditVoc_Click(gfrmFrame.mmuEditVoc, EventArgs.Empty)
+        For Each frm As Form In gfrmFrame.MdiChildren
+            If TypeOf frm Is frmDBEdit Then mfrm = CType(frm, frmDBEdit)
+        Next
+        Assert.NotNull(mfrm)
+        Pump()
+        ' The first activation builds the grid (ActivateForm); without a window manager the
+        ' event may not come, so it is raised here (a second call does nothing).
+        CallPrivate(mfrm, "frmDBEdit_Activated", mfrm, EventArgs.Empty)
+        Pump()
+        Assert.True(mfrm.dgvVoc.RowCount > 1)
+    End Sub
+
+    Private Shared Sub Pump()
+        For intI As Integer = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    Private Shared Function CallPrivate(ByVal vobj As Object, ByVal vstrName As String, ByVal ParamArray vobjArgs() As Object) As Object
+        Return vobj.GetType().GetMethod(vstrName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(vobj, vobjArgs)
+    End Function
+
+    Private Shared Function GetPrivate(ByVal vobj As Object, ByVal vstrName As String) As Object
+        Return vobj.GetType().GetField(vstrName, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(vobj)
+    End Function
+
+    ''' <summary>
+    ''' Runs vact while a timer answers the modal windows it opens: message boxes with
+    ''' veintAnswer (their texts are kept in mlstMessages), other dialogs with vactDialog.
+    ''' </summary>
+    Private Sub WithModalAnswers(ByVal veintAnswer As DialogResult, ByVal vact As Action, Optional ByVal vactDialog As Action(Of Form) = Nothing)
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick,
+            Sub()
+                For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If Not frm.Visible OrElse Not frm.Modal Then Continue For
+                    If frm.GetType().Name = "MessageBoxForm" Then
+                        Dim fld As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                        mlstMessages.Add(If(fld Is Nothing, frm.Text, CStr(fld.GetValue(frm))))
+                        frm.DialogResult = veintAnswer
+                    ElseIf vactDialog IsNot Nothing Then
+                        vactDialog(frm)
+                    End If
+                Next
+            End Sub
+        tmr.Start()
+        Try
+            vact()
+        Finally
+            tmr.Stop()
+            tmr.Dispose()
+        End Try
+    End Sub
+
+    Private Function ShownIDs() As List(Of Integer)
+        Dim lst As New List(Of Integer)
+        For intRow As Integer = 0 To mfrm.dgvVoc.RowCount - 2
+            lst.Add(CInt(mfrm.dgvVoc.Rows(intRow).Cells("Nr").Value))
+        Next
+        Return lst
+    End Function
+
+    <Fact>
+    Public Sub AddEntry_TypedOnBothSides_IsSavedWithNewNr()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
+        Pump()
+
+        mfrm.cmdAddEntry.PerformClick()
+        Pump()
+        Dim drowNew As DataRow = gVF.mdtabVoc.Rows.Find(4)
+        Assert.NotNull(drowNew)
+
+        Dim curEntry1 As clsCurEntry = CType(GetPrivate(mfrm, "mCurEntry"), clsCurEntry())(1)
+        curEntry1.EnterVok(mfrm.rtfVok_1_1)
+        mfrm.rtfVok_1_1.Text = "Katze"
+        CallPrivate(mfrm, "RtfVok_Validating", mfrm.rtfVok_1_1, New CancelEventArgs())
+        Dim curEntry2 As clsCurEntry = CType(GetPrivate(mfrm, "mCurEntry"), clsCurEntry())(2)
+        curEntry2.EnterVok(mfrm.rtfVok_2_1)
+        mfrm.rtfVok_2_1.Text = "cat"
+        CallPrivate(mfrm, "RtfVok_Validating", mfrm.rtfVok_2_1, New CancelEventArgs())
+
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+
+        ' Reopened from disk, the entry is there with the next number.
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Dim drow As DataRow = vf.mdtabVoc.Rows.Find(4)
+        Assert.NotNull(drow)
+        Assert.Equal("Katze", clsVF.CaptionOfEntry(CStr(drow("L1"))))
+        Assert.Equal("cat", clsVF.CaptionOfEntry(CStr(drow("L2"))))
+        Assert.Equal(4, vf.mdtabVoc.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteEntry_Confirmed_RemovesIt_Refused_KeepsIt()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
+        Pump()
+        mfrm.dgvVoc.CurrentCell = mfrm.dgvVoc.Rows(1).Cells(0)
+        Dim intID As Integer = ShownIDs()(1)
+
+        WithModalAnswers(DialogResult.No, Sub() mfrm.cmdDeleteEntry.PerformClick())
+        Assert.NotNull(gVF.mdtabVoc.Rows.Find(intID))
+
+        WithModalAnswers(DialogResult.Yes, Sub() mfrm.cmdDeleteEntry.PerformClick())
+        Assert.Null(gVF.mdtabVoc.Rows.Find(intID))
+        Assert.Equal(2, gVF.mdtabVoc.Rows.Count)
+        Assert.DoesNotContain(intID, ShownIDs())
+    End Sub
+
+    <Fact>
+    Public Sub TableTab_EditedCell_IsWrittenToTheEntry_ReadOnlyColumnIsNot()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgTable
+        Pump()
+        Dim intID As Integer = ShownIDs()(0)
+
+        mfrm.dgvVoc.CurrentCell = mfrm.dgvVoc.Rows(0).Cells("Thema")
+        mfrm.dgvVoc.Rows(0).Cells("Thema").Value = "Garten"
+        mfrm.dgvVoc.CurrentCell = mfrm.dgvVoc.Rows(1).Cells("Thema")
+        Pump()
+        Assert.Equal("Garten", CStr(gVF.mdtabVoc.Rows.Find(intID)("Thema")))
+        Assert.Equal("Garten", CStr(mfrm.dgvVoc.Rows(0).Cells("Thema").Value))
+
+        ' The number is kept by the program.
+        Assert.True(mfrm.dgvVoc.Columns("Nr").ReadOnly)
+        Assert.False(mfrm.dgvVoc.Columns("Thema").ReadOnly)
+    End Sub
+
+    <Fact>
+    Public Sub Search_FindsTheEntry_EmptyTextIsRefused()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
+        mfrm.chkSearch.Checked = True
+        Pump()
+
+        mfrm.txtSearch.Text = ""
+        WithModalAnswers(DialogResult.OK, Sub() CallPrivate(mfrm, "cmdSearch_Click", mfrm.cmdSearch, EventArgs.Empty))
+        Assert.Equal(New List(Of String) From {Ty("Bitte geben Sie einen Suchtext ein!§00743§")}, mlstMessages)
+
+        mlstMessages.Clear()
+        mfrm.txtSearch.Text = "Baum"
+        WithModalAnswers(DialogResult.OK, Sub() CallPrivate(mfrm, "cmdSearch_Click", mfrm.cmdSearch, EventArgs.Empty))
+        Assert.Empty(mlstMessages)
+        Assert.Equal(3, ShownIDs()(mfrm.dgvVoc.CurrentRow.Index))
+    End Sub
+
+    <Fact>
+    Public Sub Sort_ByFirstLanguageDescending_OrdersTheGrid()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgTable
+        Pump()
+        Assert.Equal(New List(Of Integer) From {1, 2, 3}, ShownIDs())
+
+        ' The sort dialog: first language ("C1"), descending.
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuSort_Click(mfrm.mmuSort, EventArgs.Empty),
+            Sub(frm As Form)
+                Dim frmS As frmSort = TryCast(frm, frmSort)
+                If frmS Is Nothing Then Exit Sub
+                frmS.cboSort_1.SelectedItem = gVF.FieldNameReal("1")
+                frmS.chkDesc_1.Checked = True
+                frmS.cmdOK.PerformClick()
+            End Sub)
+        Pump()
+
+        ' Maus, Haus, Baum
+        Assert.Equal(New List(Of Integer) From {2, 1, 3}, ShownIDs())
+        Assert.Equal("{Voc.[1] DESC}", gVFUserOpt.mstrSetSort)
+    End Sub
+
+    <Fact>
+    Public Sub Gap_MarkedInTheSelection_IsSaved_AndRemovedAgain()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
+        Pump()
+        Dim intID As Integer = ShownIDs()(mfrm.dgvVoc.CurrentRow.Index)
+        Dim curEntry1 As clsCurEntry = CType(GetPrivate(mfrm, "mCurEntry"), clsCurEntry())(1)
+        curEntry1.EnterVok(mfrm.rtfVok_1_1)
+
+        ' "Haus": the gap takes "aus".
+        mfrm.rtfVok_1_1.Select(1, 3)
+        mfrm.cmdAddGap.PerformClick()
+        CallPrivate(mfrm, "RtfVok_Validating", mfrm.rtfVok_1_1, New CancelEventArgs())
+        Assert.Contains("H[gap]aus[/gap]", CStr(gVF.mdtabVoc.Rows.Find(intID)("L1")))
+
+        ' The cursor inside the gap removes it; the text stays.
+        mfrm.rtfVok_1_1.Select(3, 0)
+        mfrm.cmdRemoveGap.PerformClick()
+        CallPrivate(mfrm, "RtfVok_Validating", mfrm.rtfVok_1_1, New CancelEventArgs())
+        Assert.DoesNotContain("[gap]", CStr(gVF.mdtabVoc.Rows.Find(intID)("L1")))
+        Assert.Equal("Haus", clsVF.CaptionOfEntry(CStr(gVF.mdtabVoc.Rows.Find(intID)("L1"))))
+    End Sub
+
+    <Fact>
+    Public Sub CategoryGrid_EditedCell_IsWrittenToTheCategoryTable()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgTable
+        Pump()
+        mfrm.cboCatTable_1.SelectedItem = "Thema"
+        Pump()
+        Assert.True(mfrm.dgvCat_1.Visible)
+        Assert.Equal(2, mfrm.dgvCat_1.RowCount)
+        Assert.True(mfrm.dgvCat_1.Columns("Thema_Nr").ReadOnly)
+
+        mfrm.dgvCat_1.CurrentCell = mfrm.dgvCat_1.Rows(0).Cells("Thema")
+        mfrm.dgvCat_1.Rows(0).Cells("Thema").Value = "Haustiere"
+        mfrm.dgvCat_1.CurrentCell = mfrm.dgvCat_1.Rows(1).Cells("Thema")
+        Pump()
+        Assert.Equal("Haustiere", CStr(gVF.mdset.Tables("Thema").Rows(0)("Thema")))
+        Assert.Equal(1, CInt(gVF.mdset.Tables("Thema").Rows(0)("Thema_Nr")))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Try
+            If mfrm IsNot Nothing AndAlso Not mfrm.IsDisposed Then mfrm.Dispose()
+            Vokabeltrainer.My.MyProject.Forms.frmDBEdit = Nothing
+            If gfrmFrame IsNot Nothing AndAlso Not gfrmFrame.IsDisposed Then gfrmFrame.Dispose()
+        Finally
+            Try
+                Directory.Delete(mstrDir, True)
+            Catch exc As IOException
+            End Try
+        End Try
+    End Sub
+
+End Class
