@@ -51,9 +51,9 @@ Friend Class clsAbf
     Friend mintExamResTry As Integer
     Friend mintExamResTime As Integer
 
-    ' Superlearning: length of question and answer in percent of a standard entry
-    Friend mintSuperLenQ As Integer = 100
-    Friend mintSuperLenA As Integer = 100
+    ' Superlearning: length of question and answer in words
+    Friend mintSuperLenQ As Integer
+    Friend mintSuperLenA As Integer
 
     ' Memo cards: part (0 question, 1 answer) and picture number
     Friend mshoPart As Short

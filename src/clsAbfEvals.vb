@@ -22,8 +22,4 @@ Friend Class clsAbfEvals
         End Get
     End Property
 
-    Friend Function Contains(ByVal vintVocID As Integer) As Boolean
-        Return mlstVocID.Contains(vintVocID)
-    End Function
-
 End Class

@@ -66,13 +66,22 @@ Friend Class clsAbfs
                     .meintDirec = veintDirec
                     MatricesOfText(ObjStr(dtrVoc(gVF.mstrCOL_STR_ENT(1)), "", ""), 1, .mstrQVocMx, .mstrQSentMx)
                     MatricesOfText(ObjStr(dtrVoc(gVF.mstrCOL_STR_ENT(2)), "", ""), 2, .mstrAVocMx, .mstrASentMx)
-                    .mintSuperLenQ = MinMaxInt(Len(ObjStr(dtrVoc(gVF.mstrCOL_STR_ENT(1)), "", "")) * 10, 50, 300)
-                    .mintSuperLenA = MinMaxInt(Len(ObjStr(dtrVoc(gVF.mstrCOL_STR_ENT(2)), "", "")) * 10, 50, 300)
+                    .mintSuperLenQ = NWordsOfText(ObjStr(dtrVoc(gVF.mstrCOL_STR_ENT(1)), "", ""))
+                    .mintSuperLenA = NWordsOfText(ObjStr(dtrVoc(gVF.mstrCOL_STR_ENT(2)), "", ""))
                 End With
                 Add(objAbf)
             End If
         Next intI
     End Sub
+
+    ''' <summary>
+    ''' The number of words of an entry without its markup: Superlearning gives a longer entry more
+    ''' time to read (msngSuperTime(4) percent of a second per word).
+    ''' </summary>
+    Private Shared Function NWordsOfText(ByVal vstrText As String) As Integer
+        Dim strPlain As String = Text.RegularExpressions.Regex.Replace(vstrText, "\[[^\]]*\]", " ")
+        Return Strings.Split(Trim(Text.RegularExpressions.Regex.Replace(strPlain, "\s+", " ")), " ").Count(Function(str) str <> "")
+    End Function
 
     ''' <summary>
     ''' One char per word line ("3") and per sentence line ("0"), as the training reads its fates

@@ -126,7 +126,8 @@ Friend Class clsChapDirs
     ''' vintUnitsFrom..vintUnitsTo are taken. With vblnOnlyFiltered only entries with a set filter
     ''' byte are taken, and they start selected. vblnByTutBox adds a first level of tutor boxes,
     ''' vblnByChap the category levels of vVFUserOpt.mstrSetChapDir. With vblnCurTutSelection the
-    ''' entries whose filter byte is set start selected. Otherwise the stored selection is restored.
+    ''' entries whose filter byte is set start selected. Otherwise a tree made again keeps its open
+    ''' and selected chapters, and a new one takes those stored in the user options.
     ''' </summary>
     Friend Sub Create(ByVal vintValFrom As Integer, ByVal vintValTo As Integer, _
                       ByVal vintAgeFrom As Integer, ByVal vintAgeTo As Integer, _
@@ -145,6 +146,13 @@ Friend Class clsChapDirs
         Dim strCapt As String
         Dim intI As Integer
         Dim objIDs As New List(Of Integer)
+
+        ' A tree that is made again (other ranges, options) keeps the user's open and selected
+        ' chapters; a new tree takes them from the user options of the file.
+        Dim blnRemade As Boolean = mRoot.HasChildren
+        Dim strOpenNow As String = IIf(blnRemade, strOpen, vVFUserOpt.mstrChapOpen)
+        Dim strSelectNow As String = IIf(blnRemade, strSelect, vVFUserOpt.mstrChapSelect)
+        Dim intScroll As Integer = IIf(blnRemade, CultInt(strVisib, 0), CultInt(vVFUserOpt.mstrChapVisib, 0))
 
         Try
             Clear()
@@ -187,9 +195,8 @@ Friend Class clsChapDirs
             Next intVocID
 
             If Not (vblnOnlyFiltered Or vblnCurTutSelection) Then
-                RestoreState(vVFUserOpt.mstrChapOpen, vVFUserOpt.mstrChapSelect)
-                intI = CultInt(vVFUserOpt.mstrChapVisib, 0)
-                If Not mvsb Is Nothing Then mvsb.Value = Math.Max(mvsb.Minimum, Math.Min(intI, mvsb.Maximum))
+                RestoreState(strOpenNow, strSelectNow)
+                If Not mvsb Is Nothing Then mvsb.Value = Math.Max(mvsb.Minimum, Math.Min(intScroll, mvsb.Maximum))
             End If
             Apply(vVF, Nothing)
 
@@ -460,6 +467,11 @@ Friend Class clsChapDirs
 
         If blnShowChapDirRunning Then Exit Sub
         blnShowChapDirRunning = True
+        ' The text is light on a dark background.
+        Dim colText As Color = SystemColors.WindowText
+        If Not mpic Is Nothing Then colText = IIf(mpic.BackColor.GetBrightness() < 0.5, Color.White, mpic.ForeColor)
+        Dim brText As New SolidBrush(colText)
+        Dim penText As New Pen(colText)
         Try
             If mLines.Count = 0 Then CalcDirPos(False, False, vDirStyles)
             For intI = 0 To mLines.Count - 1
@@ -469,12 +481,12 @@ Friend Class clsChapDirs
                 If Not mpic Is Nothing AndAlso intY > mpic.ClientSize.Height Then Exit For
                 intX = 4 + objN.mintLevel * mintINDENT_PX
                 If objN.HasChildren Then
-                    g.DrawRectangle(Pens.Gray, intX, intY + 3, mintSYMBOL_PX - 4, mintSYMBOL_PX - 4)
-                    g.DrawLine(Pens.Black, intX + 2, intY + 3 + (mintSYMBOL_PX - 4) \ 2, intX + mintSYMBOL_PX - 6, intY + 3 + (mintSYMBOL_PX - 4) \ 2)
-                    If Not objN.mblnOpen Then g.DrawLine(Pens.Black, intX + (mintSYMBOL_PX - 4) \ 2, intY + 5, intX + (mintSYMBOL_PX - 4) \ 2, intY + mintSYMBOL_PX - 3)
+                    g.DrawRectangle(penText, intX, intY + 3, mintSYMBOL_PX - 4, mintSYMBOL_PX - 4)
+                    g.DrawLine(penText, intX + 2, intY + 3 + (mintSYMBOL_PX - 4) \ 2, intX + mintSYMBOL_PX - 6, intY + 3 + (mintSYMBOL_PX - 4) \ 2)
+                    If Not objN.mblnOpen Then g.DrawLine(penText, intX + (mintSYMBOL_PX - 4) \ 2, intY + 5, intX + (mintSYMBOL_PX - 4) \ 2, intY + mintSYMBOL_PX - 3)
                 End If
                 intX += mintSYMBOL_PX
-                g.DrawRectangle(Pens.Black, intX, intY + 3, mintSYMBOL_PX - 4, mintSYMBOL_PX - 4)
+                g.DrawRectangle(penText, intX, intY + 3, mintSYMBOL_PX - 4, mintSYMBOL_PX - 4)
                 If objN.IsSelected() Then
                     g.FillRectangle(SystemBrushes.Highlight, intX + 2, intY + 5, mintSYMBOL_PX - 7, mintSYMBOL_PX - 7)
                 ElseIf objN.IsPartSelected() Then
@@ -491,13 +503,15 @@ Friend Class clsChapDirs
                 If mblnShowId AndAlso Not objN.HasChildren AndAlso objN.mintVocIDs.Count > 0 Then
                     strText = strText & "  [" & CultStr(objN.mintVocIDs(0)) & " ...]"
                 End If
-                objBrush = IIf(objN.IsPartSelected(), SystemBrushes.HighlightText, SystemBrushes.WindowText)
+                objBrush = IIf(objN.IsPartSelected(), SystemBrushes.HighlightText, brText)
                 If objN.IsPartSelected() Then
                     g.FillRectangle(SystemBrushes.Highlight, intX - 1, intY + 1, g.MeasureString(strText, objFont).Width + 2, objN.mintHeight - 2)
                 End If
                 g.DrawString(strText, objFont, objBrush, intX, intY + 1)
             Next intI
         Finally
+            brText.Dispose()
+            penText.Dispose()
             blnShowChapDirRunning = False
         End Try
     End Sub

@@ -57,17 +57,6 @@ Friend Class clsIndex
         mlstEntries(vintLang)(intID).Add(vEntry)
     End Sub
 
-    ''' <summary>
-    ''' The entries whose word line in language vintLang has the text vstrKey (none: empty).
-    ''' </summary>
-    Friend Function EntriesOfKey(ByVal vintLang As Integer, ByVal vstrKey As String) As List(Of clsIndexLangEntry)
-        Dim intID As Integer
-        If vintLang < 1 Or vintLang > 2 Then Return New List(Of clsIndexLangEntry)
-        intID = mKeys(vintLang).ID(KeyOfText(vstrKey), False)
-        If intID < 1 OrElse intID >= mlstEntries(vintLang).Count OrElse mlstEntries(vintLang)(intID) Is Nothing Then Return New List(Of clsIndexLangEntry)
-        Return mlstEntries(vintLang)(intID)
-    End Function
-
     Private Shared Function PathFileOf(ByVal vblnPersonal As Boolean) As String
         If vblnPersonal And gUser.mstrPathDataTmp <> "" Then Return IO.Path.Combine(gUser.mstrPathDataTmp, mstrFILE)
         Return IO.Path.Combine(IO.Path.GetTempPath(), mstrFILE)

@@ -312,6 +312,10 @@ Friend Class clsSelection
 
         drow = vVF.mdtabVoc.Rows.Find(vintVocID)
         If drow Is Nothing Then Return ""
+        ' The caption of a language is taken from its entry, so that it needs no computed column.
+        For intLang As Integer = 1 To 2
+            If vstrField = vVF.mstrCOL_STR_CAPT(intLang) Then Return clsVF.CaptionOfEntry(ObjStr(drow(vVF.mstrCOL_STR_ENT(intLang)), "", ""))
+        Next intLang
         If Not vVF.mdtabVoc.Columns.Contains(vstrField) Then Return ""
         objValue = drow(vstrField)
         If IsDBNull(objValue) Then Return ""

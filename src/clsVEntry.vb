@@ -112,8 +112,8 @@ Friend Class clsVEntry
         If vblnPhr Then
             InsertLinAt(mintNVLin, objLin)
         Else
-            InsertLinAt(mintNWrd, objLin)
             mintNWrd += 1
+            InsertLinAt(mintNWrd - 1, objLin)
         End If
     End Sub
 
@@ -167,8 +167,11 @@ Friend Class clsVEntry
         Next
     End Sub
 
-    ''' <summary>The entry in its stored form. With vblnRemoveEmpty, lines without any text are left out.</summary>
-    Friend Function ToStringVT3(ByVal vblnRemoveEmpty As Boolean) As String
+    ''' <summary>
+    ''' The entry in its stored form. Lines without any text are left out; with vblnAutoComma a
+    ''' line after the first of its block that has no separator gets ", ".
+    ''' </summary>
+    Friend Function ToStringVT3(ByVal vblnAutoComma As Boolean) As String
         Dim sb As New System.Text.StringBuilder
         sb.Append(vbCrLf & "[ent]")
         For intBlock As Integer = 0 To 1
@@ -176,9 +179,9 @@ Friend Class clsVEntry
             Dim intTo As Integer = If(intBlock = 0, mintNWrd, mintNVLin) - 1
             Dim sbBlock As New System.Text.StringBuilder
             For i As Integer = intFrom To intTo
-                If Not (vblnRemoveEmpty AndAlso mVLin(i).IsEmpty) Then
-                    sbBlock.Append(vbCrLf & "  " & mVLin(i).ToStringVT3())
-                End If
+                If mVLin(i).IsEmpty Then Continue For
+                If vblnAutoComma And sbBlock.Length > 0 And mVLin(i).mstrSep = "" Then mVLin(i).mstrSep = ", "
+                sbBlock.Append(vbCrLf & "  " & mVLin(i).ToStringVT3())
             Next
             ' An entry keeps its word block even when it is empty.
             If sbBlock.Length > 0 Or intBlock = 0 Then

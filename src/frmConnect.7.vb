@@ -325,7 +325,7 @@ Partial Friend Class frmConnect
     End Sub
 
     Private Sub PreserveHalf(ByVal vintIHalf As Int32)
-        If vintIHalf > 0 Then
+        If vintIHalf > 0 AndAlso mVP(vintIHalf).VEntry IsNot Nothing Then
             mHalf(vintIHalf).mstrInfoMx = mVP(vintIHalf).VEntry.InfoMx
             mHalf(vintIHalf).mintVsbValue = vsbText(mshoPicOfHalf(vintIHalf)).Value
         End If

@@ -51,15 +51,16 @@ Partial Friend Class frmConnect
     End Sub
 
     ''' <summary>
-    ''' Loads the text boxes (with their scroll bars and key labels) 2 to mshoNConQu + mshoNConAn
+    ''' Loads the text boxes (with their scroll bars and key labels) 2 to the questions plus answers
     ''' and lays out the form: the questions in the left column, the answers (from
     ''' mshoPicAnOffset + 1) in the right one, the links between them in picConnect, and the box
     ''' graph, the buttons and the statistics along the bottom. Sets the insets of the text, the
     ''' size of the link dots and the width of the link lines.
     ''' </summary>
     Private Sub Positions()
-        Dim shoNQu As Short = CShort(MinMaxInt(gUnitOpt.mshoNConQu, 1, mshoMAX_HALF \ 2))
-        Dim shoNAn As Short = CShort(MinMaxInt(gUnitOpt.mshoNConAn, 1, mshoMAX_HALF \ 2))
+        ' A screen shows the right questions with their answers and up to mshoNConAnW wrong ones
+        Dim shoNQu As Short = CShort(MinMaxInt(Math.Max(gUnitOpt.mshoNConQu, gUnitOpt.mshoNConQuR + gUnitOpt.mshoNConQuW), 1, mshoMAX_HALF \ 2))
+        Dim shoNAn As Short = CShort(MinMaxInt(Math.Max(gUnitOpt.mshoNConAn, gUnitOpt.mshoNConQuR + gUnitOpt.mshoNConAnW), 1, mshoMAX_HALF \ 2))
         Dim shoI As Short
         Dim intGap As Integer = Pix(8)
 

@@ -102,9 +102,11 @@ Partial Friend Class frmDBCat
     End Sub
 
     Private Sub frmDBCat_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Closed by the user, the dialog ends as Cancel (a dialog is hidden, not disposed); the
+        ' next showing sets it up again.
         If UserIsClosing(Me, e) Then
-            e.Cancel = True
-            CloseForm()
+            dgvCat.EndEdit()
+            mblnActivated = False
         End If
     End Sub
 

@@ -76,12 +76,9 @@ Partial Friend Class frmDBEditOpt
     End Sub
 
     Private Sub frmDBEditOpt_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing by the user counts as Cancel; the form is kept for the next showing.
-        If UserIsClosing(Me, e) Then
-            e.Cancel = True
-            DialogResult = DialogResult.Cancel
-            FormHide(Me, genuForm.DBEditOpt, mblnActivated)
-        End If
+        ' Closed by the user, the dialog ends as Cancel (a dialog is hidden, not disposed); the
+        ' next showing sets it up again.
+        If UserIsClosing(Me, e) Then mblnActivated = False
     End Sub
 
 End Class

@@ -153,10 +153,9 @@ Partial Friend Class frmDBTables
     End Sub
 
     Private Sub frmDBTables_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If UserIsClosing(Me, e) Then
-            e.Cancel = True
-            FormHide(Me, genuForm.DBTables, mblnActivated)
-        End If
+        ' Closed by the user, the dialog ends as Cancel (a dialog is hidden, not disposed); the
+        ' next showing sets it up again.
+        If UserIsClosing(Me, e) Then mblnActivated = False
     End Sub
 
 End Class

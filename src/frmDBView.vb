@@ -156,11 +156,9 @@ Partial Friend Class frmDBView
     End Sub
 
     Private Sub frmDBView_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        If UserIsClosing(Me, e) Then
-            e.Cancel = True
-            DialogResult = DialogResult.Cancel
-            FormHide(Me, genuForm.DBView, mblnActivated)
-        End If
+        ' Closed by the user, the dialog ends as Cancel (a dialog is hidden, not disposed); the
+        ' next showing sets it up again.
+        If UserIsClosing(Me, e) Then mblnActivated = False
     End Sub
 
 End Class

@@ -26,7 +26,7 @@ Friend Class frmEvaluate
 	''' The value of a vocabulary in a unit, 0 to 100: 100 minus its mistakes per try (a wrong
 	''' answer counts 100).
 	''' </summary>
-	Friend Shared Function ValueOf(ByVal vintMis As Integer, ByVal vintTry As Integer) As Integer
+	Private Shared Function ValueOf(ByVal vintMis As Integer, ByVal vintTry As Integer) As Integer
 		Return MinMaxInt(100 - CInt(vintMis / MaxInt(vintTry, 1)), 0, 100)
 	End Function
 

@@ -30,8 +30,8 @@ Partial Friend Class frmFilter
                 ' Column widths: the caption column gets Pix(112), and the other columns share
                 ' what is left after the scrollbar. For example, width 500 leaves 500 - 20 - 112 =
                 ' 368. With the change column, each of the three value columns gets CInt(368 *
-                ' 0.33) = 121. Without it, value and range get 184 each and the change column gets
-                ' 0.
+                ' 0.33) = 121. Without it, value and range get 184 each and the hidden change
+                ' column gets its minimum width.
                 Dim sngColSum As Integer = .dgvFilter.Width - mintGRID_VSB_WIDTH_PX
                 Const sngSiFieldCaption As Short = 112
                 intChangeCol = Pix(sngSiFieldCaption)
@@ -105,7 +105,7 @@ Partial Friend Class frmFilter
                     .HeaderText = Ty("Neuer Wert§01572§")
                     .ReadOnly = False
                     .Visible = blnChangeCol
-                    .Width = intChangeValCol
+                    .Width = MaxInt(intChangeValCol, .MinimumWidth)
 
                     .SortMode = DataGridViewColumnSortMode.NotSortable
                 End With

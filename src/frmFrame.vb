@@ -365,12 +365,9 @@ Partial Friend Class frmFrame
     End Sub
 
     ''' <summary>
-    ''' Without a user the login comes first. With no file open, the last file is opened, or else
-    ''' the first sample file.
+    ''' With no file open, the last file is opened, or else the first sample file.
     ''' </summary>
     Private Sub frmFrame_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        ' The user's data of a file (results, tutorial) needs a user: the start asks for one.
-        If Not gUser.IsLoggedIn Then frmLogin.CallShow()
         RefreshFileDir()
         ButtonsUserLevel()
         If VFIsOpen() Then
@@ -845,6 +842,17 @@ Partial Friend Class frmFrame
             Exit Sub
         End If
         ShutDown()
+    End Sub
+
+    ''' <summary>
+    ''' The user's data of a file (results, tutorial) needs a user: when the frame runs as the
+    ''' program's window, the login comes once it is shown, and the open file is read again with
+    ''' the user's data.
+    ''' </summary>
+    Private Sub frmFrame_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        If gUser.IsLoggedIn OrElse Not Application.MessageLoop Then Exit Sub
+        If Not frmLogin.CallShow() Then Exit Sub
+        If VFIsOpen() Then OpenVF(gAct.PathFile) Else RefreshFileDir()
     End Sub
 
     Private Sub frmFrame_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress

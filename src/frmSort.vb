@@ -49,22 +49,12 @@ Partial Friend Class frmSort
     End Function
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOK.Click
+        ' Setting the result ends the dialog (it is hidden, not closed).
         DialogResult = DialogResult.OK
-        Hide()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCancel.Click
         DialogResult = DialogResult.Cancel
-        Hide()
-    End Sub
-
-    Private Sub frmSort_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing by the user is a Cancel; the dialog is kept for the next call.
-        If UserIsClosing(Me, e) Then
-            e.Cancel = True
-            DialogResult = DialogResult.Cancel
-            Hide()
-        End If
     End Sub
 
 End Class

@@ -7,6 +7,7 @@ Imports System.Reflection
 ''' small vocabulary file that each test writes: entries Haus/house, Maus/mouse, Baum/tree with
 ''' the text category "Thema".
 ''' </summary>
+<Collection("Program")>
 Public Class DBEditTests
     Implements IDisposable
 
@@ -21,7 +22,9 @@ Public Class DBEditTests
         Directory.CreateDirectory(mstrDir)
         mstrFile = Path.Combine(mstrDir, "Test.vt3")
 
+        clsUser.mstrPathRoot = Path.Combine(mstrDir, "root")
         CreateGlobals()
+        gUser.Login("Test", "t")
         gVF.Clear()
         gVF.mdtabVoc.Columns.Add("Thema", GetType(String))
         Dim tabThema As New DataTable("Thema")
@@ -59,6 +62,9 @@ Public Class DBEditTests
 
     ' Opens the file and the editor as the user does.
     Private Sub OpenEditor()
+        mtmrWatch = New Timer With {.Interval = 50}
+        AddHandler mtmrWatch.Tick, AddressOf Watch
+        mtmrWatch.Start()
         Vokabeltrainer.My.MyProject.Forms.frmDBEdit = Nothing
         gfrmFrame = New frmFrame
         Assert.Equal(genuVFOpenError.None, gAct.LoadVT3VF(mstrFile))
@@ -74,6 +80,8 @@ Public Class DBEditTests
         CallPrivate(mfrm, "frmDBEdit_Activated", mfrm, EventArgs.Empty)
         Pump()
         Assert.True(mfrm.dgvVoc.RowCount > 1)
+        ' Opening asks nothing.
+        Assert.Empty(mlstMessages)
     End Sub
 
     Private Shared Sub Pump()
@@ -86,36 +94,64 @@ Public Class DBEditTests
         Return vobj.GetType().GetMethod(vstrName, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(vobj, vobjArgs)
     End Function
 
-    Private Shared Function GetPrivate(ByVal vobj As Object, ByVal vstrName As String) As Object
-        Return vobj.GetType().GetField(vstrName, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(vobj)
-    End Function
+    ' Raises an event of a control as a focus change does (OnEnter, OnValidating); without a
+    ' window manager the focus does not move under Xvfb.
+    Private Shared Sub Raise(ByVal vctl As Control, ByVal vstrOnEvent As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(vstrOnEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(vctl, New Object() {e})
+    End Sub
+
+    ' Types a text into an empty box of the entry tab: the box takes the focus, gets the text and
+    ' is left.
+    Private Shared Sub TypeInto(ByVal rtf As RichTextBox, ByVal vstrText As String)
+        Raise(rtf, "OnEnter", EventArgs.Empty)
+        rtf.Text = vstrText
+        Raise(rtf, "OnValidating", New CancelEventArgs())
+    End Sub
 
     ''' <summary>
-    ''' Runs vact while a timer answers the modal windows it opens: message boxes with
-    ''' veintAnswer (their texts are kept in mlstMessages), other dialogs with vactDialog.
+    ''' Runs vact with veintAnswer for the message boxes it opens and vactDialog for its other
+    ''' dialogs (see Watch).
     ''' </summary>
     Private Sub WithModalAnswers(ByVal veintAnswer As DialogResult, ByVal vact As Action, Optional ByVal vactDialog As Action(Of Form) = Nothing)
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick,
-            Sub()
-                For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If Not frm.Visible OrElse Not frm.Modal Then Continue For
-                    If frm.GetType().Name = "MessageBoxForm" Then
-                        Dim fld As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                        mlstMessages.Add(If(fld Is Nothing, frm.Text, CStr(fld.GetValue(frm))))
-                        frm.DialogResult = veintAnswer
-                    ElseIf vactDialog IsNot Nothing Then
-                        vactDialog(frm)
-                    End If
-                Next
-            End Sub
-        tmr.Start()
+        meintAnswer = veintAnswer
+        mactDialog = vactDialog
         Try
             vact()
         Finally
-            tmr.Stop()
-            tmr.Dispose()
+            meintAnswer = DialogResult.OK
+            mactDialog = Nothing
         End Try
+    End Sub
+
+    ' A timer answers every modal window of the test: a message box with meintAnswer (its text
+    ' is kept in mlstMessages), another dialog with mactDialog, else it is cancelled (its type
+    ' kept in mlstMessages).
+    Private meintAnswer As DialogResult = DialogResult.OK
+    Private mactDialog As Action(Of Form)
+    Private mtmrWatch As Timer
+
+    Private Sub Watch(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not frm.Visible OrElse Not frm.Modal Then Continue For
+            If frm.GetType().Name = "MessageBoxForm" Then
+                Dim fld As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                mlstMessages.Add(If(fld Is Nothing, frm.Text, CStr(fld.GetValue(frm))))
+                frm.DialogResult = meintAnswer
+            ElseIf mactDialog IsNot Nothing Then
+                mactDialog(frm)
+            Else
+                mlstMessages.Add(frm.GetType().Name)
+                frm.DialogResult = DialogResult.Cancel
+            End If
+        Next
+    End Sub
+
+    ' Moves the current cell of a grid to the next row. The grid of Mono does not raise
+    ' RowValidated for the row left (that of .NET does), so it is raised here as .NET does.
+    Private Shared Sub LeaveRow(ByVal dgv As DataGridView, ByVal vintRow As Integer)
+        dgv.CurrentCell = dgv.Rows(vintRow + 1).Cells(dgv.CurrentCell.ColumnIndex)
+        GetType(DataGridView).GetMethod("OnRowValidated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dgv, New Object() {New DataGridViewCellEventArgs(0, vintRow)})
+        Pump()
     End Sub
 
     Private Function ShownIDs() As List(Of Integer)
@@ -132,19 +168,12 @@ Public Class DBEditTests
         mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
         Pump()
 
-        mfrm.cmdAddEntry.PerformClick()
+        Raise(mfrm.cmdAddEntry, "OnClick", EventArgs.Empty)
         Pump()
-        Dim drowNew As DataRow = gVF.mdtabVoc.Rows.Find(4)
-        Assert.NotNull(drowNew)
+        Assert.NotNull(gVF.mdtabVoc.Rows.Find(4))
 
-        Dim curEntry1 As clsCurEntry = CType(GetPrivate(mfrm, "mCurEntry"), clsCurEntry())(1)
-        curEntry1.EnterVok(mfrm.rtfVok_1_1)
-        mfrm.rtfVok_1_1.Text = "Katze"
-        CallPrivate(mfrm, "RtfVok_Validating", mfrm.rtfVok_1_1, New CancelEventArgs())
-        Dim curEntry2 As clsCurEntry = CType(GetPrivate(mfrm, "mCurEntry"), clsCurEntry())(2)
-        curEntry2.EnterVok(mfrm.rtfVok_2_1)
-        mfrm.rtfVok_2_1.Text = "cat"
-        CallPrivate(mfrm, "RtfVok_Validating", mfrm.rtfVok_2_1, New CancelEventArgs())
+        TypeInto(mfrm.rtfVok_1_1, "Katze")
+        TypeInto(mfrm.rtfVok_2_1, "cat")
 
         WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
 
@@ -166,10 +195,10 @@ Public Class DBEditTests
         mfrm.dgvVoc.CurrentCell = mfrm.dgvVoc.Rows(1).Cells(0)
         Dim intID As Integer = ShownIDs()(1)
 
-        WithModalAnswers(DialogResult.No, Sub() mfrm.cmdDeleteEntry.PerformClick())
+        WithModalAnswers(DialogResult.No, Sub() Raise(mfrm.cmdDeleteEntry, "OnClick", EventArgs.Empty))
         Assert.NotNull(gVF.mdtabVoc.Rows.Find(intID))
 
-        WithModalAnswers(DialogResult.Yes, Sub() mfrm.cmdDeleteEntry.PerformClick())
+        WithModalAnswers(DialogResult.Yes, Sub() Raise(mfrm.cmdDeleteEntry, "OnClick", EventArgs.Empty))
         Assert.Null(gVF.mdtabVoc.Rows.Find(intID))
         Assert.Equal(2, gVF.mdtabVoc.Rows.Count)
         Assert.DoesNotContain(intID, ShownIDs())
@@ -184,7 +213,7 @@ Public Class DBEditTests
 
         mfrm.dgvVoc.CurrentCell = mfrm.dgvVoc.Rows(0).Cells("Thema")
         mfrm.dgvVoc.Rows(0).Cells("Thema").Value = "Garten"
-        mfrm.dgvVoc.CurrentCell = mfrm.dgvVoc.Rows(1).Cells("Thema")
+        LeaveRow(mfrm.dgvVoc, 0)
         Pump()
         Assert.Equal("Garten", CStr(gVF.mdtabVoc.Rows.Find(intID)("Thema")))
         Assert.Equal("Garten", CStr(mfrm.dgvVoc.Rows(0).Cells("Thema").Value))
@@ -198,16 +227,15 @@ Public Class DBEditTests
     Public Sub Search_FindsTheEntry_EmptyTextIsRefused()
         OpenEditor()
         mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
-        mfrm.chkSearch.Checked = True
         Pump()
 
         mfrm.txtSearch.Text = ""
-        WithModalAnswers(DialogResult.OK, Sub() CallPrivate(mfrm, "cmdSearch_Click", mfrm.cmdSearch, EventArgs.Empty))
+        WithModalAnswers(DialogResult.OK, Sub() Raise(mfrm.cmdSearch, "OnClick", EventArgs.Empty))
         Assert.Equal(New List(Of String) From {Ty("Bitte geben Sie einen Suchtext ein!§00743§")}, mlstMessages)
 
         mlstMessages.Clear()
         mfrm.txtSearch.Text = "Baum"
-        WithModalAnswers(DialogResult.OK, Sub() CallPrivate(mfrm, "cmdSearch_Click", mfrm.cmdSearch, EventArgs.Empty))
+        WithModalAnswers(DialogResult.OK, Sub() Raise(mfrm.cmdSearch, "OnClick", EventArgs.Empty))
         Assert.Empty(mlstMessages)
         Assert.Equal(3, ShownIDs()(mfrm.dgvVoc.CurrentRow.Index))
     End Sub
@@ -241,19 +269,18 @@ Public Class DBEditTests
         mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
         Pump()
         Dim intID As Integer = ShownIDs()(mfrm.dgvVoc.CurrentRow.Index)
-        Dim curEntry1 As clsCurEntry = CType(GetPrivate(mfrm, "mCurEntry"), clsCurEntry())(1)
-        curEntry1.EnterVok(mfrm.rtfVok_1_1)
+        Raise(mfrm.rtfVok_1_1, "OnEnter", EventArgs.Empty)
 
         ' "Haus": the gap takes "aus".
         mfrm.rtfVok_1_1.Select(1, 3)
-        mfrm.cmdAddGap.PerformClick()
-        CallPrivate(mfrm, "RtfVok_Validating", mfrm.rtfVok_1_1, New CancelEventArgs())
+        Raise(mfrm.cmdAddGap, "OnClick", EventArgs.Empty)
+        Raise(mfrm.rtfVok_1_1, "OnValidating", New CancelEventArgs())
         Assert.Contains("H[gap]aus[/gap]", CStr(gVF.mdtabVoc.Rows.Find(intID)("L1")))
 
         ' The cursor inside the gap removes it; the text stays.
         mfrm.rtfVok_1_1.Select(3, 0)
-        mfrm.cmdRemoveGap.PerformClick()
-        CallPrivate(mfrm, "RtfVok_Validating", mfrm.rtfVok_1_1, New CancelEventArgs())
+        Raise(mfrm.cmdRemoveGap, "OnClick", EventArgs.Empty)
+        Raise(mfrm.rtfVok_1_1, "OnValidating", New CancelEventArgs())
         Assert.DoesNotContain("[gap]", CStr(gVF.mdtabVoc.Rows.Find(intID)("L1")))
         Assert.Equal("Haus", clsVF.CaptionOfEntry(CStr(gVF.mdtabVoc.Rows.Find(intID)("L1"))))
     End Sub
@@ -271,7 +298,7 @@ Public Class DBEditTests
 
         mfrm.dgvCat_1.CurrentCell = mfrm.dgvCat_1.Rows(0).Cells("Thema")
         mfrm.dgvCat_1.Rows(0).Cells("Thema").Value = "Haustiere"
-        mfrm.dgvCat_1.CurrentCell = mfrm.dgvCat_1.Rows(1).Cells("Thema")
+        LeaveRow(mfrm.dgvCat_1, 0)
         Pump()
         Assert.Equal("Haustiere", CStr(gVF.mdset.Tables("Thema").Rows(0)("Thema")))
         Assert.Equal(1, CInt(gVF.mdset.Tables("Thema").Rows(0)("Thema_Nr")))
@@ -279,6 +306,7 @@ Public Class DBEditTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
+            If mtmrWatch IsNot Nothing Then mtmrWatch.Dispose()
             If mfrm IsNot Nothing AndAlso Not mfrm.IsDisposed Then mfrm.Dispose()
             Vokabeltrainer.My.MyProject.Forms.frmDBEdit = Nothing
             If gfrmFrame IsNot Nothing AndAlso Not gfrmFrame.IsDisposed Then gfrmFrame.Dispose()

@@ -29,6 +29,9 @@ Public Class EntryViewTests
         Assert.Equal(", ", objEntry.mVLin(1).mstrSep)
         Assert.Equal("Häuschen", objEntry.mVLin(1).mVAdds.mType(clsVAdds.menuType.Rig).mElem(0).mstrText)
         Assert.True(objEntry.mVLin(1).mVMeds.HasAud)
+        Assert.True(objEntry.mVLin(2).IsPhr)
+        ' An entry of one word line: the line belongs to the word block.
+        Assert.True(New clsVEntry(2, "[ent][wrd][lin]bear[/lin][/wrd][/ent]", False, False, False, False, Nothing, -1, False, "").mVLin(0).IsWrd)
 
         ' Each line goes into a RichTextBox and back; styles come back from the colours, the gap
         ' from its marks.

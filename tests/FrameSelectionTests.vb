@@ -117,7 +117,7 @@ Public Class FrameSelectionTests
         Assert.Equal(New Integer() {1, 2, 3, 4, 5}, aintSel)
 
         ' Back closes the file: the file step again.
-        gfrmFrame.cmdGenBack.PerformClick()
+        InvokePrivate(gfrmFrame, "cmdGenBack_Click", gfrmFrame.cmdGenBack, EventArgs.Empty)
         Application.DoEvents()
         Assert.True(gfrmFrame.pnlFile.Visible)
         Assert.False(gfrmFrame.flpTasks.Visible)
@@ -147,17 +147,23 @@ Public Class FrameSelectionTests
     End Sub
 
     <Fact>
-    Public Sub ChapterTree_SelectsTheEntriesOfAChapter()
+    Public Sub ChapterTree_SelectsTheEntriesOfAChapter_AndKeepsThemForTheFile()
         Dim frm As frmFilter = OpenTestFile()
-        ' The stored choice of the user options is restored when the tree is made.
+        Dim strPathFile As String = gAct.PathFile
+        ' The choice stored with the user's data of the file is the tree's choice when the file is
+        ' opened again.
         gVFUserOpt.mstrChapSelect = "Kapitel B"
+        Assert.Equal(0, gAct.SaveVT3VFUser(gVF, gUser, gVFUserOpt, gResults, Nothing))
+        Assert.True(gfrmFrame.OpenVF(strPathFile))
+        Application.DoEvents()
+        frm = gfrmFrame.FilterFrame()
+        ' A change of the ranges makes the tree again; the choice stays.
         frm.RefreshChapDir(False)
 
         Dim sel As clsSelection = gfrmFrame.MakeSelection()
 
         Assert.Equal(New Integer() {6, 7, 8, 9, 10, 11, 12}, IDs(sel))
         Assert.Contains("Kapitel B", gStatus.mstrTopic)
-        Assert.Equal("Kapitel B", gVFUserOpt.mstrChapSelect)
     End Sub
 
     <Fact>

@@ -5,6 +5,7 @@ Imports System.Reflection
 ''' search (frmCrossword with clsCrossField). Each test builds a small vocabulary file in memory and
 ''' the unit's entries (gAbfs), and starts the form as the frame does.
 ''' </summary>
+<Collection("Program")>
 Public Class GamesTests
 
     Private Shared ReadOnly mstrWords(,) As String = {{"Haus", "house"}, {"Maus", "mouse"}, {"Baum", "tree"}, {"Sonne", "sun"}}
@@ -12,8 +13,12 @@ Public Class GamesTests
     ' ---------- helpers ----------
 
     Private Shared Sub SetUpUnit(ByVal veintTT As genuTT, ByVal vintN As Integer)
+        clsUser.mstrPathRoot = IO.Path.Combine(IO.Path.GetTempPath(), "vt_games_" & Guid.NewGuid().ToString("N"))
         CreateGlobals()
+        gUser.Login("Test", "t")
         gfrmFrame = New frmFrame
+        gfrmFrame.Show()
+        Application.DoEvents()
         gVF.Clear()
         gAbfs.Clear()
         For intI As Integer = 1 To vintN

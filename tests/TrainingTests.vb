@@ -8,13 +8,17 @@ Imports System.Reflection
 Public Class TrainingTests
 
     Private Shared ReadOnly mstrWords(,) As String = {{"Haus", "house"}, {"Baum", "tree"}, {"Maus", "mouse"}}
-    Private Shared ReadOnly mstrDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "VokTrainingTests")
+    Private Shared ReadOnly mstrDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "vt_training_" & Guid.NewGuid().ToString("N"))
 
     ' ---------- helpers ----------
 
     Private Shared Sub SetUpVF(ByVal vintN As Integer)
+        clsUser.mstrPathRoot = IO.Path.Combine(mstrDir, "root")
         CreateGlobals()
+        gUser.Login("Test", "t")
         gfrmFrame = New frmFrame
+        gfrmFrame.Show()
+        Application.DoEvents()
         gVF.Clear()
         For intI As Integer = 1 To vintN
             Dim row As DataRow = gVF.mdtabVoc.NewRow()
@@ -79,7 +83,7 @@ Public Class TrainingTests
     ''' </summary>
     Private Shared Sub Type(ByVal vfrm As frmTraining, ByVal vstrAnswer As String)
         vfrm.rtfInput.Text = vstrAnswer
-        Dim objFillIn As Object = Field(vfrm, "mActiveFillIn")
+        Dim objFillIn As clsFillIn = CType(Field(vfrm, "mActiveFillIn"), clsFillIn)
         If objFillIn IsNot Nothing Then objFillIn.mstrCurrent = vstrAnswer
     End Sub
 
@@ -249,28 +253,22 @@ Public Class TrainingTests
     End Sub
 
     <Fact>
-    Public Sub Evaluation_WritesTheLearnedEntriesToTheResults()
-        SetUpVF(2)
-        For intI As Integer = 1 To 2
-            Dim abf As New clsAbf
-            abf.mintVocID = intI
-            abf.mintTry = 2
-            abf.mintMis = 100                 ' one of two answers wrong
-            abf.mintBox = IIf(intI = 1, 6, 3)  ' only the first is learned in a 5-box system
-            gAbfs.Add(abf)
-        Next
-        gNotify.Evaluate_mintLearnSysNBox = 5
-        gNotify.Evaluate_mblnEvaluationMade = False
-
+    Public Sub UnitEnd_EvaluatesTheLearnedEntryIntoTheResults()
+        Dim frm As frmTraining = StartUnit(1)
         Dim tmr As Timer = DialogCloser()
-        gfrmFrame.ShowWithCmdGen(New frmEvaluate, genuForm.Evaluate)
+        ' Right in each of the five boxes: learned, and the unit ends by itself
+        For intI As Integer = 1 To 5
+            Answer(frm, "house")
+        Next
         tmr.Stop()
 
+        Assert.Equal(6, gAbfs.mAbf(1).mintBox)
+        Assert.Equal(1, gUnitOpt.mintLearned)
         Assert.True(gNotify.Evaluate_mblnEvaluationMade)
-        Assert.Equal(CByte(50), gResults.bytValue(1))
+        Assert.Equal(CByte(100), gResults.bytValue(1))
         Assert.Equal(CShort(1), gResults.shoUnits(1))
         Assert.Equal(CSng(IntOfDtm(Now)), gResults.sngLastLearned(1))
-        Assert.Equal(CShort(0), gResults.shoUnits(2))
+        Assert.False(frm.Visible)
     End Sub
 
 End Class
