@@ -500,8 +500,9 @@ Friend Class clsChapDirs
                 Else
                     strText = objN.mstrCaption & "  (" & CultStr(objN.CountAll()) & ")"
                 End If
+                ' With the numbers shown, a chapter shows the range of its entries' numbers.
                 If mblnShowId AndAlso Not objN.HasChildren AndAlso objN.mintVocIDs.Count > 0 Then
-                    strText = strText & "  [" & CultStr(objN.mintVocIDs(0)) & " ...]"
+                    strText = strText & "  [" & Tx(Ty("Nr. ~1 - ~2§§"), CultStr(objN.mintVocIDs.Min()), CultStr(objN.mintVocIDs.Max())) & "]"
                 End If
                 objBrush = IIf(objN.IsPartSelected(), SystemBrushes.HighlightText, brText)
                 If objN.IsPartSelected() Then

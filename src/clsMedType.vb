@@ -3,7 +3,6 @@
 ''' </summary>
 Friend Class clsMedType
 
-    Friend ReadOnly meintType As genuMT
     ' The suffixes (without dot, lower case), 1-based.
     Friend mstrSuffix() As String
     Friend mintNSuffix As Integer
@@ -12,7 +11,6 @@ Friend Class clsMedType
 
     Friend Sub New(ByVal veintType As genuMT)
         Dim astr() As String
-        meintType = veintType
         Select Case veintType
             Case genuMT.Pic : astr = {"bmp", "jpg", "jpeg", "gif", "png", "wmf", "emf", "tif", "tiff"}
             Case genuMT.Aud : astr = {"wav", "mp3", "wma", "ogg"}

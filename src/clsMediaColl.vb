@@ -5,18 +5,18 @@
 ''' </summary>
 Friend Class clsMediaColl
 
-    Private ReadOnly meintAuthorType As clsVF.menuAuthorType
     Private ReadOnly meintVersion As genuVersion
     Private ReadOnly mstrPathFileBase As String
     ' Key (lower case) of each type to the file.
     Private mdicFile As Dictionary(Of String, String)
 
     ''' <summary>
-    ''' The collection whose index file is vstrPathFileBase plus the suffix of the version;
-    ''' with vblnReadNow its index is read at once, else when it is first used.
+    ''' The collection (of the author type, such as the publisher) whose index file is
+    ''' vstrPathFileBase plus the suffix of the version; with vblnReadNow its index is read at
+    ''' once, else when it is first used.
     ''' </summary>
     Friend Sub New(ByVal veintAuthorType As clsVF.menuAuthorType, ByVal veintVersion As genuVersion, ByVal vstrPathFileBase As String, ByVal vblnReadNow As Boolean)
-        meintAuthorType = veintAuthorType
+        DoNothingWith(veintAuthorType)
         meintVersion = veintVersion
         mstrPathFileBase = vstrPathFileBase
         If vblnReadNow Then ReadIndex()
@@ -25,12 +25,6 @@ Friend Class clsMediaColl
     Friend ReadOnly Property PathFileIndex As String
         Get
             Return mstrPathFileBase & gstrSUFFIX_MI(meintVersion)
-        End Get
-    End Property
-
-    Friend ReadOnly Property AuthorType As clsVF.menuAuthorType
-        Get
-            Return meintAuthorType
         End Get
     End Property
 

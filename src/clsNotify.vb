@@ -19,7 +19,8 @@ Friend Class clsNotify
 
     Friend ExamResult_mintExamMark As Integer
 
-    Friend ExportDB_mblnLoadStandard As Boolean
+    'the standard settings of an output form are loaded at its first showing
+    Friend ExportDB_mblnLoadStandard As Boolean = True
 
     Friend Filter_mblnMdiChild As Boolean
 
@@ -47,12 +48,12 @@ Friend Class clsNotify
 
     Friend OutputFrame_meintTextFileImportResult As frmTextFile.menuImportResult
 
-    Friend PrintCard_mblnLoadStandard As Boolean
+    Friend PrintCard_mblnLoadStandard As Boolean = True
 
     Friend PrintCardInfo_mSelection As clsSelection
 
     Friend TextFile_mblnImport As Boolean
-    Friend TextFile_mblnLoadStandardTx As Boolean
+    Friend TextFile_mblnLoadStandardTx As Boolean = True
 
     ' Training units (all train types): start, continue and the saved unit.
     Friend Train_mLearnSys As clsSys

@@ -101,15 +101,6 @@ Friend Class clsTutorial
     End Property
 
     ''' <summary>
-    ''' The entries of the planned unit, in their order.
-    ''' </summary>
-    Friend ReadOnly Property UnitVocIDs() As List(Of Integer)
-        Get
-            Return mintUnit
-        End Get
-    End Property
-
-    ''' <summary>
     ''' The tutor's box system.
     ''' </summary>
     Friend ReadOnly Property TutSys() As clsSys

@@ -72,12 +72,13 @@ Friend Class clsUnitOpt
                       MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
     End Function
 
+    ' A saved unit is these options and, beside them, the unit's items (gAbfs).
     Friend Function SaveVT3(ByVal vstrPathFile As String) As Boolean
         If vstrPathFile = "" Then Return False
-        Return clsSettingsFile.Save(Me, vstrPathFile)
+        Return clsSettingsFile.Save(Me, vstrPathFile) AndAlso gAbfs.SaveVT3(vstrPathFile)
     End Function
 
     Friend Function LoadVT3(ByVal vstrPathFile As String) As Boolean
-        Return clsSettingsFile.Load(Me, vstrPathFile)
+        Return clsSettingsFile.Load(Me, vstrPathFile) AndAlso gAbfs.LoadVT3(vstrPathFile)
     End Function
 End Class

@@ -118,6 +118,7 @@ Friend Class clsUser
             mdtmLastLogin = Now
             If gOptionsOpt IsNot Nothing Then gOptionsOpt.LoadVT3(clsFile.menuLocation.Personal, Me)
             If gWinOpt IsNot Nothing Then gWinOpt.LoadVT3(Me)
+            If gLearnSystems IsNot Nothing Then gLearnSystems.LoadVT3(clsFile.menuLocation.Personal, Me)
             Return Save()
         Catch exc As Exception
             ErrorMsg(genuErrorLevel.High, exc, PathUser, "")

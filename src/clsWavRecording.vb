@@ -25,9 +25,6 @@ Friend Class clsWavRecording
     Private ReadOnly mstrPathFile As String
     Private ReadOnly mprgLevel As ProgressBar
     Private ReadOnly mFormat As AudioDevice.WaveFormat
-    Private ReadOnly meintTimerAction As menuTimerAction
-    Private ReadOnly meintAutoStopAction As menuAutoStopAction
-    Private ReadOnly meintOverflowAction As menuOverflowAction
 
     Private mSoundIn As AudioDevice.SoundIn
     Private mfst As IO.FileStream
@@ -37,27 +34,19 @@ Friend Class clsWavRecording
 
     ''' <summary>
     ''' A recording into vstrPathFile; vprgLevel (may be Nothing) shows the level of the sound.
+    ''' The timer, auto stop and overflow actions have only None (nothing beside storing the
+    ''' samples; at the maximum length further samples are dropped).
     ''' </summary>
     Friend Sub New(ByVal vstrPathFile As String, ByVal vprgLevel As ProgressBar, ByVal vintSampleRate As Integer, ByVal vintBitsPerSample As Integer, ByVal vintChannels As Integer, _
                    ByVal veintTimerAction As menuTimerAction, ByVal veintAutoStopAction As menuAutoStopAction, ByVal veintOverflowAction As menuOverflowAction)
         mstrPathFile = vstrPathFile
         mprgLevel = vprgLevel
         mFormat = New AudioDevice.WaveFormat(vintSampleRate, vintBitsPerSample, vintChannels)
-        meintTimerAction = veintTimerAction
-        meintAutoStopAction = veintAutoStopAction
-        meintOverflowAction = veintOverflowAction
     End Sub
 
     Friend ReadOnly Property IsRecording As Boolean
         Get
             Return mfst IsNot Nothing
-        End Get
-    End Property
-
-    ''' <summary>The length of the recorded sound in seconds.</summary>
-    Friend ReadOnly Property Length_s As Double
-        Get
-            Return mlngDataLen / mFormat.BytesPerSecond
         End Get
     End Property
 

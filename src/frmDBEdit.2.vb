@@ -93,6 +93,13 @@ Partial Friend Class frmDBEdit
 
     Public Sub New()
         InitializeComponent()
+        ' Mono's DataGridView raises no RowValidated; its RowLeave comes after the cell value is pushed.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            AddHandler dgvVoc.RowLeave, AddressOf dgvVoc_RowValidated
+            AddHandler dgvCat_1.RowLeave, AddressOf dgvCat_RowValidated
+            AddHandler dgvCat_2.RowLeave, AddressOf dgvCat_RowValidated
+            AddHandler dgvCat_3.RowLeave, AddressOf dgvCat_RowValidated
+        End If
         mTxtVokLines = New clsTxtNum(txtVokLines, True, True, True, 1, 9, 1, 1, 4, "", "", False, -1, False)
         mTxtAddLines = New clsTxtNum(txtAddLines, True, True, True, 1, 9, 1, 1, 4, "", "", False, -1, False)
         mTxtTabLines = New clsTxtNum(txtTabLines, True, True, True, 1, 9, 1, 1, 3, "", "", False, -1, False)

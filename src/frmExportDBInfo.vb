@@ -31,7 +31,7 @@ Partial Friend Class frmExportDBInfo
         End If
         MousePointerDefault()
 
-        frm.Show()
+        frm.Show(gfrmOutputFrame)
     End Sub
 
     ''' <summary>

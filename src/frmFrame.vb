@@ -8,9 +8,6 @@
 ''' </summary>
 Partial Friend Class frmFrame
 
-    Private Const mintRECENT_MAX As Integer = 8
-    Private Const mstrRECENT_FILE As String = "ZuletztGeoeffnet.txt"
-
     ''' <summary>
     ''' The vocabulary files for the file list (the sample folder beside the program and the
     ''' user's recent files).
@@ -19,12 +16,10 @@ Partial Friend Class frmFrame
 
     Private mintStep As Integer
     Private mfrmCmdGen As Form
-    Private meintCmdGenForm As modForms.genuForm
     Private mfrmFilter As frmFilter
     Private mintBookVocID As Integer
     Private mintCorrectVocID As Integer
     Private mblnShuttingDown As Boolean
-    Private mblnInputOn As Boolean
 
     Public Sub New()
         MyBase.New()
@@ -393,7 +388,6 @@ Partial Friend Class frmFrame
     Friend Sub ShowWithCmdGen(ByVal vfrm As Form, ByVal veintForm As modForms.genuForm)
         If vfrm.MdiParent Is Me Then
             mfrmCmdGen = vfrm
-            meintCmdGenForm = veintForm
             RemoveHandler vfrm.VisibleChanged, AddressOf CmdGenForm_VisibleChanged
             AddHandler vfrm.VisibleChanged, AddressOf CmdGenForm_VisibleChanged
             flpTasks.Visible = IsSelectionForm(vfrm)
@@ -427,10 +421,10 @@ Partial Friend Class frmFrame
     End Sub
 
     ''' <summary>
-    ''' The command bar of a training: bookmark and correction buttons.
+    ''' The command bar of a training: bookmark and correction buttons (the input switch is the
+    ''' training's own).
     ''' </summary>
     Friend Sub ShowCmdGenTrain(ByVal vblnInputOn As Boolean)
-        mblnInputOn = vblnInputOn
         flpTasks.Visible = False
         cmdBook.Visible = True
         cmdCorrect.Visible = True
@@ -656,6 +650,8 @@ Partial Friend Class frmFrame
         gNotify.Frame_mAction.Clear()
         If Not VFIsOpen() Then Exit Sub
         If Not mfrmFilter Is Nothing AndAlso mfrmFilter.Visible Then mfrmFilter.MakeSelection(False)
+        ' The editor saves on OK only with write access, which its CloseForm gives back.
+        If gVF.SetWriteAccess(gAct.meintLocation, gAct.PathFile, True) <> genuVFOpenError.None Then Exit Sub
         ShowWithCmdGen(frmDBEdit, modForms.genuForm.DBEdit)
     End Sub
 
@@ -714,7 +710,7 @@ Partial Friend Class frmFrame
     Friend Sub mmuInfoAbbrev_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mmuInfoAbbrev.Click
         Dim sb As New Text.StringBuilder
         If Not VFIsOpen() Then Exit Sub
-        For shoI As Integer = 1 To gVF.Stys.mintNSty
+        For shoI As Integer = 0 To gVF.Stys.mintNSty - 1
             sb.AppendLine(gVF.Stys.mSty(shoI).mstrShortcut & " = " & gVF.Stys.mSty(shoI).mstrStyleName)
         Next shoI
         MsgBox(sb.ToString(), MsgBoxStyle.Information, Ty("Abkürzungen§§"))
@@ -846,11 +842,11 @@ Partial Friend Class frmFrame
 
     ''' <summary>
     ''' The user's data of a file (results, tutorial) needs a user: when the frame runs as the
-    ''' program's window, the login comes once it is shown, and the open file is read again with
-    ''' the user's data.
+    ''' window of the program (not hosted by another one), the login comes once it is shown, and
+    ''' the open file is read again with the user's data.
     ''' </summary>
     Private Sub frmFrame_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        If gUser.IsLoggedIn OrElse Not Application.MessageLoop Then Exit Sub
+        If gUser.IsLoggedIn OrElse Not Reflection.Assembly.GetEntryAssembly() Is GetType(frmFrame).Assembly Then Exit Sub
         If Not frmLogin.CallShow() Then Exit Sub
         If VFIsOpen() Then OpenVF(gAct.PathFile) Else RefreshFileDir()
     End Sub

@@ -147,6 +147,14 @@ Friend Class frmOutputFrame
         End If
         mfrmActive = Nothing
         Me.Hide()
+        ' A text import changes the file: the frame's step follows what the import asked for.
+        Select Case gNotify.Frame_meintTextFileImportResult
+            Case frmTextFile.menuImportResult.MenuStep_1_2
+                gfrmFrame.SetMenuStep(True, 2)
+            Case frmTextFile.menuImportResult.MenuStep_3_4
+                gfrmFrame.SetMenuStep(True, 3)
+        End Select
+        gNotify.Frame_meintTextFileImportResult = frmTextFile.menuImportResult.None
     End Sub
 
     Private Sub frmOutputFrame_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing

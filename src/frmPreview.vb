@@ -36,7 +36,7 @@ Partial Friend Class frmPreview
             .mintPage = 0
             .Text = Ty("Vorschau: Vokabelkärtchen§§")
             .ShowPage()
-            .Show()
+            .Show(gfrmOutputFrame)
         End With
     End Sub
 

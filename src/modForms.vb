@@ -96,6 +96,8 @@ Friend Module modForms
     ''' </summary>
     Friend Function UserIsClosing(ByVal vfrm As Form, ByVal e As FormClosingEventArgs) As Boolean
         If mlstClosingByProgram.Contains(vfrm) Then Return False
+        ' A hidden form is closed by the program (FormHide, then Close), never by the user.
+        If Not vfrm.Visible Then Return False
         Return e.CloseReason = CloseReason.UserClosing
     End Function
 

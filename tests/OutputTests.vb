@@ -149,13 +149,13 @@ Public Class OutputTests
                         gfrmOutputFrame.cmdStart.PerformClick()
                         Assert.Equal(1, ans.mintNFileDialog)
                     End Using
+                    Assert.Equal(frmTextFile.menuImportResult.MenuStep_3_4, gNotify.Frame_meintTextFileImportResult)
                 End Sub)
 
         Assert.Equal(intN0 + 2, gVF.mdtabVoc.Rows.Count)
         Dim drow As DataRow = gVF.mdtabVoc.Rows.Find(mintN_VOC + 2)
         Assert.Contains("Katze", CStr(drow("L1")))
         Assert.Contains("cat", CStr(drow("L2")))
-        Assert.Equal(frmTextFile.menuImportResult.MenuStep_3_4, gNotify.Frame_meintTextFileImportResult)
         ' The file was saved with the new entries.
         Dim vf As New clsVF
         Assert.Equal(genuVFOpenError.None, vf.Load(gAct.PathFile))
