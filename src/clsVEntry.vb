@@ -42,6 +42,8 @@ Friend Class clsVEntry
     Friend mstrHapiInitSum As String
     Private mstrInfoMx As String = ""  ' one character per line: "1" its info is shown
 
+    ' The entry is always read whole (lines, additions, media, gaps); the four flags of the callers
+    ' change nothing. vshoDispInfo sets which infos start shown (see InitialInfoMx).
     Friend Sub New(ByVal vintLang As Integer, ByVal vstrText As String, ByVal vblnAdds As Boolean, ByVal vblnMeds As Boolean, _
                    ByVal vblnGaps As Boolean, ByVal vblnInfo As Boolean, ByVal vVF As clsVF, ByVal vshoDispInfo As Integer, _
                    ByVal vblnBlankLines As Boolean, ByVal vstrHapiInitSum As String)

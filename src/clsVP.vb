@@ -480,16 +480,6 @@ Friend Class clsVP
         End If
     End Sub
 
-    ''' <summary>The view type of a media type (phonetics are shown as IPA).</summary>
-    Friend Shared Function ViewOfMedType(ByVal veintMT As genuMT) As genuMTView
-        If veintMT.ToString() = "Pho" Then Return genuMTView.PhoIPA
-        Try
-            Return CType([Enum].Parse(GetType(genuMTView), veintMT.ToString()), genuMTView)
-        Catch exc As ArgumentException
-            Return genuMTView.Unknown
-        End Try
-    End Function
-
     Private Shared Function SymbolOfView(ByVal veintView As genuMTView) As String
         Select Case veintView
             Case genuMTView.Aud : Return ChrW(&H266A)   ' ♪
@@ -511,7 +501,7 @@ Friend Class clsVP
             Dim blnFirstElem As Boolean = True
             For t As Integer = 0 To clsVMeds.mintMAX_TYPE
                 Dim objType As clsVMedType = lin.mVMeds.mType(t)
-                If ViewOfMedType(objType.Type) <> eintView Then Continue For
+                If MedTypeViewOfMedType(objType.Type) <> eintView Then Continue For
                 For j As Integer = 0 To objType.mintNElem - 1
                     If Not typ.Contains(j + 1) Then Continue For
                     Dim objElem As clsVMedElem = objType.mElem(j)

@@ -77,7 +77,7 @@ Friend Class frmLogin
 
     Private Sub frmLogin_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Closing by the window's box is a cancel; the dialog is hidden, not destroyed.
-        If e.CloseReason = CloseReason.UserClosing Then
+        If e.CloseReason = CloseReason.UserClosing AndAlso DialogResult = DialogResult.None Then
             e.Cancel = True
             cmdCancel_Click(cmdCancel, EventArgs.Empty)
         End If
@@ -85,6 +85,7 @@ Friend Class frmLogin
 
     Private Sub CloseLogin()
         gNotify.Login_mblnFromMemo = False
-        Me.Hide()
+        ' A modal dialog ends through its result: under Mono, Hide alone leaves the owner disabled.
+        If Modal Then DialogResult = DialogResult.OK Else Me.Hide()
     End Sub
 End Class

@@ -146,7 +146,8 @@ Friend Class frmOutputFrame
             CType(mfrmActive, frmExportDB).CloseForm()
         End If
         mfrmActive = Nothing
-        Me.Hide()
+        ' A modal dialog ends through its result: under Mono, Hide alone leaves the owner disabled.
+        If Modal Then DialogResult = DialogResult.OK Else Me.Hide()
         ' A text import changes the file: the frame's step follows what the import asked for.
         Select Case gNotify.Frame_meintTextFileImportResult
             Case frmTextFile.menuImportResult.MenuStep_1_2

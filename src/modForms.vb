@@ -98,6 +98,8 @@ Friend Module modForms
         If mlstClosingByProgram.Contains(vfrm) Then Return False
         ' A hidden form is closed by the program (FormHide, then Close), never by the user.
         If Not vfrm.Visible Then Return False
+        ' A modal dialog whose result is set is ended by the program.
+        If vfrm.Modal AndAlso vfrm.DialogResult <> DialogResult.None Then Return False
         Return e.CloseReason = CloseReason.UserClosing
     End Function
 
