@@ -841,12 +841,11 @@ Partial Friend Class frmFrame
     End Sub
 
     ''' <summary>
-    ''' The user's data of a file (results, tutorial) needs a user: when the frame runs as the
-    ''' window of the program (not hosted by another one), the login comes once it is shown, and
-    ''' the open file is read again with the user's data.
+    ''' The user's data of a file (results, tutorial) needs a user: with nobody logged in, the
+    ''' login comes once the frame is shown, and the open file is read again with the user's data.
     ''' </summary>
     Private Sub frmFrame_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
-        If gUser.IsLoggedIn OrElse Not Reflection.Assembly.GetEntryAssembly() Is GetType(frmFrame).Assembly Then Exit Sub
+        If gUser.IsLoggedIn Then Exit Sub
         If Not frmLogin.CallShow() Then Exit Sub
         If VFIsOpen() Then OpenVF(gAct.PathFile) Else RefreshFileDir()
     End Sub
