@@ -303,7 +303,7 @@ Partial Friend Class frmTraining
 	
 	' Ändert auch Focus! Ganz allgemeines Change/KeyDown Event!
 	Private Sub KeyCommand(ByVal e As System.Windows.Forms.KeyEventArgs, ByVal vblnKeyDown As Boolean)
-		Dim blnKeyRecDown As Boolean
+		Static blnKeyRecDown As Boolean
 		Dim blnFocusOnActiveCmdAllowed As Boolean
 		' KeyData keeps the modifier flags above bit 16, so this yields 0 for none, 1 for Shift, 2
 		' for Ctrl, 4 for Alt, or their sum. A shortcut matches only when the modifiers are
@@ -317,7 +317,7 @@ Partial Friend Class frmTraining
 				If vblnKeyDown And (Not blnKeyRecDown) Then
 					blnKeyRecDown = True
 					cmdRecord_MouseDown(cmdRecord, New System.Windows.Forms.MouseEventArgs(MouseButtons.Left, 0, 0, 0, 0))
-				Else
+				ElseIf Not vblnKeyDown Then
 					cmdRecord_MouseUp(cmdRecord, New System.Windows.Forms.MouseEventArgs(MouseButtons.Left, 0, 0, 0, 0))
 					blnKeyRecDown = False
 				End If

@@ -155,6 +155,29 @@ Public Class MediaTests
     End Sub
 
     <Fact>
+    Public Sub MediaDialog_ShownAsDialog_ListsTheEntrysMedia()
+        gNotify.Media_mSelection = New clsSelection
+        gNotify.Media_mSelection.Add(1)
+        gNotify.Media_mintISelection = 1
+        gNotify.Media_mintPart = 1
+        gNotify.Media_mVMedsSignature = Nothing
+        gNotify.Media_meintMedType = genuMT.Aud
+        Dim intN As Integer = -1
+        Using frm As New frmMedia
+            Dim tmr As New Timer With {.Interval = 200}
+            AddHandler tmr.Tick, Sub()
+                                     tmr.Stop()
+                                     intN = frm.lstMed.Items.Count
+                                     frm.cmdCancel.PerformClick()
+                                 End Sub
+            tmr.Start()
+            ' Without a window manager the dialog gets no Activated.
+            frm.ShowDialog()
+        End Using
+        Assert.Equal(1, intN)
+    End Sub
+
+    <Fact>
     Public Sub MediaCompose_WordLinesGetSoundFromDatabase()
         Dim strBase As String = Path.Combine(mstrDir, "DB")
         Dim strColl As String = Path.Combine(strBase, clsZMedCollServer.mstrFOLDER_MP3)

@@ -271,4 +271,19 @@ Public Class TrainingTests
         Assert.False(frm.Visible)
     End Sub
 
+    <Fact>
+    Public Sub HeldRecordKey_RecordsUntilItIsReleased()
+        Dim frm As frmTraining = StartUnit(1)
+        Dim kea As New KeyEventArgs(Keys.F9)
+        frm.frmTraining_KeyDown(frm, kea)
+        Threading.Thread.Sleep(300)
+        ' The key repeats while it is held: the recording goes on
+        frm.frmTraining_KeyDown(frm, kea)
+        frm.frmTraining_KeyUp(frm, kea)
+
+        Assert.True(AudioDevice.SoundOut.ReadWaveLength(gUser.mstrPathDataTmp & "RecUnit.tmp").TotalSeconds >= 0.25)
+        Assert.True(frm.cmdReplay.Enabled)
+        FormClose(frm)
+    End Sub
+
 End Class
