@@ -19,8 +19,7 @@ Friend Class clsNotify
 
     Friend ExamResult_mintExamMark As Integer
 
-    'the standard settings of an output form are loaded at its first showing
-    Friend ExportDB_mblnLoadStandard As Boolean = True
+    Friend ExportDB_mblnLoadStandard As Boolean
 
     Friend Filter_mblnMdiChild As Boolean
 
@@ -48,12 +47,12 @@ Friend Class clsNotify
 
     Friend OutputFrame_meintTextFileImportResult As frmTextFile.menuImportResult
 
-    Friend PrintCard_mblnLoadStandard As Boolean = True
+    Friend PrintCard_mblnLoadStandard As Boolean
 
     Friend PrintCardInfo_mSelection As clsSelection
 
     Friend TextFile_mblnImport As Boolean
-    Friend TextFile_mblnLoadStandardTx As Boolean = True
+    Friend TextFile_mblnLoadStandardTx As Boolean
 
     ' Training units (all train types): start, continue and the saved unit.
     Friend Train_mLearnSys As clsSys

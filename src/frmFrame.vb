@@ -816,6 +816,11 @@ Partial Friend Class frmFrame
         If mblnShuttingDown Then Exit Sub
         mblnShuttingDown = True
         Try
+            ' Closing validates the boxes of the tutor's unit, which plan a unit: it closes while
+            ' the file is still open.
+            For Each frm As Form In Me.MdiChildren
+                If TypeOf frm Is frmTutUnit Then FormClose(frm)
+            Next frm
             If VFIsOpen() Then gAct.CloseVF(gVF, gUser, gVFUserOpt, gResults, True, Nothing)
             SaveUser(gUser)
         Catch exc As Exception
@@ -845,9 +850,13 @@ Partial Friend Class frmFrame
     ''' login comes once the frame is shown, and the open file is read again with the user's data.
     ''' </summary>
     Private Sub frmFrame_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
+        Dim strPathFile As String
         If gUser.IsLoggedIn Then Exit Sub
         If Not frmLogin.CallShow() Then Exit Sub
-        If VFIsOpen() Then OpenVF(gAct.PathFile) Else RefreshFileDir()
+        strPathFile = gAct.PathFile
+        ' The file was read without a user: that data is dropped, not saved as the user's own.
+        If VFIsOpen() Then gAct.CloseVF(gVF, gUser, gVFUserOpt, gResults, False, Nothing)
+        If strPathFile <> "" Then OpenVF(strPathFile) Else RefreshFileDir()
     End Sub
 
     Private Sub frmFrame_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress

@@ -60,6 +60,11 @@ Friend Class frmOutputFrame
                 Exit Sub
         End Select
 
+        ' The output forms close with the frame and are made anew: they take their standard
+        ' settings again.
+        gNotify.TextFile_mblnLoadStandardTx = True
+        gNotify.PrintCard_mblnLoadStandard = True
+        gNotify.ExportDB_mblnLoadStandard = True
         ShowWithCmdGen(frm, modForms.genuForm.Frame)
         If Not Me.Visible Then Me.ShowDialog(gfrmFrame)
     End Sub
@@ -153,6 +158,8 @@ Friend Class frmOutputFrame
             Case frmTextFile.menuImportResult.MenuStep_1_2
                 gfrmFrame.SetMenuStep(True, 2)
             Case frmTextFile.menuImportResult.MenuStep_3_4
+                ' The chapter tree of the frame's filter shows the imported entries.
+                If gfrmFrame.FilterFrame().Visible Then gfrmFrame.FilterFrame().RefreshChapDir(True)
                 gfrmFrame.SetMenuStep(True, 3)
         End Select
         gNotify.Frame_meintTextFileImportResult = frmTextFile.menuImportResult.None

@@ -187,6 +187,14 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub TextFile_EveryTaskStartsWithTheStandardTemplate()
+        For i As Integer = 1 To 2
+            RunTask(clsTaskFrame.menuType.TextExport, Selection(1), _
+                    Sub() Assert.Equal("[Deutsch: Stichwörter]<TAB>[Englisch: Stichwörter]<ENTER>", Child(Of frmTextFile)().txtCont.Text))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub TextExport_Utf8WritesChosenEntriesInTemplateOrder_PreviewShowsTheSame()
         Dim strFile As String = IO.Path.Combine(mstrRoot, "export.txt")
         Dim strExpected As String = "Liste" & vbCrLf & "1. bear=Bär" & vbCrLf & "2. house=Haus" & vbCrLf & "Ende 2"
