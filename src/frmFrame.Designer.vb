@@ -249,7 +249,8 @@ Partial Class frmFrame
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(900, 600)
+        Me.ClientSize = New System.Drawing.Size(1040, 880)
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.Controls.Add(Me.pnlFile)
         Me.Controls.Add(Me.pnlCmdGen)
         Me.Controls.Add(Me.mnuMain)
