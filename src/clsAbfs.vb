@@ -22,6 +22,8 @@ Friend Class clsAbfs
     Friend Sub Clear()
         mintN = 0
         ReDim mAbfArr(16)
+        ' Item 0 is empty (no vocabulary): a screen's unused slot points at it
+        mAbfArr(0) = New clsAbf
         mUnitToAsk = Nothing
         mUnitLearnSys = Nothing
         mUnitGraphState = Nothing

@@ -127,6 +127,8 @@ Friend Class clsToAsk
     ''' that place is taken, else the item is inserted there; missing places become gaps.
     ''' </summary>
     Friend Sub DelayEntry(ByVal vintStart As Integer, ByVal vintDelay As Integer, ByVal vintEntry As Integer, ByVal veintTrainType As genuTT)
+        ' No delay: the item is learned and not asked again
+        If vintDelay <= 0 Then Exit Sub
         Dim intPos As Integer = MaxInt(vintStart + MaxInt(vintDelay, 0), MaxInt(vintStart + 1, 1))
         Do While mlstEntry.Count < intPos - 1
             mlstEntry.Add(0)

@@ -65,6 +65,8 @@ Partial Friend Class frmConnect
         Dim intGap As Integer = Pix(8)
 
         mshoPicAnOffset = shoNQu
+        ' The halves and pictures of a screen are the boxes laid out here
+        gUnitOpt.mshoNConPic = CShort(shoNQu + shoNAn)
         For shoI = CShort(mshoNPicLoaded + 1) To CShort(shoNQu + shoNAn)
             picText.Load(shoI)
             vsbText.Load(shoI)
@@ -98,6 +100,7 @@ Partial Friend Class frmConnect
             Dim intQAW As Integer = cmdQA(0).Width
             For shoI = 0 To 2
                 cmdQA(shoI).Location = New Point(intW \ 2 + (shoI - 1) * (intQAW + intGap) - intQAW \ 2, intStripTop - cmdQA(shoI).Height - intGap)
+                cmdQA(shoI).Visible = True
             Next shoI
             intTextBottom = intStripTop - cmdQA(0).Height - 2 * intGap
         End If
@@ -111,6 +114,8 @@ Partial Friend Class frmConnect
         Dim intLeftX As Integer = intGap + intKeyW + Pix(2)
         Dim intRightX As Integer = intLeftX + intColW + intConnectW
         picConnect.SetBounds(intLeftX + intColW, intTop, intConnectW, intTextH)
+        ' The links are drawn and made in the area between the columns
+        picConnect.Visible = gUnitOpt.meintTrainType = genuTT.Connect
         PositionsColumn(1, shoNQu, intLeftX, intTop, intColW, intTextH, intLeftX - intKeyW - Pix(2))
         PositionsColumn(mshoPicAnOffset + 1, shoNAn, intRightX, intTop, intColW, intTextH, intRightX + intColW + Pix(2))
     End Sub
@@ -130,6 +135,8 @@ Partial Friend Class frmConnect
             vsbText(shoPic).SetBounds(vintX + vintW - vsbText(shoPic).Width, intY, vsbText(shoPic).Width, intBoxH)
             vsbText(shoPic).BringToFront()
             lblKeyCode(shoPic).SetBounds(vintKeyX, intY, lblKeyCode(shoPic).Width, intBoxH)
+            ' Each side is keyed by the number of its row
+            lblKeyCode(shoPic).Text = Mid(mstrKEYS_NUM_LR, shoI + 1, 1)
         Next shoI
     End Sub
 

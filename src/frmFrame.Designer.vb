@@ -45,6 +45,9 @@ Partial Class frmFrame
     Public WithEvents flpTasks As System.Windows.Forms.FlowLayoutPanel
     Public WithEvents cmdBook As System.Windows.Forms.Button
     Public WithEvents cmdCorrect As System.Windows.Forms.Button
+    Public WithEvents cmdSolveChar As System.Windows.Forms.Button
+    Public WithEvents cmdSolveWord As System.Windows.Forms.Button
+    Public WithEvents cmdSolveAll As System.Windows.Forms.Button
     Public WithEvents _cmdUserLevel_1 As System.Windows.Forms.Button
     Public WithEvents _cmdUserLevel_2 As System.Windows.Forms.Button
     Public WithEvents _cmdUserLevel_3 As System.Windows.Forms.Button
@@ -88,6 +91,9 @@ Partial Class frmFrame
         Me.flpTasks = New System.Windows.Forms.FlowLayoutPanel()
         Me.cmdBook = New System.Windows.Forms.Button()
         Me.cmdCorrect = New System.Windows.Forms.Button()
+        Me.cmdSolveChar = New System.Windows.Forms.Button()
+        Me.cmdSolveWord = New System.Windows.Forms.Button()
+        Me.cmdSolveAll = New System.Windows.Forms.Button()
         Me._cmdUserLevel_1 = New System.Windows.Forms.Button()
         Me._cmdUserLevel_2 = New System.Windows.Forms.Button()
         Me._cmdUserLevel_3 = New System.Windows.Forms.Button()
@@ -193,6 +199,9 @@ Partial Class frmFrame
         Me.pnlCmdGen.Controls.Add(Me.cmdGenBack)
         Me.pnlCmdGen.Controls.Add(Me.cmdBook)
         Me.pnlCmdGen.Controls.Add(Me.cmdCorrect)
+        Me.pnlCmdGen.Controls.Add(Me.cmdSolveChar)
+        Me.pnlCmdGen.Controls.Add(Me.cmdSolveWord)
+        Me.pnlCmdGen.Controls.Add(Me.cmdSolveAll)
         Me.pnlCmdGen.Controls.Add(Me._cmdUserLevel_1)
         Me.pnlCmdGen.Controls.Add(Me._cmdUserLevel_2)
         Me.pnlCmdGen.Controls.Add(Me._cmdUserLevel_3)
@@ -220,6 +229,24 @@ Partial Class frmFrame
         Me.cmdCorrect.Text = "&Korrigieren§§"
         Me.cmdCorrect.Visible = False
         Me.cmdCorrect.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.cmdSolveChar.Location = New System.Drawing.Point(606, 4)
+        Me.cmdSolveChar.Name = "cmdSolveChar"
+        Me.cmdSolveChar.Size = New System.Drawing.Size(90, 24)
+        Me.cmdSolveChar.Text = "&Buchstabe§§"
+        Me.cmdSolveChar.Visible = False
+        Me.cmdSolveChar.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.cmdSolveWord.Location = New System.Drawing.Point(606, 30)
+        Me.cmdSolveWord.Name = "cmdSolveWord"
+        Me.cmdSolveWord.Size = New System.Drawing.Size(90, 24)
+        Me.cmdSolveWord.Text = "&Wort§§"
+        Me.cmdSolveWord.Visible = False
+        Me.cmdSolveWord.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.cmdSolveAll.Location = New System.Drawing.Point(702, 4)
+        Me.cmdSolveAll.Name = "cmdSolveAll"
+        Me.cmdSolveAll.Size = New System.Drawing.Size(90, 24)
+        Me.cmdSolveAll.Text = "&Auflösen§§"
+        Me.cmdSolveAll.Visible = False
+        Me.cmdSolveAll.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me._cmdUserLevel_1.Location = New System.Drawing.Point(800, 4)
         Me._cmdUserLevel_1.Name = "_cmdUserLevel_1"
         Me._cmdUserLevel_1.Size = New System.Drawing.Size(30, 24)

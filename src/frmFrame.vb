@@ -391,14 +391,27 @@ Partial Friend Class frmFrame
             RemoveHandler vfrm.VisibleChanged, AddressOf CmdGenForm_VisibleChanged
             AddHandler vfrm.VisibleChanged, AddressOf CmdGenForm_VisibleChanged
             flpTasks.Visible = IsSelectionForm(vfrm)
+            cmdSolveChar.Visible = False : cmdSolveWord.Visible = False : cmdSolveAll.Visible = False
             pnlFile.Visible = False
             Me.Show()
             vfrm.WindowState = FormWindowState.Maximized
             FormShow(vfrm, veintForm)
+            ' Mono keeps a child maximized before its showing at its default bounds (larger than the
+            ' client area, cut off at the bottom): it is maximized anew once shown.
+            vfrm.WindowState = FormWindowState.Normal : vfrm.WindowState = FormWindowState.Maximized : vfrm.BringToFront()
         Else
             If Not vfrm.Visible Then vfrm.ShowDialog(Me)
         End If
     End Sub
+
+    ''' <summary>
+    ''' A key typed without Alt is no mnemonic: Mono would give a plain letter to the menus, and the
+    ''' crossword could not be typed into.
+    ''' </summary>
+    Protected Overrides Function ProcessMnemonic(ByVal charCode As Char) As Boolean
+        If (Control.ModifierKeys And Keys.Alt) <> Keys.Alt Then Return False
+        Return MyBase.ProcessMnemonic(charCode)
+    End Function
 
     Private Shared Function IsSelectionForm(ByVal vfrm As Form) As Boolean
         Return TypeOf vfrm Is frmFilter OrElse TypeOf vfrm Is frmTutUnit
@@ -461,6 +474,18 @@ Partial Friend Class frmFrame
         If mintBookVocID <= 0 OrElse mintBookVocID > gResults.intNResult Then Exit Sub
         gResults.bytBook(mintBookVocID) = CByte(IIf(gResults.bytBook(mintBookVocID) <> 0, 0, 1))
         BookVocID = mintBookVocID
+    End Sub
+
+    Private Sub cmdSolveChar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSolveChar.Click
+        frmCrossword.cmdSolveChar_Click()
+    End Sub
+
+    Private Sub cmdSolveWord_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSolveWord.Click
+        frmCrossword.cmdSolveWord_Click()
+    End Sub
+
+    Private Sub cmdSolveAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSolveAll.Click
+        frmCrossword.cmdSolveAll_Click()
     End Sub
 
     ''' <summary>
@@ -600,6 +625,13 @@ Partial Friend Class frmFrame
         gNotify.Frame_mAction.Clear()
         gUnitOpt.meintTrainType = clsTaskFrame.TrainTypeOf(veintTask)
         gUnitOpt.mblnThisIsTutUnit = blnTut
+        ' Multiple choice asks one question among its answers, connect and view a column of them
+        If gUnitOpt.meintTrainType = genuTT.MChoice Then
+            gUnitOpt.mshoNConQu = 1 : gUnitOpt.mshoNConQuR = 1 : gUnitOpt.mshoNConAnW = 4
+        Else
+            gUnitOpt.mshoNConQu = 5 : gUnitOpt.mshoNConQuR = 5 : gUnitOpt.mshoNConAnW = 2
+        End If
+        gUnitOpt.mshoNConAn = gUnitOpt.mshoNConQuR + gUnitOpt.mshoNConAnW
         gAbfs.CreateFromSelection(vSelection, clsAbf.menuCont.Translation, clsAbf.menuDirec.Lang1ToLang2)
         gUnitOpt.mintNAbfStart = gAbfs.Count
         gNotify.Train_mLearnSys = gLearnSystems.mSys(gUnitOpt.mshoISysLearn)
@@ -636,6 +668,10 @@ Partial Friend Class frmFrame
             Case clsTaskFrame.menuType.Cross, clsTaskFrame.menuType.Search
                 frmCrossword.TrainType = gUnitOpt.meintTrainType
                 ShowWithCmdGen(frmCrossword, modForms.genuForm.Crossword)
+                ' The puzzle's solutions: a letter and a word of the crossword, the whole puzzle
+                cmdSolveChar.Visible = veintTask = clsTaskFrame.menuType.Cross
+                cmdSolveWord.Visible = veintTask = clsTaskFrame.menuType.Cross
+                cmdSolveAll.Visible = True
             Case Else
                 ShowWithCmdGen(frmTraining, modForms.genuForm.Training)
         End Select

@@ -816,6 +816,8 @@ Friend Class frmMemo
                 gUnitOpt.mintTimeSum = gUnitOpt.mintTimeSum + mPlayer.mintTimeSumUser(lshoIPlayer)
             Next lshoIPlayer
             EvaluateMemo()
+            ' The pairs found are counted by EvaluateMemo
+            lblnLearningSeen = gUnitOpt.mintLearned > 0
             For lshoIPlayer As Short = 0 To mshoM_PLAYER - 1
                 If Not cmdPlayer(lshoIPlayer).Visible Then
                     mPlayer.GivePoints(lshoIPlayer, CultInt(lblFound(lshoIPlayer).Text, 0), CultInt(lblPoints(lshoIPlayer).Text, 0), gUnitOpt)

@@ -80,9 +80,11 @@ Friend Module modCommonControl
     ''' </summary>
     Friend Function LayoutAffectsControl(ByVal e As LayoutEventArgs, ByVal vctl As Control) As Boolean
         If vctl Is Nothing OrElse vctl.IsDisposed Then Return False
-        If e.AffectedControl Is Nothing Then Return True
-        If e.AffectedControl Is vctl Then Return True
-        Return e.AffectedProperty = "Bounds" AndAlso e.AffectedControl Is vctl.Parent
+        ' Mono names the affected control only in AffectedComponent
+        Dim ctlAffected As Control = TryCast(e.AffectedComponent, Control)
+        If ctlAffected Is Nothing Then Return True
+        If ctlAffected Is vctl Then Return True
+        Return e.AffectedProperty = "Bounds" AndAlso ctlAffected Is vctl.Parent
     End Function
 
     ' The text box entered last whose text is to be selected by the mouse up that entered it.

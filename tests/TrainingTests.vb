@@ -209,6 +209,14 @@ Public Class TrainingTests
     ' ---------- the engine's rules ----------
 
     <Fact>
+    Public Sub Queue_LearnedEntryWithoutDelayIsNotAskedAgain()
+        ' A connect half marked learned has delay 0
+        Dim q As New clsToAsk
+        q.DelayEntry(0, 0, 1, genuTT.Connect)
+        Assert.True(q.IsEmpty)
+    End Sub
+
+    <Fact>
     Public Sub Queue_DelayedEntryComesBackAfterItsDelay_GapsAreFilledByNewEntries()
         SetUpVF(3)
         For intI As Integer = 1 To 3
