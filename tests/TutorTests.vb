@@ -118,6 +118,20 @@ Public Class TutorTests
     End Sub
 
     <Fact>
+    Public Sub SkippedUnit_MovesItsEntriesOneBoxOn()
+        Dim frm As frmTutUnit = StartTutorial(clsTutorial.menuModel.EndDate)
+        Plan(frm, frm.txtSel, "4")
+        Dim lstUnit As List(Of Integer) = UnitIDs()
+        Assert.All(lstUnit, Sub(id) Assert.Equal(clsResults.mbytTUT_BOX_SUPPLY, gResults.bytTutBox(id)))
+
+        ' The warning was answered twice before: the skip asks no more.
+        frm.GetType().GetField("mintSkipWarning", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, 2)
+        InvokePrivate(frm, "cmdSkip_Click", Nothing, EventArgs.Empty)
+
+        Assert.All(lstUnit, Sub(id) Assert.Equal(1, CInt(gResults.bytTutBox(id))))
+    End Sub
+
+    <Fact>
     Public Sub Leitner_UnitWithoutCounts_IsRefusedWithItsMessage()
         Dim frm As frmTutUnit = StartTutorial(clsTutorial.menuModel.Leitner)
         frm.txtRepeatVocs.Text = "0"
