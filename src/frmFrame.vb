@@ -395,13 +395,33 @@ Partial Friend Class frmFrame
             pnlFile.Visible = False
             Me.Show()
             vfrm.WindowState = FormWindowState.Maximized
+            Dim blnShownAgain As Boolean = vfrm.IsHandleCreated AndAlso Not vfrm.Visible
             FormShow(vfrm, veintForm)
             ' Mono keeps a child maximized before its showing at its default bounds (larger than the
             ' client area, cut off at the bottom): it is maximized anew once shown.
             vfrm.WindowState = FormWindowState.Normal : vfrm.WindowState = FormWindowState.Maximized : vfrm.BringToFront()
+            ' Mono raises a child's Activated only when its handle is made, not when it is shown
+            ' again after hiding.
+            If blnShownAgain AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then RaiseActivated(vfrm)
         Else
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                RemoveHandler vfrm.Shown, AddressOf DialogShown
+                AddHandler vfrm.Shown, AddressOf DialogShown
+            End If
             If Not vfrm.Visible Then vfrm.ShowDialog(Me)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono raises a dialog's Activated only when a window manager reports it active (none does
+    ''' without one that names the active window); it is raised once the dialog is shown.
+    ''' </summary>
+    Private Sub DialogShown(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Form.ActiveForm Is sender Then RaiseActivated(CType(sender, Form))
+    End Sub
+
+    Private Shared Sub RaiseActivated(ByVal vfrm As Form)
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(vfrm, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>
@@ -688,6 +708,8 @@ Partial Friend Class frmFrame
         If Not mfrmFilter Is Nothing AndAlso mfrmFilter.Visible Then mfrmFilter.MakeSelection(False)
         ' The editor saves on OK only with write access, which its CloseForm gives back.
         If gVF.SetWriteAccess(gAct.meintLocation, gAct.PathFile, True) <> genuVFOpenError.None Then Exit Sub
+        ' The filter's chapter tree would keep the counts and entries from before the editing.
+        DropSelectionForms()
         ShowWithCmdGen(frmDBEdit, modForms.genuForm.DBEdit)
     End Sub
 
