@@ -60,7 +60,7 @@ Namespace VB6
                 lcNew.Text = lcFirst.Text
                 lcNew.Cursor = lcFirst.Cursor
                 lcNew.Anchor = lcFirst.Anchor
-                lcNew.Name = NameOf(lFirst) & "_" & index
+                lcNew.Name = Text.RegularExpressions.Regex.Replace(lcFirst.Name, "_\d+$", "") & "_" & index
                 lcNew.Visible = False
                 If lcFirst.Parent IsNot Nothing Then lcFirst.Parent.Controls.Add(lcNew)
             End If
