@@ -775,17 +775,23 @@ Friend Class clsCurEntry
         mblnUnsaved = False
         Select Case mFocus.Type
             Case clsCurFocus.menuType.Vok
-                If mFocus.CurLin.mstrText <> strVoc Then
+                If VocShown(mFocus.CurLin.mstrText) <> strVoc Then
                     mFocus.CurLin.mstrText = strVoc
                     blnChanged = True
                 End If
             Case clsCurFocus.menuType.Add
-                If mFocus.CurAddElem.mstrText <> strVoc Then
+                If VocShown(mFocus.CurAddElem.mstrText) <> strVoc Then
                     mFocus.CurAddElem.mstrText = strVoc
                     blnChanged = True
                 End If
         End Select
         Return blnChanged
+    End Function
+
+    ' The voc format that a box showing vstrVoc gives back unchanged: it starts in the main style.
+    Private Function VocShown(ByVal vstrVoc As String) As String
+        mRTF.FromVocFormat(vstrVoc, gVF.PreStyOfLang(mintPart, True), True, False, gVF.Stys)
+        Return mRTF.ToVocFormat(gVF.Stys, True)
     End Function
 
     ' The text of a rich text box in voc format, with its gaps and sort marks.

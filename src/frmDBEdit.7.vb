@@ -743,8 +743,9 @@ Partial Friend Class frmDBEdit
     Private Sub TxtAddSepRead(ByVal vintIPart As Integer, ByVal txt As TextBox, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim vVAddElem As clsVAddElem = mCurEntry(vintIPart).Focus.CurAddElem
 
-        ' Without a focused additional element, the box text is not stored.
-        If vVAddElem Is Nothing Then Exit Sub
+        ' Without a focused additional element, the box text is not stored; nor is that of
+        ' another row's box.
+        If vVAddElem Is Nothing OrElse Not txt Is mCurEntry(vintIPart).FocusedTxt Then Exit Sub
 
         Call mTXTSep.FromControl(txt)
         Call vVAddElem.SetNewSepText(mTXTSep.ToVocFormat(False))
@@ -823,8 +824,9 @@ Partial Friend Class frmDBEdit
     Private Sub TxtVokSepRead(ByVal vintIPart As Integer, ByVal txt As TextBox, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim vLin As clsVLin = mCurEntry(vintIPart).Focus.CurLin
 
-        ' Without a focused line, the box text is not stored.
-        If vLin Is Nothing Then Exit Sub
+        ' Without a focused line, the box text is not stored; nor is that of another row's box,
+        ' which ValidateChildren validates too.
+        If vLin Is Nothing OrElse Not txt Is mCurEntry(vintIPart).FocusedTxt Then Exit Sub
 
         Call mTXTSep.FromControl(txt)
         Call vLin.SetNewSepText(mTXTSep.ToVocFormat(True))

@@ -1074,7 +1074,8 @@ Partial Friend Class frmDBEdit
             strVoc = mCurEntry(vintIPart).VEntry.ToStringVT3(BlnOfChk(chkEmpty) And BlnOfChk(chkAutoComma))
 
             VocChanged = False
-            If Not strBefVoc = strVoc Then
+            ' Line breaks (CRLF or LF) and a break before [ent] are layout only, as in the sample file.
+            If Not strBefVoc.Replace(vbCr, "").Trim() = strVoc.Replace(vbCr, "").Trim() Then
                 'Write entry to voc
                 dr(gVF.mstrCOL_STR_ENT(vintIPart)) = strVoc
                 VocChanged = True

@@ -391,6 +391,8 @@ Partial Friend Class frmFrame
             RemoveHandler vfrm.VisibleChanged, AddressOf CmdGenForm_VisibleChanged
             AddHandler vfrm.VisibleChanged, AddressOf CmdGenForm_VisibleChanged
             flpTasks.Visible = IsSelectionForm(vfrm)
+            ' A unit merges its own "Lektion" menu into the frame's: the frame's goes with the task buttons.
+            mmuUnit.Visible = IsSelectionForm(vfrm)
             cmdSolveChar.Visible = False : cmdSolveWord.Visible = False : cmdSolveAll.Visible = False
             pnlFile.Visible = False
             Me.Show()
@@ -451,6 +453,7 @@ Partial Friend Class frmFrame
         cmdBook.Visible = False
         cmdCorrect.Visible = False
         flpTasks.Visible = (mintStep >= 3) AndAlso (mfrmCmdGen Is Nothing OrElse IsSelectionForm(mfrmCmdGen))
+        mmuUnit.Visible = (mintStep >= 3) AndAlso (mfrmCmdGen Is Nothing OrElse IsSelectionForm(mfrmCmdGen))
     End Sub
 
     ''' <summary>

@@ -304,6 +304,44 @@ Public Class DBEditTests
         Assert.Equal(1, CInt(gVF.mdset.Tables("Thema").Rows(0)("Thema_Nr")))
     End Sub
 
+    <Fact>
+    Public Sub Back_AfterOneEntryChanged_DatesOnlyThatEntry_OthersStayAsStored()
+        Dim dtmOld As New Date(2024, 1, 15)
+        For Each drow As DataRow In gVF.mdtabVoc.Rows
+            drow("DateChanged") = dtmOld
+            ' Laid out as in the sample file: no line break before [ent], LF alone.
+            drow("L1") = CStr(drow("L1")).Replace(vbCr, "").TrimStart()
+        Next
+        Assert.True(gVF.Save(mstrFile))
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
+        Pump()
+        Dim intID1 As Integer = ShownIDs()(mfrm.dgvVoc.CurrentRow.Index)
+        Dim strL1 As String = CStr(gVF.mdtabVoc.Rows.Find(intID1)("L1"))
+
+        ' The first entry is only visited; the editor is left as the Back button leaves it, which
+        ' validates every box (the separator boxes of all rows too).
+        Raise(mfrm.rtfVok_1_1, "OnEnter", EventArgs.Empty)
+        ValidateControls(mfrm)
+        Raise(mfrm.txtVokSep_1_1, "OnEnter", EventArgs.Empty)
+        Raise(mfrm.txtVokSep_1_1, "OnValidating", New CancelEventArgs())
+        Dim intRow2 As Integer = If(mfrm.dgvVoc.CurrentRow.Index = 0, 1, 0)
+        mfrm.dgvVoc.CurrentCell = mfrm.dgvVoc.Rows(intRow2).Cells(0)
+        Pump()
+        Dim intID2 As Integer = ShownIDs()(intRow2)
+        TypeInto(mfrm.rtfVok_1_1, "Katze")
+        ValidateControls(mfrm)
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Assert.Equal(Date.Today, CDate(vf.mdtabVoc.Rows.Find(intID2)("DateChanged")).Date)
+        For Each drow As DataRow In vf.mdtabVoc.Rows
+            If CInt(drow("Nr")) <> intID2 Then Assert.Equal(dtmOld, CDate(drow("DateChanged")).Date)
+        Next
+        Assert.Equal(strL1.Replace(vbCr, ""), CStr(vf.mdtabVoc.Rows.Find(intID1)("L1")).Replace(vbCr, ""))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             If mtmrWatch IsNot Nothing Then mtmrWatch.Dispose()
