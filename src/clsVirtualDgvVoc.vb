@@ -97,6 +97,7 @@ Friend Class clsVirtualDgvVoc
             Dim objCol As clsVirtualDgvVocColumn
             Dim drow As DataRow
             Dim sngDay As Single
+            Dim strTable As String
 
             objCol = ColumnOfName(vstrColName)
             If objCol Is Nothing Or vintVocID <= 0 Then Return Nothing
@@ -133,7 +134,10 @@ Friend Class clsVirtualDgvVoc
                         If CDate(drow(vstrColName)) = DtmMinValue() Then Return ""
                         Return CDate(drow(vstrColName)).ToShortDateString()
                     Case genuFT.RefCont
-                        Return drow(clsVF.IDRefColumn(TableOfColumn(vVF, vstrColName)))
+                        ' The category's name, as the combo column shows and gives it back (Mono
+                        ' shows the value itself and reads the chosen text as the value's type).
+                        strTable = TableOfColumn(vVF, vstrColName)
+                        Return vVF.GetTableCont(strTable, ObjInt(drow(clsVF.IDRefColumn(strTable))), strTable)
                     Case Else
                         If IsDBNull(drow(vstrColName)) Then Return Nothing
                         Return drow(vstrColName)
@@ -165,6 +169,7 @@ Friend Class clsVirtualDgvVoc
 
                 If objCol.meintFT = genuFT.RefCont Then
                     strCol = clsVF.IDRefColumn(TableOfColumn(vVF, vstrColName))
+                    value = CatIDOfName(vVF, TableOfColumn(vVF, vstrColName), value)
                 Else
                     strCol = vstrColName
                 End If
@@ -194,6 +199,16 @@ Friend Class clsVirtualDgvVoc
             If dtab IsNot vVF.mdtabVoc AndAlso dtab.Columns.Contains(vstrColName) Then Return dtab.TableName
         Next
         Return vstrColName
+    End Function
+
+    ''' <summary>
+    ''' The ID of the row of category table vstrTable named vobjName; the value itself if no row is.
+    ''' </summary>
+    Private Shared Function CatIDOfName(ByVal vVF As clsVF, ByVal vstrTable As String, ByVal vobjName As Object) As Object
+        For Each drow As DataRow In vVF.mdset.Tables(vstrTable).Rows
+            If ObjStr(drow(vstrTable)) = ObjStr(vobjName) Then Return drow(clsVF.IDColumn(vstrTable))
+        Next
+        Return vobjName
     End Function
 
     ''' <summary>

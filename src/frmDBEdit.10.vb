@@ -613,7 +613,7 @@ Partial Friend Class frmDBEdit
             .AutoComplete = True
 
             .DataSource = gVF.mdset.Tables(vstrTable)
-            .ValueMember = clsVF.IDColumn(vstrTable)
+            .ValueMember = vstrTable
             .DisplayMember = vstrTable
         End With
 

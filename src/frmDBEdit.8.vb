@@ -1061,7 +1061,8 @@ Partial Friend Class frmDBEdit
             End If
 
             blnEmptyChanged = False
-            dr = gVF.mdtabVoc.Rows.Find(CurVocID)
+            ' The entry shown in the fields (Mono validates them only after the grid's row moved).
+            dr = gVF.mdtabVoc.Rows.Find(mintCurVocID)
             If dr Is Nothing Then
                 'This vocID is not in mtabVoc
                 Exit Sub

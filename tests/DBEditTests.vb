@@ -206,6 +206,18 @@ Public Class DBEditTests
 
     <Fact>
     Public Sub TableTab_EditedCell_IsWrittenToTheEntry_ReadOnlyColumnIsNot()
+        ' A chapter (a reference category) for the entries.
+        Dim tabKap As New DataTable("Kapitel")
+        tabKap.Columns.Add("Kapitel_Nr", GetType(Integer))
+        tabKap.Columns.Add("Kapitel", GetType(String))
+        tabKap.Rows.Add(1, "1 Zu Hause")
+        tabKap.Rows.Add(2, "2 Unterwegs")
+        gVF.mdset.Tables.Add(tabKap)
+        gVF.mdtabVoc.Columns.Add("Kapitel_Ref", GetType(Integer))
+        For Each drow As DataRow In gVF.mdtabVoc.Rows
+            drow("Kapitel_Ref") = 1
+        Next
+        Assert.True(gVF.Save(mstrFile))
         OpenEditor()
         mfrm.tabEdit.SelectedTab = mfrm.tpgTable
         Pump()
@@ -221,6 +233,13 @@ Public Class DBEditTests
         ' The number is kept by the program.
         Assert.True(mfrm.dgvVoc.Columns("Nr").ReadOnly)
         Assert.False(mfrm.dgvVoc.Columns("Thema").ReadOnly)
+
+        ' A chapter cell shows the chapter's name and takes a chosen name back as the chapter.
+        Assert.Equal("1 Zu Hause", CStr(mfrm.dgvVoc.Rows(1).Cells("Kapitel").FormattedValue))
+        mfrm.dgvVoc.CurrentCell = mfrm.dgvVoc.Rows(1).Cells("Kapitel")
+        mfrm.dgvVoc.Rows(1).Cells("Kapitel").Value = "2 Unterwegs"
+        LeaveRow(mfrm.dgvVoc, 1)
+        Assert.Equal(2, CInt(gVF.mdtabVoc.Rows.Find(ShownIDs()(1))("Kapitel_Ref")))
     End Sub
 
     <Fact>
