@@ -406,24 +406,8 @@ Partial Friend Class frmFrame
             ' again after hiding.
             If blnShownAgain AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then RaiseActivated(vfrm)
         Else
-            If Type.GetType("Mono.Runtime") IsNot Nothing Then
-                RemoveHandler vfrm.Shown, AddressOf DialogShown
-                AddHandler vfrm.Shown, AddressOf DialogShown
-            End If
-            If Not vfrm.Visible Then vfrm.ShowDialog(Me)
+            If Not vfrm.Visible Then ShowModal(vfrm, Me)
         End If
-    End Sub
-
-    ''' <summary>
-    ''' Mono raises a dialog's Activated only when a window manager reports it active (none does
-    ''' without one that names the active window); it is raised once the dialog is shown.
-    ''' </summary>
-    Private Sub DialogShown(ByVal sender As Object, ByVal e As EventArgs)
-        If Not Form.ActiveForm Is sender Then RaiseActivated(CType(sender, Form))
-    End Sub
-
-    Private Shared Sub RaiseActivated(ByVal vfrm As Form)
-        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(vfrm, New Object() {EventArgs.Empty})
     End Sub
 
     ''' <summary>

@@ -24,9 +24,8 @@ Friend Class frmMedia
         CboFill(cboMedType, Ty("Bild#Ton#Video#Text#Lautschrift"), -1)
     End Sub
 
-    ' Under Mono without a window manager a dialog gets no Activated: its showing loads it too.
-    Private Sub frmMedia_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated, Me.VisibleChanged
-        If mblnActivated Or Not Visible Then Exit Sub
+    Private Sub frmMedia_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+        If mblnActivated Then Exit Sub
         mblnActivated = True
         LoadEntry()
     End Sub

@@ -79,7 +79,7 @@ Friend Class frmOutputFrame
             vfrm.WindowState = FormWindowState.Maximized
             FormShow(vfrm, veintForm)
         Else
-            vfrm.ShowDialog(Me)
+            ShowModal(vfrm, Me)
         End If
     End Sub
 

@@ -19,9 +19,7 @@ Partial Friend Class frmPrintCardInfo
         InitializeComponent()
     End Sub
 
-    Private Sub frmPrintCardInfo_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged
-        ' Under Mono a modal dialog is not always activated: its showing fills it as well.
-        If Not Visible Then Exit Sub
+    Private Sub frmPrintCardInfo_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Activated
         ' The selection and the settings may change between two prints, so they are read anew.
         mSelection = gNotify.PrintCardInfo_mSelection
         mOpt = frmPrintCard.mOpt

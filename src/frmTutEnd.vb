@@ -11,9 +11,8 @@ Friend Class frmTutEnd
         Ty(Me, ToolTip1, modForms.genuForm.TutEnd, clsUserInterface.menuResolveMode.FirstTimeStoreIDs)
     End Sub
 
-    Private Sub frmTutEnd_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated, Me.VisibleChanged
-        ' Under Mono a modal dialog is not always activated: its showing fills it as well.
-        If mblnActivated Or Not Visible Then Exit Sub
+    Private Sub frmTutEnd_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+        If mblnActivated Then Exit Sub
         mblnActivated = True
         MousePointerDefault()
         lblEnd.Text = Ty("Das Tutorium ist beendet.§§") & vbCrLf & vbCrLf & gTutorial.Remark(gVF, gResults)

@@ -13,9 +13,8 @@ Friend Class frmTutProgress
         Ty(Me, ToolTip1, modForms.genuForm.TutProgress, clsUserInterface.menuResolveMode.FirstTimeStoreIDs)
     End Sub
 
-    Private Sub frmTutProgress_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated, Me.VisibleChanged
-        ' Under Mono a modal dialog is not always activated: its showing fills it as well.
-        If mblnActivated Or Not Visible Then Exit Sub
+    Private Sub frmTutProgress_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+        If mblnActivated Then Exit Sub
         mblnActivated = True
         MousePointerDefault()
         ShowProgress()

@@ -13,9 +13,8 @@ Friend Class frmTutUnitOpt
         CboFill(cboSuggest, Ty("Heute fällige Vokabeln#Gewohnte Größe#Bis morgen fällige Vokabeln§§"), 0)
     End Sub
 
-    Private Sub frmTutUnitOpt_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated, Me.VisibleChanged
-        ' Under Mono a modal dialog is not always activated: its showing fills it as well.
-        If mblnActivated Or Not Visible Then Exit Sub
+    Private Sub frmTutUnitOpt_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+        If mblnActivated Then Exit Sub
         mblnActivated = True
         MousePointerDefault()
         With gWinOpt

@@ -79,6 +79,29 @@ Friend Module modForms
     End Sub
 
     ''' <summary>
+    ''' Shows a form modal. Mono raises a dialog's Activated only when a window manager reports it
+    ''' active (none does without one that names the active window); it is raised once shown.
+    ''' </summary>
+    Friend Sub ShowModal(ByVal vfrm As Form, ByVal vOwner As IWin32Window)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            RemoveHandler vfrm.Shown, AddressOf DialogShown
+            AddHandler vfrm.Shown, AddressOf DialogShown
+        End If
+        vfrm.ShowDialog(vOwner)
+    End Sub
+
+    Private Sub DialogShown(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Form.ActiveForm Is sender Then RaiseActivated(CType(sender, Form))
+    End Sub
+
+    ''' <summary>
+    ''' Raises the Activated event of a form (where Mono leaves it out).
+    ''' </summary>
+    Friend Sub RaiseActivated(ByVal vfrm As Form)
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(vfrm, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
     ''' Closes a form by the program (its FormClosing sees no user's closing).
     ''' </summary>
     Friend Sub FormClose(ByVal vfrm As Form)

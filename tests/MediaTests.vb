@@ -171,8 +171,8 @@ Public Class MediaTests
                                      frm.cmdCancel.PerformClick()
                                  End Sub
             tmr.Start()
-            ' Without a window manager the dialog gets no Activated.
-            frm.ShowDialog()
+            ' Shown as the frame shows a dialog: without a window manager it gets no Activated of its own.
+            ShowModal(frm, Nothing)
         End Using
         Assert.Equal(1, intN)
     End Sub
