@@ -18,11 +18,15 @@ Friend Class frmBreak
 			Exit Sub
 		End If
 		mdtmBegin = Now
-		lblMsg.Text = Tx(Ty("Sie lernen seit ~1 Minuten. Gönnen Sie sich eine kurze Pause!"), CultStr(CInt(gOptionsOpt.msngBreakMin)))
+		lblMsg.Text = Message()
 		ShowTime()
 		tmrBreak.Enabled = True
 		SecureSetFocus(cmdOK)
 	End Sub
+
+	Protected Overridable Function Message() As String
+		Return Tx(Ty("Sie lernen seit ~1 Minuten. Gönnen Sie sich eine kurze Pause!"), CultStr(CInt(gOptionsOpt.msngBreakMin)))
+	End Function
 
 	Private Sub ShowTime()
 		Dim intS As Integer = CInt(Math.Floor(Now.Subtract(mdtmBegin).TotalSeconds))
