@@ -7,6 +7,7 @@ Partial Friend Class frmDBCat
 
     Private mblnActivated As Boolean
     Private mblnChanging As Boolean
+    Private WithEvents mdtabCat As DataTable
 
     Public Sub New()
         InitializeComponent()
@@ -40,20 +41,28 @@ Partial Friend Class frmDBCat
         If mblnChanging Or cboTable.SelectedIndex < 0 Then Exit Sub
         dgvCat.EndEdit()
         strTable = CStr(cboTable.SelectedItem)
-        dgvCat.DataSource = gVF.mdset.Tables(strTable)
+        mdtabCat = gVF.mdset.Tables(strTable)
+        dgvCat.DataSource = mdtabCat
         If dgvCat.Columns.Contains(clsVF.IDColumn(strTable)) Then
             ' The ID is given by the program; references of the entries point to it.
             dgvCat.Columns(clsVF.IDColumn(strTable)).ReadOnly = True
         End If
     End Sub
 
-    Private Sub dgvCat_DefaultValuesNeeded(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs) Handles dgvCat.DefaultValuesNeeded
+    Private Sub mdtabCat_TableNewRow(ByVal sender As Object, ByVal e As DataTableNewRowEventArgs) Handles mdtabCat.TableNewRow
         Dim strTable As String
 
         If cboTable.SelectedIndex < 0 Then Exit Sub
         strTable = CStr(cboTable.SelectedItem)
-        ' A new row gets the next free ID (one above the highest, counting rows not yet saved).
-        e.Row.Cells(clsVF.IDColumn(strTable)).Value = MaxInt(gVF.IDMaxOfTable(strTable), MaxIDOfGrid(strTable)) + 1
+        ' A new row gets the next free ID (one above the highest, counting rows not yet saved) as
+        ' the grid makes it: Mono's grid commits the row before any DefaultValuesNeeded.
+        e.Row(clsVF.IDColumn(strTable)) = MaxInt(gVF.IDMaxOfTable(strTable), MaxIDOfGrid(strTable)) + 1
+    End Sub
+
+    Private Sub dgvCat_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvCat.CellEndEdit
+        ' Mono's grid ends the edit of its new row by making the next new row at once, over the
+        ' row not yet committed: the edited row is committed first.
+        BindingContext(dgvCat.DataSource).EndCurrentEdit()
     End Sub
 
     Private Function MaxIDOfGrid(ByVal vstrTable As String) As Integer

@@ -361,6 +361,27 @@ Public Class DBEditTests
         Assert.Equal(strL1.Replace(vbCr, ""), CStr(vf.mdtabVoc.Rows.Find(intID1)("L1")).Replace(vbCr, ""))
     End Sub
 
+    <Fact>
+    Public Sub CategoryDialog_NewRowTypedWithReturn_GetsTheNextID()
+        gVF.mdset.Tables("Thema").PrimaryKey = {gVF.mdset.Tables("Thema").Columns("Thema_Nr")}
+        Assert.True(gVF.Save(mstrFile))
+        OpenEditor()
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuCatEdit_Click(mfrm.mmuCatEdit, EventArgs.Empty),
+            Sub(frm As Form)
+                Dim dgv As DataGridView = CType(frm, frmDBCat).dgvCat
+                If dgv.RowCount <> 2 Then Exit Sub
+                ' "Andere Tiere" typed into the last, empty row, Return
+                dgv.CurrentCell = dgv.Rows(1).Cells("Thema")
+                dgv.BeginEdit(True)
+                dgv.EditingControl.Text = "Andere Tiere"
+                dgv.NotifyCurrentCellDirty(True)
+                CallPrivate(dgv, "ProcessDataGridViewKey", New KeyEventArgs(Keys.Enter))
+                CType(frm, frmDBCat).cmdOK.PerformClick()
+            End Sub)
+        Dim drow As DataRow = gVF.mdset.Tables("Thema").Select("Thema = 'Andere Tiere'").Single()
+        Assert.True(CInt(drow("Thema_Nr")) > 1)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             If mtmrWatch IsNot Nothing Then mtmrWatch.Dispose()
