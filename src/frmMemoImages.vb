@@ -114,8 +114,7 @@ Partial Friend Class frmMemoImages
             Dim imgFile As Image = Nothing
             Try
                 ' The collection entry names its file
-                Dim objFile As Object = gPicColls.mPicCollMem.mFile(intIndex)
-                imgFile = Image.FromFile(CStr(objFile.PathFile))
+                imgFile = Image.FromFile(gPicColls.mPicCollMem.mFile(intIndex).PathFile)
             Catch exc As Exception
                 imgFile = Nothing
             End Try

@@ -209,6 +209,48 @@ Public Class GamesTests
         Assert.Equal(Ty("Spielende§02358§"), frm.lblPairs.Text)
     End Sub
 
+    <Fact>
+    Public Sub Memo_ChosenPictures_ShowOnTheCardBacks()
+        SetUpUnit(genuTT.None, 2)
+        ' Three green pictures in the memo picture folder
+        Dim strDir As String = IO.Path.Combine(clsUser.mstrPathRoot, "Memo")
+        IO.Directory.CreateDirectory(strDir)
+        For intI As Integer = 1 To 3
+            Using bmp As New Bitmap(20, 30)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    g.Clear(Color.Lime)
+                End Using
+                bmp.Save(IO.Path.Combine(strDir, "Bild" & intI & ".png"), Imaging.ImageFormat.Png)
+            End Using
+        Next
+        GetType(clsPicColls).GetField("mPicCollMemRead", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(gPicColls, New clsPicColls.clsPicColl(strDir))
+        Dim frm As New frmMemo
+        frm.Show()
+        Application.DoEvents()
+
+        ' Karten > Bilder: pictures 1 and 2 for the questions, 3 for the answers, OK
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frmI As frmMemoImages = Vokabeltrainer.My.MyProject.Forms.frmMemoImages
+                                 If Not frmI.Visible OrElse frmI.lstQ.Items.Count < 3 Then Exit Sub
+                                 tmr.Stop()
+                                 frmI.lstQ.SetItemChecked(0, True)
+                                 frmI.lstQ.SetItemChecked(1, True)
+                                 frmI.lstA.SetItemChecked(2, True)
+                                 frmI.cmdOK.PerformClick()
+                             End Sub
+        tmr.Start()
+        frm.mmuCardsWmf_Click(frm.mmuCardsWmf, EventArgs.Empty)
+        tmr.Dispose()
+
+        Dim card As clsMemoCard = frm.mCards.mCard(1)
+        Using bmp As New Bitmap(frm.picCard.Width, frm.picCard.Height)
+            frm.picCard.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+            Assert.Equal(Color.Lime.ToArgb(), bmp.GetPixel(card.mintPLeft + card.mintPWidth \ 2, card.mintPTop + card.mintPHeight \ 2).ToArgb())
+        End Using
+        Vokabeltrainer.My.MyProject.Forms.frmMemoImages = Nothing
+    End Sub
+
     ' ---------- connect, multiple choice, exam ----------
 
     Private Shared Function StartConnect(ByVal veintTT As genuTT, ByVal vshoLearnMode As Short) As frmConnect
