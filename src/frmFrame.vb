@@ -701,10 +701,16 @@ Partial Friend Class frmFrame
     End Sub
 
     ''' <summary>
-    ''' The dictionary is the editor with its search.
+    ''' The dictionary is the editor with its search shown and focused.
     ''' </summary>
     Friend Sub mmuDict_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mmuDict.Click
-        mmuEditVoc_Click(sender, e)
+        If Not frmDBEdit.Visible Then mmuEditVoc_Click(sender, e)
+        If Not frmDBEdit.Visible Then Exit Sub
+        frmDBEdit.DictPre()
+        frmDBEdit.tabEdit.SelectedTab = frmDBEdit.tpgEntry
+        SetChk(frmDBEdit.chkSearch, True)
+        frmDBEdit.DictPost()
+        SecureSetFocus(frmDBEdit.txtSearch)
     End Sub
 
     ''' <summary>
