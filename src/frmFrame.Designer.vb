@@ -48,6 +48,7 @@ Partial Class frmFrame
     Public WithEvents cmdSolveChar As System.Windows.Forms.Button
     Public WithEvents cmdSolveWord As System.Windows.Forms.Button
     Public WithEvents cmdSolveAll As System.Windows.Forms.Button
+    Public WithEvents cmdPause As System.Windows.Forms.Button
     Public WithEvents _cmdUserLevel_1 As System.Windows.Forms.Button
     Public WithEvents _cmdUserLevel_2 As System.Windows.Forms.Button
     Public WithEvents _cmdUserLevel_3 As System.Windows.Forms.Button
@@ -94,6 +95,7 @@ Partial Class frmFrame
         Me.cmdSolveChar = New System.Windows.Forms.Button()
         Me.cmdSolveWord = New System.Windows.Forms.Button()
         Me.cmdSolveAll = New System.Windows.Forms.Button()
+        Me.cmdPause = New System.Windows.Forms.Button()
         Me._cmdUserLevel_1 = New System.Windows.Forms.Button()
         Me._cmdUserLevel_2 = New System.Windows.Forms.Button()
         Me._cmdUserLevel_3 = New System.Windows.Forms.Button()
@@ -202,6 +204,7 @@ Partial Class frmFrame
         Me.pnlCmdGen.Controls.Add(Me.cmdSolveChar)
         Me.pnlCmdGen.Controls.Add(Me.cmdSolveWord)
         Me.pnlCmdGen.Controls.Add(Me.cmdSolveAll)
+        Me.pnlCmdGen.Controls.Add(Me.cmdPause)
         Me.pnlCmdGen.Controls.Add(Me._cmdUserLevel_1)
         Me.pnlCmdGen.Controls.Add(Me._cmdUserLevel_2)
         Me.pnlCmdGen.Controls.Add(Me._cmdUserLevel_3)
@@ -247,6 +250,12 @@ Partial Class frmFrame
         Me.cmdSolveAll.Text = "&Auflösen§§"
         Me.cmdSolveAll.Visible = False
         Me.cmdSolveAll.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
+        Me.cmdPause.Location = New System.Drawing.Point(606, 4)
+        Me.cmdPause.Name = "cmdPause"
+        Me.cmdPause.Size = New System.Drawing.Size(90, 24)
+        Me.cmdPause.Text = "&Pause§§"
+        Me.cmdPause.Visible = False
+        Me.cmdPause.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me._cmdUserLevel_1.Location = New System.Drawing.Point(800, 4)
         Me._cmdUserLevel_1.Name = "_cmdUserLevel_1"
         Me._cmdUserLevel_1.Size = New System.Drawing.Size(30, 24)

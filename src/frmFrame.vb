@@ -394,6 +394,8 @@ Partial Friend Class frmFrame
             ' A unit merges its own "Lektion" menu into the frame's: the frame's goes with the task buttons.
             mmuUnit.Visible = IsSelectionForm(vfrm)
             cmdSolveChar.Visible = False : cmdSolveWord.Visible = False : cmdSolveAll.Visible = False
+            ' A running unit of these forms can be paused from the bar
+            cmdPause.Visible = TypeOf vfrm Is frmTraining OrElse TypeOf vfrm Is frmConnect OrElse TypeOf vfrm Is frmMemo
             pnlFile.Visible = False
             Me.Show()
             vfrm.WindowState = FormWindowState.Maximized
@@ -436,6 +438,7 @@ Partial Friend Class frmFrame
         Next frmChild
         cmdBook.Visible = False
         cmdCorrect.Visible = False
+        cmdPause.Visible = False
         flpTasks.Visible = (mintStep >= 3) AndAlso (mfrmCmdGen Is Nothing OrElse IsSelectionForm(mfrmCmdGen))
         mmuUnit.Visible = (mintStep >= 3) AndAlso (mfrmCmdGen Is Nothing OrElse IsSelectionForm(mfrmCmdGen))
     End Sub
@@ -481,6 +484,12 @@ Partial Friend Class frmFrame
         If mintBookVocID <= 0 OrElse mintBookVocID > gResults.intNResult Then Exit Sub
         gResults.bytBook(mintBookVocID) = CByte(IIf(gResults.bytBook(mintBookVocID) <> 0, 0, 1))
         BookVocID = mintBookVocID
+    End Sub
+
+    Private Sub cmdPause_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPause.Click
+        If TypeOf mfrmCmdGen Is frmTraining Then CType(mfrmCmdGen, frmTraining).Pause()
+        If TypeOf mfrmCmdGen Is frmConnect Then CType(mfrmCmdGen, frmConnect).Pause()
+        If TypeOf mfrmCmdGen Is frmMemo Then CType(mfrmCmdGen, frmMemo).Pause()
     End Sub
 
     Private Sub cmdSolveChar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdSolveChar.Click
