@@ -289,10 +289,10 @@ Partial Friend Class frmTraining
                         ToolTip1.SetToolTip(mUnitStat.lblPerCent, ToolTip1.GetToolTip(mUnitStat.lblPerCent) & ": " & CultStr(shoPerc) + "%") 'but not also make this sub dependent on mintrate...
                 End Select
 				
-				' Hence mshoFate is 1 only when the rate limit is in use and reached, and -1
-				' otherwise, even at 100 with the limit off. SetTheFocus highlights cmdRight or
-				' cmdWrong from it.
-				mshoFate = IIfSho(blnRateOk, 1, -1)
+				' Hence mshoFate is 1 when the answer counts as (almost) right, by the same bands:
+				' the rate limit reached, or 80 with no limit; -1 otherwise. SetTheFocus highlights
+				' cmdRight or cmdWrong from it.
+				mshoFate = IIfSho((Not gOptionsOpt.mblnRateLimitUse And shoPerc >= 80) Or blnRateOk, 1, -1)
 				
 			End If 'mblnPerCentActive
 			
