@@ -95,6 +95,7 @@ Partial Friend Class frmTraining
 				cmdSuper.Visible = (meintExactTrainType = menuExactTrainType.Super)
 				intX += intSuperW
 			Next cmdSuper
+			f3dControls.Visible = (meintExactTrainType <> menuExactTrainType.Super)
 
 			f3dInfo.Visible = gOptionsOpt.mblnShowStat
 			If Not picAvi.Visible And Not imgBitmap.Visible And Not rtfDisplay.Visible Then
