@@ -632,11 +632,12 @@ Partial Friend Class frmFrame
         gNotify.Frame_mAction.Clear()
         gUnitOpt.meintTrainType = clsTaskFrame.TrainTypeOf(veintTask)
         gUnitOpt.mblnThisIsTutUnit = blnTut
-        ' Multiple choice asks one question among its answers, connect and view a column of them
+        ' Multiple choice asks one question among its answers, connect a column of them with two
+        ' wrong ones, view each answer beside its question
         If gUnitOpt.meintTrainType = genuTT.MChoice Then
             gUnitOpt.mshoNConQu = 1 : gUnitOpt.mshoNConQuR = 1 : gUnitOpt.mshoNConAnW = 4
         Else
-            gUnitOpt.mshoNConQu = 5 : gUnitOpt.mshoNConQuR = 5 : gUnitOpt.mshoNConAnW = 2
+            gUnitOpt.mshoNConQu = 5 : gUnitOpt.mshoNConQuR = 5 : gUnitOpt.mshoNConAnW = IIfSho(gUnitOpt.meintTrainType = genuTT.View, 0, 2)
         End If
         gUnitOpt.mshoNConAn = gUnitOpt.mshoNConQuR + gUnitOpt.mshoNConAnW
         gAbfs.CreateFromSelection(vSelection, clsAbf.menuCont.Translation, clsAbf.menuDirec.Lang1ToLang2)
