@@ -90,6 +90,8 @@ Partial Friend Class frmConnect
         picBox.SetBounds(intGap, intStripTop, picBox.Width, intStripH)
         f3dControls.SetBounds((intW - f3dControls.Width) \ 2, intStripTop, f3dControls.Width, intStripH)
         f3dInfo.SetBounds(intW - f3dInfo.Width - intGap, intStripTop, f3dInfo.Width, intStripH)
+        ' The statistics show as in the training, with an exam's "Auswerten"
+        f3dInfo.Visible = gOptionsOpt.mblnShowStat
         imgBitmap.Bounds = picBox.Bounds
         picAvi.Bounds = picBox.Bounds
         rtfDisplay.Bounds = picBox.Bounds

@@ -42,6 +42,8 @@ Partial Friend Class frmFrame
         clsTaskFrame.menuType.Memo, clsTaskFrame.menuType.Cross, clsTaskFrame.menuType.Search, _
         clsTaskFrame.menuType.TextExport, clsTaskFrame.menuType.TextImport, clsTaskFrame.menuType.ExportDB, _
         clsTaskFrame.menuType.PrintCard}
+    ' Checked, a unit of the tasks is started as an exam
+    Private mmuExam As ToolStripMenuItem
 
     Private Sub MakeTaskButtons()
         Dim cmd As Button
@@ -64,6 +66,8 @@ Partial Friend Class frmFrame
             mmuUnit.DropDownItems.Insert(intI, mmu)
             intI += 1
         Next eintTask
+        mmuExam = New ToolStripMenuItem(Ty("Als &Prüfung§§")) With {.Name = "mmuExam", .CheckOnClick = True}
+        mmuUnit.DropDownItems.Insert(intI, mmuExam)
     End Sub
 
     ''' <summary>
@@ -632,6 +636,8 @@ Partial Friend Class frmFrame
         gNotify.Frame_mAction.Clear()
         gUnitOpt.meintTrainType = clsTaskFrame.TrainTypeOf(veintTask)
         gUnitOpt.mblnThisIsTutUnit = blnTut
+        gUnitOpt.mshoLearnMode = IIfSho(mmuExam.Checked, genuLM.Exam, genuLM.Training)
+        gUnitOpt.mblnExamRunning = mmuExam.Checked
         ' Multiple choice asks one question among its answers, connect a column of them with two
         ' wrong ones, view each answer beside its question
         If gUnitOpt.meintTrainType = genuTT.MChoice Then

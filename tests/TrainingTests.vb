@@ -176,6 +176,26 @@ Public Class TrainingTests
     End Sub
 
     <Fact>
+    Public Sub ExamStartedFromTheFrame_GivesTheMarkOfItsAnswers()
+        SetUpVF(0)
+        Assert.True(gfrmFrame.OpenVF(FrameSelectionTests.MakeVF(mstrDir, 2)))
+        Application.DoEvents()
+        gfrmFrame.FilterFrame().GetType().GetMethod("cmdSelAll_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(gfrmFrame.FilterFrame(), {Nothing, EventArgs.Empty})
+        gfrmFrame.mmuUnit.DropDownItems("mmuExam").PerformClick()
+        gfrmFrame.StartTask(clsTaskFrame.menuType.Train)
+        Dim frm As frmTraining = gfrmFrame.MdiChildren.OfType(Of frmTraining)().First()
+        Type(frm, "word1")
+        Invoke(frm, "cmdSolve_Click", frm.cmdSolve, EventArgs.Empty)      ' next task
+
+        Dim tmr As Timer = DialogCloser()
+        Invoke(frm, "ToDoExam", gUnitOpt.mintLastAsked, True)
+        tmr.Stop()
+
+        Assert.Equal(50, gNotify.ExamResult_mintExamMark)
+        FormClose(frm)
+    End Sub
+
+    <Fact>
     Public Sub SavedUnit_ContinuesWhereItStopped()
         Dim frm As frmTraining = StartUnit(2)
         Answer(frm, "house")
