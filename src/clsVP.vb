@@ -90,6 +90,7 @@ Friend Class clsVP
     ' State while composing.
     Private mFormat As clsVPComposeFormat
     Private meintWizard As menuGapWizard
+    Private meintAbfCont As clsAbf.menuCont
     Private mintPar As Integer
     Private mintCol As Integer
     Private mintGapNo As Integer
@@ -185,6 +186,7 @@ Friend Class clsVP
         If mFillIns Is Nothing Then mFillIns = New clsFillIns
         mFormat = vFormat
         meintWizard = veintWizard
+        meintAbfCont = veintCont
         meintGapStyle = vFormat.meintGapStyle
         mintPar = 1
         mintCol = 0
@@ -324,6 +326,9 @@ Friend Class clsVP
         Dim intPlain As Integer = 1
         Dim sb As New System.Text.StringBuilder
         Dim intPos As Integer = 1
+        ' A line to be asked ("3") of a translation with fill-ins (dictation) and without gaps is
+        ' asked whole: its text is one gap
+        If vstrMx = "3" And Not vblnComment And meintAbfCont = clsAbf.menuCont.Translation And meintWizard <> menuGapWizard.DontUse And InStr(strText, "[gap") = 0 Then strText = "[gap]" & strText & "[/gap]"
         Do While intPos <= Len(strText)
             Dim intTokenStart As Integer = intPos
             Dim strToken As String = clsRTF.NextToken(strText, intPos)

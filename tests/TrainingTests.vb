@@ -40,13 +40,13 @@ Public Class TrainingTests
     ''' <summary>
     ''' A new unit of the first vintN words, as frmFrame.StartUnit makes it.
     ''' </summary>
-    Private Shared Function StartUnit(ByVal vintN As Integer, Optional ByVal vshoLearnMode As Short = 0) As frmTraining
+    Private Shared Function StartUnit(ByVal vintN As Integer, Optional ByVal vshoLearnMode As Short = 0, Optional ByVal veintTT As genuTT = genuTT.Train) As frmTraining
         SetUpVF(vintN)
         Dim sel As New clsSelection
         For intI As Integer = 1 To vintN
             sel.Add(intI)
         Next
-        gUnitOpt.meintTrainType = genuTT.Train
+        gUnitOpt.meintTrainType = veintTT
         gUnitOpt.mshoLearnMode = vshoLearnMode
         gUnitOpt.mblnExamRunning = (vshoLearnMode = 1)
         gUnitOpt.mblnTimeUse = False
@@ -154,6 +154,17 @@ Public Class TrainingTests
         Assert.Equal(1, gAbfs.mAbf(1).mintBox)
         Assert.Equal(100, gAbfs.mAbf(1).mintMis)
         Assert.Equal(-5, gUnitOpt.mintPoints)
+        FormClose(frm)
+    End Sub
+
+    <Fact>
+    Public Sub Dictation_AsksAPlainEntryAsAFillIn_AndGradesTheTypedAnswer()
+        Dim frm As frmTraining = StartUnit(1, 0, genuTT.Dictation)
+
+        Answer(frm, "Haus")
+
+        Assert.Equal(2, gAbfs.mAbf(1).mintBox)
+        Assert.Equal(0, gAbfs.mAbf(1).mintMis)
         FormClose(frm)
     End Sub
 
