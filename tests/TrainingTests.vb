@@ -40,13 +40,13 @@ Public Class TrainingTests
     ''' <summary>
     ''' A new unit of the first vintN words, as frmFrame.StartUnit makes it.
     ''' </summary>
-    Private Shared Function StartUnit(ByVal vintN As Integer, Optional ByVal vshoLearnMode As Short = 0) As frmTraining
+    Private Shared Function StartUnit(ByVal vintN As Integer, Optional ByVal vshoLearnMode As Short = 0, Optional ByVal veintTT As genuTT = genuTT.Train) As frmTraining
         SetUpVF(vintN)
         Dim sel As New clsSelection
         For intI As Integer = 1 To vintN
             sel.Add(intI)
         Next
-        gUnitOpt.meintTrainType = genuTT.Train
+        gUnitOpt.meintTrainType = veintTT
         gUnitOpt.mshoLearnMode = vshoLearnMode
         gUnitOpt.mblnExamRunning = (vshoLearnMode = 1)
         gUnitOpt.mblnTimeUse = False
@@ -158,6 +158,17 @@ Public Class TrainingTests
     End Sub
 
     <Fact>
+    Public Sub Dictation_AsksAPlainEntryAsAFillIn_AndGradesTheTypedAnswer()
+        Dim frm As frmTraining = StartUnit(1, 0, genuTT.Dictation)
+
+        Answer(frm, "Haus")
+
+        Assert.Equal(2, gAbfs.mAbf(1).mintBox)
+        Assert.Equal(0, gAbfs.mAbf(1).mintMis)
+        FormClose(frm)
+    End Sub
+
+    <Fact>
     Public Sub Exam_GivesTheMarkOfItsAnswers()
         Dim frm As frmTraining = StartUnit(2, 1)
         Assert.Equal(1, gUnitOpt.mintLastAsked)
@@ -171,6 +182,26 @@ Public Class TrainingTests
 
         ' Task 1 right (100 %), task 2 unanswered: 100 % times half the tasks
         Assert.False(gUnitOpt.mblnExamRunning)
+        Assert.Equal(50, gNotify.ExamResult_mintExamMark)
+        FormClose(frm)
+    End Sub
+
+    <Fact>
+    Public Sub ExamStartedFromTheFrame_GivesTheMarkOfItsAnswers()
+        SetUpVF(0)
+        Assert.True(gfrmFrame.OpenVF(FrameSelectionTests.MakeVF(mstrDir, 2)))
+        Application.DoEvents()
+        gfrmFrame.FilterFrame().GetType().GetMethod("cmdSelAll_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(gfrmFrame.FilterFrame(), {Nothing, EventArgs.Empty})
+        gfrmFrame.mmuUnit.DropDownItems("mmuExam").PerformClick()
+        gfrmFrame.StartTask(clsTaskFrame.menuType.Train)
+        Dim frm As frmTraining = gfrmFrame.MdiChildren.OfType(Of frmTraining)().First()
+        Type(frm, "word1")
+        Invoke(frm, "cmdSolve_Click", frm.cmdSolve, EventArgs.Empty)      ' next task
+
+        Dim tmr As Timer = DialogCloser()
+        Invoke(frm, "ToDoExam", gUnitOpt.mintLastAsked, True)
+        tmr.Stop()
+
         Assert.Equal(50, gNotify.ExamResult_mintExamMark)
         FormClose(frm)
     End Sub
