@@ -231,6 +231,10 @@ Friend Module modMain
 
     ' ===================== Errors =====================
 
+    ' True while Main runs the main window (Mono's Application.MessageLoop reads False there once
+    ' a modal dialog has ended).
+    Friend gblnMainRuns As Boolean
+
     ''' <summary>
     ''' Reports an error: to the user (if the program's window runs) unless it is only for the
     ''' developer; always to the trace.
@@ -242,7 +246,7 @@ Friend Module modMain
         If vstrPathFile <> "" Then strText = strText & vbCrLf & Tx(Ty("Datei: ~1"), vstrPathFile)
         Trace.WriteLine("[" & veintLevel.ToString & "] " & strText)
         If veintLevel = genuErrorLevel.OnlyForDeveloper Then Exit Sub
-        If Not Application.MessageLoop Then Exit Sub
+        If Not gblnMainRuns Then Exit Sub
         MessageBox.Show(strText, Ty("Fehler"), MessageBoxButtons.OK, IIf(veintLevel = genuErrorLevel.High, MessageBoxIcon.Error, MessageBoxIcon.Warning))
     End Sub
 
@@ -269,6 +273,7 @@ Friend Module modMain
         Application.SetCompatibleTextRenderingDefault(False)
         CreateGlobals()
         gfrmFrame = New frmFrame
+        gblnMainRuns = True
         Application.Run(gfrmFrame)
     End Sub
 

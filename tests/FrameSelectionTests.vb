@@ -167,6 +167,33 @@ Public Class FrameSelectionTests
     End Sub
 
     <Fact>
+    Public Sub OpenVF_FileThatIsNoVocabularyFile_IsRefusedWithAMessage()
+        Dim strPathFile As String = IO.Path.Combine(mstrRoot, "Kaputt.vok")
+        Dim strMsg As String = ""
+        IO.Directory.CreateDirectory(mstrRoot)
+        IO.File.WriteAllText(strPathFile, "Kaputt")
+        ' The program runs its main window: an error is shown to the user.
+        gblnMainRuns = True
+        Try
+            Using tim As New Windows.Forms.Timer
+                tim.Interval = 50
+                AddHandler tim.Tick, Sub()
+                                         For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                             If frm.GetType().Name <> "MessageBoxForm" Then Continue For
+                                             strMsg = CStr(frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
+                                             frm.Close()
+                                         Next
+                                     End Sub
+                tim.Start()
+                Assert.False(gfrmFrame.OpenVF(strPathFile))
+            End Using
+        Finally
+            gblnMainRuns = False
+        End Try
+        Assert.Contains("keine lesbare Vokabeldatei", strMsg)
+    End Sub
+
+    <Fact>
     Public Sub Limit_KeepsTheOrderAndChoosesByRule()
         gResults.ReDimResult(6)
         For intID As Integer = 1 To 6
