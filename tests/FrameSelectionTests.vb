@@ -194,6 +194,19 @@ Public Class FrameSelectionTests
     End Sub
 
     <Fact>
+    Public Sub ChapterTree_CountFollowsTheFurtherFilter()
+        Dim frm As frmFilter = OpenTestFile()
+        InvokePrivate(frm, "cmdSelAll_Click", frm.cmdSelAll, EventArgs.Empty)
+        frm.picChapDir.Refresh()
+        Assert.Equal(CultStr(mintN_VOC), frm.lblSel.Text)
+        ' Value 1 - 80: IDs 1 to 10, both chapters stay.
+        frm.chkShowFilter.Checked = True
+        frm.cboVal.SelectedIndex = 4
+        frm.picChapDir.Refresh()
+        Assert.Equal("10", frm.lblSel.Text)
+    End Sub
+
+    <Fact>
     Public Sub Limit_KeepsTheOrderAndChoosesByRule()
         gResults.ReDimResult(6)
         For intID As Integer = 1 To 6
