@@ -20,12 +20,12 @@ Friend Class clsStatus
     End Function
 
     ''' <summary>
-    ''' Shows the status line in the main window.
+    ''' Shows the status line in the main window (the selection only while a file is open).
     ''' </summary>
     Friend Sub Show()
         If gfrmFrame Is Nothing OrElse gfrmFrame.IsDisposed Then Exit Sub
         gfrmFrame.ShowStatus()
         Dim strText As String = Caption()
-        If strText <> "" Then gfrmFrame.lblStatus.Text = gfrmFrame.lblStatus.Text & " | " & strText
+        If strText <> "" AndAlso gAct.PathFile <> "" Then gfrmFrame.lblStatus.Text = gfrmFrame.lblStatus.Text & " | " & strText
     End Sub
 End Class
