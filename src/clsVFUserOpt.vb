@@ -8,6 +8,8 @@ Friend Class clsVFUserOpt
     Friend mshoFilterMode As Short = 0
     Friend mintFiltered As Integer = 0
     Friend mintFiltLimit As Integer = 0
+    ' The limit's rule ("Davon verwenden": 0 all, 2 the first ...).
+    Friend mintFiltLimitCrit As Integer = 0
     Friend mstrSetChapDir As String = ""
     Friend mstrChapOpen As String = ""
     Friend mstrChapSelect As String = ""
@@ -70,11 +72,13 @@ Friend Class clsVFUserOpt
     End Sub
 
     Friend Sub SetToFrm(ByVal frm As frmFilter)
+        SetCbo(frm.cboLimitCrit, mintFiltLimitCrit)
         frm.txtLimit.Text = CultStr(mintFiltLimit)
     End Sub
 
     Friend Sub GetFromFrm(ByVal frm As frmFilter)
         mintFiltLimit = CultInt(frm.txtLimit.Text, 0)
+        mintFiltLimitCrit = frm.cboLimitCrit.SelectedIndex
     End Sub
 
     Friend Function SaveVT3(ByVal vstrPathFile As String) As Boolean
