@@ -855,9 +855,10 @@ Partial Friend Class frmFrame
 #Region "End"
 
     ''' <summary>
-    ''' Ends the program: the open file and the user are saved.
+    ''' Ends the program: the open file and the user are saved; with vblnClose the frame closes
+    ''' (not when called from its own closing).
     ''' </summary>
-    Friend Sub ShutDown()
+    Friend Sub ShutDown(Optional ByVal vblnClose As Boolean = True)
         If mblnShuttingDown Then Exit Sub
         mblnShuttingDown = True
         Try
@@ -871,7 +872,7 @@ Partial Friend Class frmFrame
         Catch exc As Exception
             ErrorMsg(genuErrorLevel.Medium, exc, "", "")
         End Try
-        Me.Close()
+        If vblnClose Then Me.Close()
     End Sub
 
     ''' <summary>
@@ -887,7 +888,7 @@ Partial Friend Class frmFrame
             frm.Close()
             Exit Sub
         End If
-        ShutDown()
+        ShutDown(False)
     End Sub
 
     ''' <summary>
