@@ -156,6 +156,8 @@ Partial Friend Class frmCrossword
 		gNotify.Evaluate_mintLearnSysNBox = 3
 		gUnitOpt.mintAsked = 0
 		gUnitOpt.mintLearned = 0
+		' A puzzle gives no points.
+		gUnitOpt.mintPoints = 0
 		For intAbf = gNotify.Crossword_mintToEnter + 1 To mCAbfs.mintNCAbf
 			With mCAbfs.mCAbf(intAbf)
 				EvaluateWord(mCAbfs.mCAbf(intAbf), .WordIsCorrect(mField, genuTT.Cross) And .mintMis = 0)
@@ -172,6 +174,8 @@ Partial Friend Class frmCrossword
 		gNotify.Evaluate_mintLearnSysNBox = 3
 		gUnitOpt.mintAsked = 0
 		gUnitOpt.mintLearned = 0
+		' A puzzle gives no points.
+		gUnitOpt.mintPoints = 0
 		For intAbf = gNotify.Crossword_mintToEnter + 1 To mCAbfs.mintNCAbf
 			With mCAbfs.mCAbf(intAbf)
 				EvaluateWord(mCAbfs.mCAbf(intAbf), .WordIsCorrect(mField, genuTT.Search) And .mintMis = 0)
