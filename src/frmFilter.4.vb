@@ -360,8 +360,8 @@ Partial Friend Class frmFilter
         End If
         mChapDirs.blnMade = True
         mChapDirs.blnVisible = True
-        ' The ranges may have changed: the next paint counts the selection anew.
-        ChapDirShowCount(0)
+        ' The ranges may have changed: the selection is counted anew.
+        ChapDirShowCount(2)
         picChapDir.Invalidate()
         ' The pointer is reset even when vblnMousePointerHourglass is False.
         MousePointerDefault()
