@@ -360,6 +360,8 @@ Partial Friend Class frmFilter
         End If
         mChapDirs.blnMade = True
         mChapDirs.blnVisible = True
+        ' The ranges may have changed: the selection is counted anew.
+        ChapDirShowCount(2)
         picChapDir.Invalidate()
         ' The pointer is reset even when vblnMousePointerHourglass is False.
         MousePointerDefault()
