@@ -260,8 +260,10 @@ Partial Friend Class frmDBEdit
             .ReplaceSelectedTextBySort(intSty)
 
             ' Runs the same routine that handles key presses in the focused box, so this edit is
-            ' processed like typed input.
+            ' processed like typed input; the box is read into the entry at once, as the button
+            ' has the focus and no leaving of the box reads it later.
             RtfVokKeyPressOrUp(.Part, .FocusedRtf())
+            RtfVokRead(.Part, .FocusedRtf(), Nothing)
         End With
 	End Sub
 	
@@ -288,6 +290,7 @@ Partial Friend Class frmDBEdit
             .CreateGap(intSty)
 
             RtfVokKeyPressOrUp(.Part, .FocusedRtf())
+            RtfVokRead(.Part, .FocusedRtf(), Nothing)
         End With
 	End Sub
 	
@@ -471,6 +474,7 @@ Partial Friend Class frmDBEdit
             .RemoveGap(intSty)
 
             RtfVokKeyPressOrUp(.Part, .FocusedRtf())
+            RtfVokRead(.Part, .FocusedRtf(), Nothing)
         End With
     End Sub
 

@@ -283,25 +283,31 @@ Public Class DBEditTests
     End Sub
 
     <Fact>
-    Public Sub Gap_MarkedInTheSelection_IsSaved_AndRemovedAgain()
+    Public Sub GapAndSortMark_MadeWithTheButtons_AreSavedWithTheOptionOff()
+        gWinOpt.mblnEditViewRefreshPerm = False
         OpenEditor()
         mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
         Pump()
         Dim intID As Integer = ShownIDs()(mfrm.dgvVoc.CurrentRow.Index)
+        ' The box is left for the button before the button is clicked.
         Raise(mfrm.rtfVok_1_1, "OnEnter", EventArgs.Empty)
+        Raise(mfrm.rtfVok_1_1, "OnValidating", New CancelEventArgs())
 
-        ' "Haus": the gap takes "aus".
+        ' "Haus": the gap takes "aus"; the cursor inside the gap removes it again.
         mfrm.rtfVok_1_1.Select(1, 3)
         Raise(mfrm.cmdAddGap, "OnClick", EventArgs.Empty)
-        Raise(mfrm.rtfVok_1_1, "OnValidating", New CancelEventArgs())
         Assert.Contains("H[gap]aus[/gap]", CStr(gVF.mdtabVoc.Rows.Find(intID)("L1")))
-
-        ' The cursor inside the gap removes it; the text stays.
         mfrm.rtfVok_1_1.Select(3, 0)
         Raise(mfrm.cmdRemoveGap, "OnClick", EventArgs.Empty)
-        Raise(mfrm.rtfVok_1_1, "OnValidating", New CancelEventArgs())
         Assert.DoesNotContain("[gap]", CStr(gVF.mdtabVoc.Rows.Find(intID)("L1")))
-        Assert.Equal("Haus", clsVF.CaptionOfEntry(CStr(gVF.mdtabVoc.Rows.Find(intID)("L1"))))
+
+        ' A sort mark on "H", in the saved file.
+        mfrm.rtfVok_1_1.Select(0, 1)
+        Raise(mfrm.cmdAddSort, "OnClick", EventArgs.Empty)
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Assert.Matches("\[srt\].*H\[/srt\]aus\[/lin\]", CStr(vf.mdtabVoc.Rows.Find(intID)("L1")))
     End Sub
 
     <Fact>
