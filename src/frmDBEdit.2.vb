@@ -94,11 +94,16 @@ Partial Friend Class frmDBEdit
     Public Sub New()
         InitializeComponent()
         ' Mono's DataGridView raises no RowValidated; its RowLeave comes after the cell value is pushed.
+        ' Nor does it raise UserDeletingRow for the rows that the Delete key removes (Dgv_KeyDown does).
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
             AddHandler dgvVoc.RowLeave, AddressOf dgvVoc_RowValidated
             AddHandler dgvCat_1.RowLeave, AddressOf dgvCat_RowValidated
             AddHandler dgvCat_2.RowLeave, AddressOf dgvCat_RowValidated
             AddHandler dgvCat_3.RowLeave, AddressOf dgvCat_RowValidated
+            AddHandler dgvVoc.KeyDown, AddressOf Dgv_KeyDown
+            AddHandler dgvCat_1.KeyDown, AddressOf Dgv_KeyDown
+            AddHandler dgvCat_2.KeyDown, AddressOf Dgv_KeyDown
+            AddHandler dgvCat_3.KeyDown, AddressOf Dgv_KeyDown
         End If
         mTxtVokLines = New clsTxtNum(txtVokLines, True, True, True, 1, 9, 1, 1, 4, "", "", False, -1, False)
         mTxtAddLines = New clsTxtNum(txtAddLines, True, True, True, 1, 9, 1, 1, 4, "", "", False, -1, False)

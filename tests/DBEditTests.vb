@@ -330,6 +330,28 @@ Public Class DBEditTests
     End Sub
 
     <Fact>
+    Public Sub CategoryGrid_RowDeletedByKey_IsAsked_AndLeavesTheSavedFile()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgTable
+        Pump()
+        mfrm.cboCatTable_1.SelectedItem = "Thema"
+        Pump()
+        ' The row header selected, the Delete key pressed: No keeps the row, Yes deletes it.
+        mfrm.dgvCat_1.Rows(0).Selected = True
+        WithModalAnswers(DialogResult.No, Sub() Raise(mfrm.dgvCat_1, "OnKeyDown", New KeyEventArgs(Keys.Delete)))
+        Assert.Equal(2, mfrm.dgvCat_1.RowCount)
+        mfrm.dgvCat_1.Rows(0).Selected = True
+        WithModalAnswers(DialogResult.Yes, Sub() Raise(mfrm.dgvCat_1, "OnKeyDown", New KeyEventArgs(Keys.Delete)))
+        Assert.Equal(2, mlstMessages.Count)
+        Assert.Equal(1, mfrm.dgvCat_1.RowCount)
+
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Assert.Equal(0, vf.mdset.Tables("Thema").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Back_AfterOneEntryChanged_DatesOnlyThatEntry_OthersStayAsStored()
         Dim dtmOld As New Date(2024, 1, 15)
         For Each drow As DataRow In gVF.mdtabVoc.Rows
