@@ -923,6 +923,9 @@ Partial Friend Class frmDBEdit
         'Transfer textboxes in txtMed to current entry
         lblIndex = PartOfControl(txt)
         txtIndex = IndexOfName(txt.Name)
+        ' Only the focused box is read: the others, hidden ones too (not filled while hidden, as
+        ' after the media dialog), are validated by ValidateChildren on closing as well.
+        If Not txt Is mCurEntry(lblIndex).FocusedTxt Then Exit Sub
         mCurEntry(lblIndex).ReadFocusedTxtMed(txt, txtIndex)
         ' The media list is rebuilt after every read, before the entry is saved and the view
         ' refreshed.

@@ -352,6 +352,33 @@ Public Class DBEditTests
     End Sub
 
     <Fact>
+    Public Sub MediaDialog_AddedSoundAndPicture_StayInTheSavedEntry()
+        File.WriteAllText(Path.Combine(mstrDir, "ton.wav"), "RIFF")
+        File.WriteAllText(Path.Combine(mstrDir, "bild.png"), "PNG")
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
+        Pump()
+        Dim intID As Integer = ShownIDs()(mfrm.dgvVoc.CurrentRow.Index)
+        ' The media box of the editor stays hidden; the dialog adds a sound and a picture.
+        WithModalAnswers(DialogResult.OK, Sub() Raise(mfrm.cmdMed1, "OnClick", EventArgs.Empty),
+            Sub(frm As Form)
+                Dim frmM As frmMedia = TryCast(frm, frmMedia)
+                If frmM Is Nothing Then Exit Sub
+                frmM.AddFile(Path.Combine(mstrDir, "ton.wav"))
+                frmM.cboMedType.SelectedIndex = genuMT.Pic
+                frmM.AddFile(Path.Combine(mstrDir, "bild.png"))
+                frmM.cmdOK.PerformClick()
+            End Sub)
+
+        ' Left as the Back button leaves it.
+        ValidateControls(mfrm)
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Assert.Contains("[med][pic]bild.png[/pic][aud]ton.wav[/aud][/med]", CStr(vf.mdtabVoc.Rows.Find(intID)("L1")))
+    End Sub
+
+    <Fact>
     Public Sub Back_AfterOneEntryChanged_DatesOnlyThatEntry_OthersStayAsStored()
         Dim dtmOld As New Date(2024, 1, 15)
         For Each drow As DataRow In gVF.mdtabVoc.Rows
