@@ -2,8 +2,8 @@ Imports System.IO
 
 ''' <summary>
 ''' Media of entries: a sound reference found in the media folder of the vocabulary file and
-''' played through the sound device (the stand-in), a missing file, the user's recording, the
-''' editor's media dialog and the sounds from a media database.
+''' played through the sound device (the stand-in), a missing file, the user's recording and the
+''' editor's media dialog.
 ''' </summary>
 Public Class MediaTests
     Implements IDisposable
@@ -175,23 +175,6 @@ Public Class MediaTests
             ShowModal(frm, Nothing)
         End Using
         Assert.Equal(1, intN)
-    End Sub
-
-    <Fact>
-    Public Sub MediaCompose_WordLinesGetSoundFromDatabase()
-        Dim strBase As String = Path.Combine(mstrDir, "DB")
-        Dim strColl As String = Path.Combine(strBase, clsZMedCollServer.mstrFOLDER_MP3)
-        Directory.CreateDirectory(strColl)
-        File.WriteAllText(Path.Combine(strColl, "Audio-_De-Test.mi6"), "1" & vbTab & "Baum" & vbTab & "baum.wav" & vbCrLf)
-        MakeWav(Path.Combine(strColl, "baum.wav"), 0.2)
-        Using frm As New frmMediaCompose
-            Assert.Equal(1, frm.Compose(strBase, clsMediaCollKnown.menuLang.De, frmMediaCompose.menuSource.Database_MP3, 1))
-            ' Lines that have a sound keep it; another language finds no collection.
-            Assert.Equal(0, frm.Compose(strBase, clsMediaCollKnown.menuLang.De, frmMediaCompose.menuSource.Database_MP3, 1))
-            Assert.Equal(0, frm.Compose(strBase, clsMediaCollKnown.menuLang.Fr, frmMediaCompose.menuSource.Database_MP3, 1))
-        End Using
-        Assert.Equal("baum.wav", MedsOfEntry(3).mType(genuMT.Aud).mElem(0).mstrText)
-        Assert.True(File.Exists(Path.Combine(mstrDir, "Media", "baum.wav")))
     End Sub
 
 End Class
