@@ -283,25 +283,31 @@ Public Class DBEditTests
     End Sub
 
     <Fact>
-    Public Sub Gap_MarkedInTheSelection_IsSaved_AndRemovedAgain()
+    Public Sub GapAndSortMark_MadeWithTheButtons_AreSavedWithTheOptionOff()
+        gWinOpt.mblnEditViewRefreshPerm = False
         OpenEditor()
         mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
         Pump()
         Dim intID As Integer = ShownIDs()(mfrm.dgvVoc.CurrentRow.Index)
+        ' The box is left for the button before the button is clicked.
         Raise(mfrm.rtfVok_1_1, "OnEnter", EventArgs.Empty)
+        Raise(mfrm.rtfVok_1_1, "OnValidating", New CancelEventArgs())
 
-        ' "Haus": the gap takes "aus".
+        ' "Haus": the gap takes "aus"; the cursor inside the gap removes it again.
         mfrm.rtfVok_1_1.Select(1, 3)
         Raise(mfrm.cmdAddGap, "OnClick", EventArgs.Empty)
-        Raise(mfrm.rtfVok_1_1, "OnValidating", New CancelEventArgs())
         Assert.Contains("H[gap]aus[/gap]", CStr(gVF.mdtabVoc.Rows.Find(intID)("L1")))
-
-        ' The cursor inside the gap removes it; the text stays.
         mfrm.rtfVok_1_1.Select(3, 0)
         Raise(mfrm.cmdRemoveGap, "OnClick", EventArgs.Empty)
-        Raise(mfrm.rtfVok_1_1, "OnValidating", New CancelEventArgs())
         Assert.DoesNotContain("[gap]", CStr(gVF.mdtabVoc.Rows.Find(intID)("L1")))
-        Assert.Equal("Haus", clsVF.CaptionOfEntry(CStr(gVF.mdtabVoc.Rows.Find(intID)("L1"))))
+
+        ' A sort mark on "H", in the saved file.
+        mfrm.rtfVok_1_1.Select(0, 1)
+        Raise(mfrm.cmdAddSort, "OnClick", EventArgs.Empty)
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Assert.Matches("\[srt\].*H\[/srt\]aus\[/lin\]", CStr(vf.mdtabVoc.Rows.Find(intID)("L1")))
     End Sub
 
     <Fact>
@@ -321,6 +327,55 @@ Public Class DBEditTests
         Pump()
         Assert.Equal("Haustiere", CStr(gVF.mdset.Tables("Thema").Rows(0)("Thema")))
         Assert.Equal(1, CInt(gVF.mdset.Tables("Thema").Rows(0)("Thema_Nr")))
+    End Sub
+
+    <Fact>
+    Public Sub CategoryGrid_RowDeletedByKey_IsAsked_AndLeavesTheSavedFile()
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgTable
+        Pump()
+        mfrm.cboCatTable_1.SelectedItem = "Thema"
+        Pump()
+        ' The row header selected, the Delete key pressed: No keeps the row, Yes deletes it.
+        mfrm.dgvCat_1.Rows(0).Selected = True
+        WithModalAnswers(DialogResult.No, Sub() Raise(mfrm.dgvCat_1, "OnKeyDown", New KeyEventArgs(Keys.Delete)))
+        Assert.Equal(2, mfrm.dgvCat_1.RowCount)
+        mfrm.dgvCat_1.Rows(0).Selected = True
+        WithModalAnswers(DialogResult.Yes, Sub() Raise(mfrm.dgvCat_1, "OnKeyDown", New KeyEventArgs(Keys.Delete)))
+        Assert.Equal(2, mlstMessages.Count)
+        Assert.Equal(1, mfrm.dgvCat_1.RowCount)
+
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Assert.Equal(0, vf.mdset.Tables("Thema").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub MediaDialog_AddedSoundAndPicture_StayInTheSavedEntry()
+        File.WriteAllText(Path.Combine(mstrDir, "ton.wav"), "RIFF")
+        File.WriteAllText(Path.Combine(mstrDir, "bild.png"), "PNG")
+        OpenEditor()
+        mfrm.tabEdit.SelectedTab = mfrm.tpgEntry
+        Pump()
+        Dim intID As Integer = ShownIDs()(mfrm.dgvVoc.CurrentRow.Index)
+        ' The media box of the editor stays hidden; the dialog adds a sound and a picture.
+        WithModalAnswers(DialogResult.OK, Sub() Raise(mfrm.cmdMed1, "OnClick", EventArgs.Empty),
+            Sub(frm As Form)
+                Dim frmM As frmMedia = TryCast(frm, frmMedia)
+                If frmM Is Nothing Then Exit Sub
+                frmM.AddFile(Path.Combine(mstrDir, "ton.wav"))
+                frmM.cboMedType.SelectedIndex = genuMT.Pic
+                frmM.AddFile(Path.Combine(mstrDir, "bild.png"))
+                frmM.cmdOK.PerformClick()
+            End Sub)
+
+        ' Left as the Back button leaves it.
+        ValidateControls(mfrm)
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Assert.Contains("[med][pic]bild.png[/pic][aud]ton.wav[/aud][/med]", CStr(vf.mdtabVoc.Rows.Find(intID)("L1")))
     End Sub
 
     <Fact>
