@@ -223,7 +223,8 @@ Friend Class clsVF
         Dim strID As String = IDColumn(vstrTable)
         If Not tab.Columns.Contains(strID) Then Return 0
         For Each row As DataRow In tab.Rows
-            intMax = MaxInt(intMax, ObjInt(row(strID), 0, 0))
+            ' A row deleted and not yet saved keeps its ID until the file is saved.
+            intMax = MaxInt(intMax, ObjInt(row(strID, IIf(row.RowState = DataRowState.Deleted, DataRowVersion.Original, DataRowVersion.Default)), 0, 0))
         Next
         Return intMax
     End Function

@@ -11,6 +11,8 @@ Partial Friend Class frmDBCat
 
     Public Sub New()
         InitializeComponent()
+        ' Mono's grid raises no UserDeletingRow for the rows that the Delete key removes.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler dgvCat.KeyDown, Sub(sender As Object, e As KeyEventArgs) DgvDeleteKey(dgvCat, e, AddressOf dgvCat_UserDeletingRow)
     End Sub
 
     Private Sub frmDBCat_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated

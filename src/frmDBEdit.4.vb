@@ -931,25 +931,10 @@ Partial Friend Class frmDBEdit
         End Try
     End Sub
 
-    ' Mono only: the Delete key removes the selected rows after this KeyDown without raising
-    ' UserDeletingRow, and the current row's RowLeave would come after its table row is gone. So
-    ' the row is left first, UserDeletingRow raised for each selected row (from the last) and the
-    ' rows not kept removed here; the grid then finds none selected.
+    ' Mono only: the Delete key removes the selected rows without raising UserDeletingRow
+    ' (DgvDeleteKey raises it).
     Private Sub Dgv_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        Dim dgv As DataGridView = CType(sender, DataGridView)
-        If e.KeyCode <> Keys.Delete Or Not dgv.AllowUserToDeleteRows Or dgv.CurrentCell Is Nothing Then Exit Sub
-        Dim intRow As Integer = dgv.CurrentCell.RowIndex
-        Dim intCol As Integer = dgv.CurrentCell.ColumnIndex
-        Dim lstRows As List(Of DataGridViewRow) = dgv.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).OrderByDescending(Function(r) r.Index).ToList()
-        If lstRows.Count = 0 Then Exit Sub
-        dgv.CurrentCell = Nothing
-        For Each dgvr As DataGridViewRow In lstRows
-            Dim eDel As New DataGridViewRowCancelEventArgs(dgvr)
-            If dgv Is dgvVoc Then dgvVoc_UserDeletingRow(dgv, eDel) Else dgvCat_UserDeletingRow(dgv, eDel)
-            If Not eDel.Cancel Then dgv.Rows.Remove(dgvr)
-        Next
-        dgv.ClearSelection()
-        dgv.CurrentCell = dgv.Rows(Math.Min(intRow, dgv.RowCount - 1)).Cells(intCol)
+        If sender Is dgvVoc Then DgvDeleteKey(dgvVoc, e, AddressOf dgvVoc_UserDeletingRow) Else DgvDeleteKey(CType(sender, DataGridView), e, AddressOf dgvCat_UserDeletingRow)
     End Sub
 
 #End Region

@@ -276,6 +276,32 @@ Friend Module modCommonControl
         Return vdgv.CurrentCell.ColumnIndex
     End Function
 
+    ''' <summary>
+    ''' Mono only (from a grid's KeyDown): the Delete key removes the selected rows after KeyDown
+    ''' without raising UserDeletingRow, and the current row's RowLeave would come after its table
+    ''' row is gone. So the row is left first, vDeleting raised for each selected row (from the
+    ''' last) and the rows not kept removed here; the grid then finds none selected.
+    ''' </summary>
+    Friend Sub DgvDeleteKey(ByVal vdgv As DataGridView, ByVal e As KeyEventArgs, ByVal vDeleting As DataGridViewRowCancelEventHandler)
+        If e.KeyCode <> Keys.Delete Or Not vdgv.AllowUserToDeleteRows Or vdgv.CurrentCell Is Nothing Then Exit Sub
+        Dim intRow As Integer = vdgv.CurrentCell.RowIndex
+        Dim intCol As Integer = vdgv.CurrentCell.ColumnIndex
+        Dim lstRows As List(Of DataGridViewRow) = vdgv.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).OrderByDescending(Function(r) r.Index).ToList()
+        If lstRows.Count = 0 Then Exit Sub
+        vdgv.CurrentCell = Nothing
+        For Each dgvr As DataGridViewRow In lstRows
+            Dim eDel As New DataGridViewRowCancelEventArgs(dgvr)
+            vDeleting(vdgv, eDel)
+            If eDel.Cancel Then Continue For
+            ' A row bound to a table row is deleted in the table (the grid follows).
+            If TypeOf dgvr.DataBoundItem Is DataRowView Then CType(dgvr.DataBoundItem, DataRowView).Delete() Else vdgv.Rows.Remove(dgvr)
+        Next
+        vdgv.ClearSelection()
+        ' Back to a row left, not onto the new row (that would add a row to the table).
+        intRow = Math.Min(intRow, vdgv.RowCount - 1 - IIfInt(vdgv.AllowUserToAddRows, 1, 0))
+        If intRow >= 0 Then vdgv.CurrentCell = vdgv.Rows(intRow).Cells(intCol)
+    End Sub
+
     ''' <summary>Moves to the last row.</summary>
     Friend Sub DgvMoveLast(ByVal vdgv As DataGridView)
         DgvSet(vdgv, vdgv.RowCount - 1, CurCol(vdgv), True)

@@ -417,24 +417,45 @@ Public Class DBEditTests
     End Sub
 
     <Fact>
-    Public Sub CategoryDialog_NewRowTypedWithReturn_GetsTheNextID()
-        gVF.mdset.Tables("Thema").PrimaryKey = {gVF.mdset.Tables("Thema").Columns("Thema_Nr")}
+    Public Sub CategoryDialog_RowDeletedByKey_NewRowTypedWithReturn_GetsTheNextID()
+        Dim tab As DataTable = gVF.mdset.Tables("Thema")
+        Dim blnDone As Boolean
+        tab.PrimaryKey = {tab.Columns("Thema_Nr")}
+        Dim drow As DataRow = tab.NewRow()
+        drow("Thema_Nr") = 2 : drow("Thema") = "Vögel"
+        tab.Rows.Add(drow)
         Assert.True(gVF.Save(mstrFile))
         OpenEditor()
         WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuCatEdit_Click(mfrm.mmuCatEdit, EventArgs.Empty),
             Sub(frm As Form)
                 Dim dgv As DataGridView = CType(frm, frmDBCat).dgvCat
-                If dgv.RowCount <> 2 Then Exit Sub
-                ' "Andere Tiere" typed into the last, empty row, Return
-                dgv.CurrentCell = dgv.Rows(1).Cells("Thema")
-                dgv.BeginEdit(True)
-                dgv.EditingControl.Text = "Andere Tiere"
-                dgv.NotifyCurrentCellDirty(True)
-                CallPrivate(dgv, "ProcessDataGridViewKey", New KeyEventArgs(Keys.Enter))
-                CType(frm, frmDBCat).cmdOK.PerformClick()
+                If blnDone Or dgv.RowCount <> 3 Then Exit Sub
+                blnDone = True
+                ' Posted, so that the watch answers the question of the deletion
+                frm.BeginInvoke(New MethodInvoker(
+                    Sub()
+                        Try
+                            ' "Vögel" deleted with the Delete key (asked, Yes), then "Andere Tiere"
+                            ' typed into the last, empty row, Return
+                            dgv.Rows(1).Selected = True
+                            meintAnswer = DialogResult.Yes
+                            Raise(dgv, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                            meintAnswer = DialogResult.OK
+                            dgv.CurrentCell = dgv.Rows(1).Cells("Thema")
+                            dgv.BeginEdit(True)
+                            dgv.EditingControl.Text = "Andere Tiere"
+                            dgv.NotifyCurrentCellDirty(True)
+                            CallPrivate(dgv, "ProcessDataGridViewKey", New KeyEventArgs(Keys.Enter))
+                        Finally
+                            CType(frm, frmDBCat).cmdOK.PerformClick()
+                        End Try
+                    End Sub))
             End Sub)
-        Dim drow As DataRow = gVF.mdset.Tables("Thema").Select("Thema = 'Andere Tiere'").Single()
-        Assert.True(CInt(drow("Thema_Nr")) > 1)
+        Assert.Equal(1, mlstMessages.Count)
+        tab = gVF.mdset.Tables("Thema")
+        ' "Vögel" is gone, and its ID is not given to a new row before the file is saved.
+        Assert.Single(tab.Select("Thema = 'Andere Tiere'"))
+        Assert.Empty(tab.Select("Thema_Nr = 2"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
