@@ -370,9 +370,10 @@ Partial Friend Class frmFilter
             If System.Windows.Forms.FormWindowState.Minimized = WindowState Then Exit Sub
             If Not LayoutAffectsControl(e, Me) Then Exit Sub
             ' In an MDI parent a normal window is forced to maximized. The method exits because
-            ' maximizing raises another Layout.
+            ' maximizing raises another Layout. Only the active child: Mono sets the children behind
+            ' an activated one to normal, and maximizing one of them would bring it to the front.
             If MdiParent Is Nothing Then
-            ElseIf System.Windows.Forms.FormWindowState.Normal = WindowState Then
+            ElseIf System.Windows.Forms.FormWindowState.Normal = WindowState AndAlso MdiParent.ActiveMdiChild Is Me Then
                 WindowState = Windows.Forms.FormWindowState.Maximized
                 Exit Sub
             End If

@@ -327,4 +327,19 @@ Public Class GamesTests
         Assert.Equal(CShort(0), frm.ConnScrMark(2))
     End Sub
 
+    <Fact>
+    Public Sub View_ClickOnTheBoard_KeepsTheUnitInFrontOfTheSelection()
+        SetUpUnit(genuTT.View, 0)
+        Assert.True(gfrmFrame.OpenVF(FrameSelectionTests.MakeVF(clsUser.mstrPathRoot, 4)))
+        gfrmFrame.FilterFrame().cmdSelAll.PerformClick()
+        gfrmFrame.StartTask(clsTaskFrame.menuType.View)
+        Application.DoEvents()
+        Dim frm As frmConnect = gfrmFrame.MdiChildren.OfType(Of frmConnect)().Single()
+        ' A left click on the board where the hidden answers stand
+        Dim msg As Message = Message.Create(frm.Handle, &H201, New IntPtr(1), New IntPtr((300 << 16) Or 900))
+        GetType(Form).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {msg})
+        Application.DoEvents()
+        Assert.Same(frm, gfrmFrame.ActiveMdiChild)
+    End Sub
+
 End Class
