@@ -453,7 +453,9 @@ Partial Friend Class frmTutUnit
         If Not LayoutAffectsControl(eventArgs, Me) Then Exit Sub
 
         'must be here, for frmFrame is invisible:
-        If WindowState = System.Windows.Forms.FormWindowState.Normal Then
+        ' (only the active child: Mono sets the children behind an activated one to normal, and
+        ' maximizing one of them would bring it to the front)
+        If WindowState = System.Windows.Forms.FormWindowState.Normal AndAlso (MdiParent Is Nothing OrElse MdiParent.ActiveMdiChild Is Me) Then
             WindowState = System.Windows.Forms.FormWindowState.Maximized
             Exit Sub
         End If
