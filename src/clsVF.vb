@@ -224,7 +224,7 @@ Friend Class clsVF
         If Not tab.Columns.Contains(strID) Then Return 0
         For Each row As DataRow In tab.Rows
             ' A row deleted and not yet saved keeps its ID until the file is saved.
-            intMax = MaxInt(intMax, ObjInt(row(strID, IIf(row.RowState = DataRowState.Deleted, DataRowVersion.Original, DataRowVersion.Default)), 0, 0))
+            intMax = MaxInt(intMax, ObjInt(row(strID, If(row.RowState = DataRowState.Deleted, DataRowVersion.Original, DataRowVersion.Default)), 0, 0))
         Next
         Return intMax
     End Function
