@@ -452,6 +452,7 @@ Partial Friend Class frmConnect
             If gUnitOpt.mshoLearnMode = 1 And gUnitOpt.meintTrainType <> genuTT.View And Not gUnitOpt.mblnExamRunning Then
                 gAbfs.RestoreExamResult()
                 gUnitOpt.mintLearned = gAbfs.PrepareEvalForConnectExam()
+                blnWasLearned = gUnitOpt.mintLearned > 0
             End If
             If blnWasLearned Then
                 If gUnitOpt.meintTrainType = genuTT.View Then gUnitOpt.mintPoints = gAbfs.PrepareEvalForView(15)

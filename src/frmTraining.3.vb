@@ -97,6 +97,7 @@ Partial Friend Class frmTraining
             If gUnitOpt.mshoLearnMode = 1 And Not gUnitOpt.mblnExamRunning Then
                 gAbfs.RestoreExamResult()
                 gUnitOpt.mintLearned = gAbfs.PrepareEvalForTrainingExam()
+                intTranslated = gUnitOpt.mintLearned > 0
             End If
 
             If intTranslated Then

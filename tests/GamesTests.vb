@@ -257,6 +257,7 @@ Public Class GamesTests
         ' Four entries, two screens: scoring the first screen leaves entries to ask
         SetUpUnit(veintTT, 4)
         gUnitOpt.mshoLearnMode = vshoLearnMode
+        gUnitOpt.mblnExamRunning = (vshoLearnMode = 1)
         If veintTT = genuTT.MChoice Then
             gUnitOpt.mshoNConQu = 1 : gUnitOpt.mshoNConQuR = 1 : gUnitOpt.mshoNConQuW = 0
             gUnitOpt.mshoNConAn = 2 : gUnitOpt.mshoNConAnW = 1
@@ -318,13 +319,22 @@ Public Class GamesTests
     End Sub
 
     <Fact>
-    Public Sub ConnectExam_GivesEachScreenItsMark()
+    Public Sub ConnectExam_GivesEachScreenItsMark_AndEvaluatesTheTriedEntries()
         Dim frm As frmConnect = StartConnect(genuTT.Connect, 1)
         Assert.Equal(2, frm.ConnScrCount())
         Link(frm, True)
         Invoke(frm, "PreserveScreen")
         Assert.Equal(CShort(100), frm.ConnScrMark(1))
         Assert.Equal(CShort(0), frm.ConnScrMark(2))
+
+        ' Evaluated, then back: the entries of the tried screen are evaluated into the results
+        Dim tmr As Timer = TrainingTests.DialogCloser()
+        Invoke(frm, "ToDoExam", True)
+        frm.mmuCancel_Click(Nothing, EventArgs.Empty)
+        tmr.Stop()
+        Assert.True(gNotify.Evaluate_mblnEvaluationMade)
+        Assert.Equal(CByte(100), gResults.bytValue(1))
+        Assert.Equal(CShort(0), gResults.shoUnits(3))
     End Sub
 
     <Fact>

@@ -100,7 +100,7 @@ Public Class TrainingTests
     ''' <summary>
     ''' Closes the result dialogs that a call shows modally.
     ''' </summary>
-    Private Shared Function DialogCloser() As Timer
+    Friend Shared Function DialogCloser() As Timer
         Dim tmr As New Timer
         tmr.Interval = 50
         AddHandler tmr.Tick, Sub()
@@ -169,7 +169,7 @@ Public Class TrainingTests
     End Sub
 
     <Fact>
-    Public Sub Exam_GivesTheMarkOfItsAnswers()
+    Public Sub Exam_GivesTheMarkOfItsAnswers_AndEvaluatesTheTriedEntries()
         Dim frm As frmTraining = StartUnit(2, 1)
         Assert.Equal(1, gUnitOpt.mintLastAsked)
         Type(frm, "house")
@@ -183,6 +183,14 @@ Public Class TrainingTests
         ' Task 1 right (100 %), task 2 unanswered: 100 % times half the tasks
         Assert.False(gUnitOpt.mblnExamRunning)
         Assert.Equal(50, gNotify.ExamResult_mintExamMark)
+
+        ' Back: the tried task is evaluated into the results
+        tmr = DialogCloser()
+        frm.mmuCancel_Click(Nothing, EventArgs.Empty)
+        tmr.Stop()
+        Assert.True(gNotify.Evaluate_mblnEvaluationMade)
+        Assert.Equal(CByte(100), gResults.bytValue(1))
+        Assert.Equal(CShort(1), gResults.shoUnits(1))
         FormClose(frm)
     End Sub
 
