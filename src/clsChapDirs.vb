@@ -89,6 +89,7 @@ Friend Class clsChapDirs
 
     Private mRoot As clsNode
     Private mLines As New List(Of clsNode)
+    Private mobjSelHidden As New List(Of String)     ' selected chapters that a filter hides
     Private mintTotalHeight As Integer
     Private mintHoverLine As Integer = -1
     Private mblnShowId As Boolean
@@ -112,6 +113,7 @@ Friend Class clsChapDirs
         mRoot.mblnOpen = True
         mRoot.mstrKey = ""
         mLines.Clear()
+        mobjSelHidden.Clear()
         mintTotalHeight = 0
         mintHoverLine = -1
         mintCount = 0
@@ -127,7 +129,8 @@ Friend Class clsChapDirs
     ''' byte are taken, and they start selected. vblnByTutBox adds a first level of tutor boxes,
     ''' vblnByChap the category levels of vVFUserOpt.mstrSetChapDir. With vblnCurTutSelection the
     ''' entries whose filter byte is set start selected. Otherwise a tree made again keeps its open
-    ''' and selected chapters, and a new one takes those stored in the user options.
+    ''' and selected chapters, and a new one takes those stored in the user options; selected
+    ''' chapters that the ranges hide keep their tick for when they show again.
     ''' </summary>
     Friend Sub Create(ByVal vintValFrom As Integer, ByVal vintValTo As Integer, _
                       ByVal vintAgeFrom As Integer, ByVal vintAgeTo As Integer, _
@@ -256,7 +259,10 @@ Friend Class clsChapDirs
         For Each objN As clsNode In Nodes()
             objN.mblnOpen = objOpen.Contains(objN.mstrKey)
             If objSel.Contains(objN.mstrKey) Then objN.SetSel(True)
+            objSel.Remove(objN.mstrKey)
         Next objN
+        objSel.Remove("")
+        mobjSelHidden.AddRange(objSel)
     End Sub
 
     Friend ReadOnly Property HasChaps() As Boolean
@@ -279,12 +285,14 @@ Friend Class clsChapDirs
     End Property
 
     ''' <summary>
-    ''' The keys of the selected chapters, the highest fully selected one of each branch.
+    ''' The keys of the selected chapters, the highest fully selected one of each branch, and
+    ''' those of the selected chapters that the tree hides.
     ''' </summary>
     Friend ReadOnly Property strSelect() As String
         Get
             Dim objKeys As New List(Of String)
             CollectSelected(mRoot, objKeys, False)
+            objKeys.AddRange(mobjSelHidden)
             Return Join(objKeys.ToArray(), mstrSEP_ITEM)
         End Get
     End Property
@@ -333,6 +341,7 @@ Friend Class clsChapDirs
 
     Friend Sub SelectAll(ByVal vblnSel As Boolean)
         mRoot.SetSel(vblnSel)
+        If Not vblnSel Then mobjSelHidden.Clear()
     End Sub
 
     ''' <summary>

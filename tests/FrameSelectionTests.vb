@@ -194,7 +194,7 @@ Public Class FrameSelectionTests
     End Sub
 
     <Fact>
-    Public Sub ChapterTree_CountFollowsTheFurtherFilter()
+    Public Sub ChapterTree_CountFollowsTheFurtherFilter_HiddenChaptersKeepTheirTick()
         Dim frm As frmFilter = OpenTestFile()
         InvokePrivate(frm, "cmdSelAll_Click", frm.cmdSelAll, EventArgs.Empty)
         frm.picChapDir.Refresh()
@@ -204,6 +204,13 @@ Public Class FrameSelectionTests
         frm.cboVal.SelectedIndex = 4
         frm.picChapDir.Refresh()
         Assert.Equal("10", frm.lblSel.Text)
+        ' Value 80 - 100: only chapter B shows; back to all values, chapter A keeps its tick
+        frm.cboVal.SelectedIndex = 7
+        frm.picChapDir.Refresh()
+        Assert.Equal("3", frm.lblSel.Text)
+        frm.cboVal.SelectedIndex = 0
+        frm.picChapDir.Refresh()
+        Assert.Equal(CultStr(mintN_VOC), frm.lblSel.Text)
     End Sub
 
     <Fact>
