@@ -158,7 +158,6 @@ Friend Class clsUnitStat
     Private Sub SetRowVisible(ByVal vintRow As Integer, ByVal vblnVisible As Boolean)
         mlblInfo(vintRow).Visible = vblnVisible
         mlblImgCapt(vintRow).Visible = vblnVisible
-        mlblCapt(vintRow).Visible = vblnVisible
         mlblLinHor(vintRow).Visible = vblnVisible
         mlblLinVert(vintRow).Visible = vblnVisible
     End Sub

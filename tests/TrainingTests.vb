@@ -158,6 +158,17 @@ Public Class TrainingTests
     End Sub
 
     <Fact>
+    Public Sub StatisticsPanel_ShowsTheProgressOfTheUnit()
+        Dim frm As frmTraining = StartUnit(2)
+        Answer(frm, "house")
+        Dim lbl As Label = CType(Field(frm, "mUnitStat"), clsUnitStat).lblProgress
+        Assert.NotEqual("", lbl.Text)
+        ' No caption covers the value
+        Assert.Same(lbl, lbl.Parent.GetChildAtPoint(New Point(lbl.Left + lbl.Width \ 2, lbl.Top + lbl.Height \ 2), GetChildAtPointSkip.Invisible))
+        FormClose(frm)
+    End Sub
+
+    <Fact>
     Public Sub Dictation_AsksAPlainEntryAsAFillIn_AndGradesTheTypedAnswer()
         Dim frm As frmTraining = StartUnit(1, 0, genuTT.Dictation)
 
