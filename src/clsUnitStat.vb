@@ -1,7 +1,8 @@
 ''' <summary>
 ''' The statistics panel of a training form: up to six rows (progress, points, percent, time,
 ''' speed, mark), each with a value label, a picture caption, a text caption and two lines. The
-''' rows are given in the order the statistics are added.
+''' rows are given in the order the statistics are added, from row 1 on: the forms style rows 1 to
+''' 5, and the designer's row 0 lies under row 1 and stays hidden.
 ''' </summary>
 Friend Class clsUnitStat
 
@@ -54,8 +55,8 @@ Friend Class clsUnitStat
 
     Private Sub AddStat(ByVal veintStat As menuStat)
         If mintRowOf(veintStat) >= 0 Then Exit Sub
-        mintRowOf(veintStat) = mintNRow
         mintNRow += 1
+        mintRowOf(veintStat) = mintNRow
     End Sub
 
     Friend Sub AddProgress()
@@ -138,7 +139,7 @@ Friend Class clsUnitStat
         Dim intStat As Integer
         Dim intRow As Integer
         For intRow = 0 To mlblInfo.Count - 1
-            SetRowVisible(intRow, intRow < mintNRow)
+            SetRowVisible(intRow, intRow >= 1 And intRow <= mintNRow)
         Next intRow
         For intStat = 0 To mintNSTAT - 1
             intRow = mintRowOf(intStat)

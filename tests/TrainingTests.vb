@@ -158,13 +158,17 @@ Public Class TrainingTests
     End Sub
 
     <Fact>
-    Public Sub StatisticsPanel_ShowsTheProgressOfTheUnit()
+    Public Sub StatisticsPanel_ShowsTheProgressAndPointsOfTheUnit()
         Dim frm As frmTraining = StartUnit(2)
         Answer(frm, "house")
-        Dim lbl As Label = CType(Field(frm, "mUnitStat"), clsUnitStat).lblProgress
-        Assert.NotEqual("", lbl.Text)
-        ' No caption covers the value
-        Assert.Same(lbl, lbl.Parent.GetChildAtPoint(New Point(lbl.Left + lbl.Width \ 2, lbl.Top + lbl.Height \ 2), GetChildAtPointSkip.Invisible))
+        Dim lblShown As New List(Of String)
+        For intRow As Integer = 0 To 5
+            Dim lbl As Label = frm.lblInfo(intRow)
+            ' A value is shown where no caption or other row covers its text (top right)
+            If lbl.Visible AndAlso lbl Is lbl.Parent.GetChildAtPoint(New Point(lbl.Right - 8, lbl.Top + 5), GetChildAtPointSkip.Invisible) Then lblShown.Add(lbl.Text)
+        Next
+        Assert.Contains(CType(Field(frm, "mUnitStat"), clsUnitStat).lblProgress.Text, lblShown)
+        Assert.Contains(CultStr(gUnitOpt.mintPoints), lblShown)
         FormClose(frm)
     End Sub
 
