@@ -443,8 +443,9 @@ Partial Friend Class frmFrame
         cmdBook.Visible = False
         cmdCorrect.Visible = False
         cmdPause.Visible = False
-        flpTasks.Visible = (mintStep >= 3) AndAlso (mfrmCmdGen Is Nothing OrElse IsSelectionForm(mfrmCmdGen))
-        mmuUnit.Visible = (mintStep >= 3) AndAlso (mfrmCmdGen Is Nothing OrElse IsSelectionForm(mfrmCmdGen))
+        Dim blnTasks As Boolean = (mintStep >= 3) AndAlso (mfrmCmdGen Is Nothing OrElse IsSelectionForm(mfrmCmdGen))
+        flpTasks.Visible = blnTasks
+        mmuUnit.Visible = blnTasks
     End Sub
 
     ''' <summary>
