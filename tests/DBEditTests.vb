@@ -123,6 +123,16 @@ Public Class DBEditTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The editor's OK saves the file; it is read anew from disk.
+    ''' </summary>
+    Private Function SavedByOK() As clsVF
+        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
+        Dim vf As New clsVF
+        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Return vf
+    End Function
+
     ' A timer answers every modal window of the test: a message box with meintAnswer (its text
     ' is kept in mlstMessages), another dialog with mactDialog, else it is cancelled (its type
     ' kept in mlstMessages).
@@ -175,11 +185,8 @@ Public Class DBEditTests
         TypeInto(mfrm.rtfVok_1_1, "Katze")
         TypeInto(mfrm.rtfVok_2_1, "cat")
 
-        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
-
         ' Reopened from disk, the entry is there with the next number.
-        Dim vf As New clsVF
-        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Dim vf As clsVF = SavedByOK()
         Dim drow As DataRow = vf.mdtabVoc.Rows.Find(4)
         Assert.NotNull(drow)
         Assert.Equal("Katze", clsVF.CaptionOfEntry(CStr(drow("L1"))))
@@ -304,19 +311,24 @@ Public Class DBEditTests
         ' A sort mark on "H", in the saved file.
         mfrm.rtfVok_1_1.Select(0, 1)
         Raise(mfrm.cmdAddSort, "OnClick", EventArgs.Empty)
-        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
-        Dim vf As New clsVF
-        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Dim vf As clsVF = SavedByOK()
         Assert.Matches("\[srt\].*H\[/srt\]aus\[/lin\]", CStr(vf.mdtabVoc.Rows.Find(intID)("L1")))
     End Sub
 
-    <Fact>
-    Public Sub CategoryGrid_EditedCell_IsWrittenToTheCategoryTable()
+    ''' <summary>
+    ''' The editor on its table page, with the grid of category table "Thema".
+    ''' </summary>
+    Private Sub OpenCategoryGrid()
         OpenEditor()
         mfrm.tabEdit.SelectedTab = mfrm.tpgTable
         Pump()
         mfrm.cboCatTable_1.SelectedItem = "Thema"
         Pump()
+    End Sub
+
+    <Fact>
+    Public Sub CategoryGrid_EditedCell_IsWrittenToTheCategoryTable()
+        OpenCategoryGrid()
         Assert.True(mfrm.dgvCat_1.Visible)
         Assert.Equal(2, mfrm.dgvCat_1.RowCount)
         Assert.True(mfrm.dgvCat_1.Columns("Thema_Nr").ReadOnly)
@@ -331,11 +343,7 @@ Public Class DBEditTests
 
     <Fact>
     Public Sub CategoryGrid_RowDeletedByKey_IsAsked_AndLeavesTheSavedFile()
-        OpenEditor()
-        mfrm.tabEdit.SelectedTab = mfrm.tpgTable
-        Pump()
-        mfrm.cboCatTable_1.SelectedItem = "Thema"
-        Pump()
+        OpenCategoryGrid()
         ' The row header selected, the Delete key pressed: No keeps the row, Yes deletes it.
         mfrm.dgvCat_1.Rows(0).Selected = True
         WithModalAnswers(DialogResult.No, Sub() Raise(mfrm.dgvCat_1, "OnKeyDown", New KeyEventArgs(Keys.Delete)))
@@ -345,9 +353,7 @@ Public Class DBEditTests
         Assert.Equal(2, mlstMessages.Count)
         Assert.Equal(1, mfrm.dgvCat_1.RowCount)
 
-        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
-        Dim vf As New clsVF
-        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Dim vf As clsVF = SavedByOK()
         Assert.Equal(0, vf.mdset.Tables("Thema").Rows.Count)
     End Sub
 
@@ -372,9 +378,7 @@ Public Class DBEditTests
 
         ' Left as the Back button leaves it.
         ValidateControls(mfrm)
-        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
-        Dim vf As New clsVF
-        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Dim vf As clsVF = SavedByOK()
         Assert.Contains("[med][pic]bild.png[/pic][aud]ton.wav[/aud][/med]", CStr(vf.mdtabVoc.Rows.Find(intID)("L1")))
     End Sub
 
@@ -405,10 +409,7 @@ Public Class DBEditTests
         Assert.NotEqual(intID1, intID2)
         TypeInto(mfrm.rtfVok_1_1, "Katze")
         ValidateControls(mfrm)
-        WithModalAnswers(DialogResult.OK, Sub() mfrm.mmuOK_Click(Nothing, Nothing))
-
-        Dim vf As New clsVF
-        Assert.Equal(genuVFOpenError.None, vf.Load(mstrFile))
+        Dim vf As clsVF = SavedByOK()
         Assert.Equal(Date.Today, CDate(vf.mdtabVoc.Rows.Find(intID2)("DateChanged")).Date)
         For Each drow As DataRow In vf.mdtabVoc.Rows
             If CInt(drow("Nr")) <> intID2 Then Assert.Equal(dtmOld, CDate(drow("DateChanged")).Date)

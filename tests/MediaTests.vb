@@ -65,6 +65,16 @@ Public Class MediaTests
         End Using
     End Sub
 
+    ''' <summary>As the editor's media button hands over an entry's part 1 to the media dialog.</summary>
+    Private Shared Sub HandOverEntry(ByVal vintNr As Integer)
+        gNotify.Media_mSelection = New clsSelection
+        gNotify.Media_mSelection.Add(vintNr)
+        gNotify.Media_mintISelection = 1
+        gNotify.Media_mintPart = 1
+        gNotify.Media_mVMedsSignature = Nothing
+        gNotify.Media_meintMedType = genuMT.Aud
+    End Sub
+
     Private Shared Function MedsOfEntry(ByVal vintNr As Integer) As clsVMeds
         Dim objEntry As New clsVEntry(1, CStr(gVF.mdtabVoc.Rows.Find(vintNr)("L1")), True, True, True, True, gVF, 0, False, "")
         Return objEntry.mVLin(0).mVMeds
@@ -125,13 +135,7 @@ Public Class MediaTests
         Using bmp As New Bitmap(4, 3)
             bmp.Save(strOwnPng, Imaging.ImageFormat.Png)
         End Using
-        ' As the editor's media button hands over entry 3, part 1.
-        gNotify.Media_mSelection = New clsSelection
-        gNotify.Media_mSelection.Add(3)
-        gNotify.Media_mintISelection = 1
-        gNotify.Media_mintPart = 1
-        gNotify.Media_mVMedsSignature = Nothing
-        gNotify.Media_meintMedType = genuMT.Aud
+        HandOverEntry(3)
         Using frm As New frmMedia
             Assert.True(frm.LoadEntry())
             Assert.Equal("ton.wav", frm.AddFile(strOwnWav))
@@ -156,12 +160,7 @@ Public Class MediaTests
 
     <Fact>
     Public Sub MediaDialog_ShownAsDialog_ListsTheEntrysMedia()
-        gNotify.Media_mSelection = New clsSelection
-        gNotify.Media_mSelection.Add(1)
-        gNotify.Media_mintISelection = 1
-        gNotify.Media_mintPart = 1
-        gNotify.Media_mVMedsSignature = Nothing
-        gNotify.Media_meintMedType = genuMT.Aud
+        HandOverEntry(1)
         Dim intN As Integer = -1
         Using frm As New frmMedia
             Dim tmr As New Timer With {.Interval = 200}
