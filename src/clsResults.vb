@@ -4,6 +4,7 @@
 ''' </summary>
 Friend Class clsResults
     Friend mblnActive As Boolean
+    Private mblnLoadRefused As Boolean
 
     ''' <summary>
     ''' Slot 0 is never created, so vocabulary IDs start at 1 and every loop starts at 1.
@@ -304,6 +305,7 @@ Friend Class clsResults
         Dim i As Integer
 
         mintNResult = 0
+        mblnLoadRefused = False
         blnCreateNew = True
         blnNewKey = False
         If vstrPathFile <> "" Then
@@ -314,10 +316,10 @@ Friend Class clsResults
                 ' The older format is looked up as the .trt file derived from the same path.
                 Dim strPathFileVT2 As String = WithSuffix(NoSuffix(vstrPathFile, ".tr3"), ".trt")
                 If FileExists(strPathFileVT2) Then
-                    LoadVT2(strPathFileVT2, vintVocIDMax)
+                    If LoadVT2(strPathFileVT2, vintVocIDMax) <> 0 Then mblnLoadRefused = True
                     blnCreateNew = False
                     ' A converted file is written back in the current format at the end.
-                    blnNewKey = True
+                    If Not mblnLoadRefused Then blnNewKey = True
                 End If
             End If
         End If
@@ -331,8 +333,9 @@ Friend Class clsResults
             Clear(False)
             blnNewKey = True
         ElseIf (vintVocIDMax > mintNResult) Then
-            ' Vocabulary IDs missing from the loaded file become NEW-box records. The load already
-            ' reserved capacity for them.
+            ' Vocabulary IDs missing from the loaded file become NEW-box records. A load may
+            ' return before reserving capacity for them, so it is reserved here.
+            ReDimResult(vintVocIDMax)
             For i = mintNResult + 1 To vintVocIDMax
                 mResult(i).Clear(True)
             Next i
@@ -340,7 +343,7 @@ Friend Class clsResults
         ElseIf (vintVocIDMax < mintNResult) Then
         End If
 
-        mblnActive = True
+        mblnActive = Not mblnLoadRefused
         ' Writes the .tr3 file after a conversion or a fresh start. SaveVT3 does nothing for an
         ' empty path.
         If blnNewKey Then SaveVT3(vstrPathFile, Nothing)
@@ -357,8 +360,8 @@ Friend Class clsResults
         'returns 0, if successful
         'returns -1, if NOT successful
 
-        Dim brd As System.IO.BinaryReader
-        Dim fst As System.IO.FileStream
+        Dim brd As System.IO.BinaryReader = Nothing
+        Dim fst As System.IO.FileStream = Nothing
         Dim bytData() As Byte
         Dim intVersion As Integer
         Dim lngValueMax As Long
@@ -372,21 +375,22 @@ Friend Class clsResults
 
             mintNResult = 0
             ' The first 12 bytes are the header and are not counted as a vocabulary entry.
-            If Not (brd.PeekChar = -1) Then
+            If fst.Position < fst.Length Then
                 bytData = brd.ReadBytes(12)
                 intVersion = bytData(1) * 256 + bytData(0)
-                Do Until (brd.PeekChar = -1)
+                Do Until (fst.Position >= fst.Length)
                     ' The position in the file becomes both the ID and the sort order.
                     mintNResult = mintNResult + 1
                     mResult(mintNResult).LoadVT2(brd, mintNResult)
                 Loop
             End If
-            SecureClose(brd, fst)
             mblnActive = True
             LoadVT2 = 0
         Catch exc As Exception
             ' Any read error ends with -1. Records read so far stay in place.
             LoadVT2 = -1
+        Finally
+            SecureClose(brd, fst)
         End Try
     End Function
 
@@ -411,6 +415,8 @@ Friend Class clsResults
             If 30033 < intVersion Then
                 VersionError(vstrPathFile, intVersion)
                 Clear(True)
+                mblnActive = False
+                mblnLoadRefused = True
                 Return
             End If
 
