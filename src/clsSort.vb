@@ -425,6 +425,7 @@ Friend Class clsSort
                 .Add(gstrSortUserUnitsCapt)
                 .Add(gstrSortUserTutBoxCapt)
                 .Add(gstrSortUserTutPosCapt)
+                .Add(gstrSortUserTutNextDateCapt)
             End With
         Next
     End Sub
