@@ -299,7 +299,9 @@ Partial Friend Class frmConnect
             blnNeedEditor2Cap1 = .meintCont = clsAbf.menuCont.Translation
             ' The layout area is the client size minus the inset on both sides, e.g. width 300
             ' with inset 8 gives 284.
-            mVP(vintIHalf).Layout(picText(shoT).CreateGraphics(), meintContUL, picText(shoT).ClientRectangle.Width - 2 * mintInsetX_Px(shoInset), picText(shoT).ClientRectangle.Height - 2 * mintInsetY_Px(shoInset), mshoScAlX(meintContUL), mshoScAlY(meintContUL), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(clsVF.menuSty.conQuPara), Not blnNeedEditor2Cap1, False, gColors, 1.0F, 1.0F)
+            Using grLayout As System.Drawing.Graphics = picText(shoT).CreateGraphics()
+                mVP(vintIHalf).Layout(grLayout, meintContUL, picText(shoT).ClientRectangle.Width - 2 * mintInsetX_Px(shoInset), picText(shoT).ClientRectangle.Height - 2 * mintInsetY_Px(shoInset), mshoScAlX(meintContUL), mshoScAlY(meintContUL), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(clsVF.menuSty.conQuPara), Not blnNeedEditor2Cap1, False, gColors, 1.0F, 1.0F)
+            End Using
             mVP(vintIHalf).MakeVsbText(vsbText(shoT), 0.0F)
         End With
     End Sub
