@@ -392,7 +392,9 @@ Partial Friend Class frmConnect
         vbTranslation = (mHalf(vintIHalf).meintCont = clsAbf.menuCont.Translation)
         ' Width and height lose the inset on both sides. Example: 400 px with an 8 px inset leaves
         ' 384 px.
-        mVP(vintIHalf).Layout(picText(vshoIQ).CreateGraphics(), vtyCT, picText(vshoIQ).ClientRectangle.Width - 2 * mintInsetX_Px(vshoScAlY), picText(vshoIQ).ClientRectangle.Height - 2 * mintInsetY_Px(vshoScAlY), mshoScAlX(vtyCT), mshoScAlY(vtyCT), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(3), Not vbTranslation, False, gColors, 1, 1)
+        Using grfLayout As System.Drawing.Graphics = picText(vshoIQ).CreateGraphics()
+            mVP(vintIHalf).Layout(grfLayout, vtyCT, picText(vshoIQ).ClientRectangle.Width - 2 * mintInsetX_Px(vshoScAlY), picText(vshoIQ).ClientRectangle.Height - 2 * mintInsetY_Px(vshoScAlY), mshoScAlX(vtyCT), mshoScAlY(vtyCT), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(3), Not vbTranslation, False, gColors, 1, 1)
+        End Using
     End Sub
 
     Private Sub chkShowCorrLink_CheckStateChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkShowCorrLink.CheckStateChanged
@@ -442,6 +444,8 @@ Partial Friend Class frmConnect
         If vbAN Then intIHalf = mintHalfOfQU
 
         If Not vbAN Then intIHalf = mintHalfOfAN
+
+        If intIHalf = 0 Then Exit Sub
 
         mHalf(intIHalf).AddSentInMx(Index)
         Call CalcVP(intIHalf, True, 1)
