@@ -264,7 +264,9 @@ Partial Friend Class frmConnect
             End If
 
             mExam.intCurTask = mintIScreen
-            mExam.PaintCurTask(picBox.CreateGraphics, picBox, ToolTip1)
+            Using gPaint As Graphics = picBox.CreateGraphics
+                mExam.PaintCurTask(gPaint, picBox, ToolTip1)
+            End Using
         Else
             blnWrongAnswers = AskNextVocGetQuestions()
             If blnWrongAnswers Then Exit Sub
@@ -563,11 +565,13 @@ Partial Friend Class frmConnect
         End If
 
         ' Form coordinates are shifted into picConnect coordinates before drawing.
-        g.DrawLine(New Pen(vcolLink, vintLinkWidth), _
-                            vintX1 - picConnect.Left, _
-                            vintY1 - picConnect.Top, _
-                            vintX2 - picConnect.Left, _
-                            vintY2 - picConnect.Top)
+        Using penLink As New Pen(vcolLink, vintLinkWidth)
+            g.DrawLine(penLink, _
+                                vintX1 - picConnect.Left, _
+                                vintY1 - picConnect.Top, _
+                                vintX2 - picConnect.Left, _
+                                vintY2 - picConnect.Top)
+        End Using
     End Sub
     Private Sub MChoiceDrawDot(ByVal vshoIDot As Short, ByVal vintDotPos As Integer, ByVal vshoThisDotType As Short)
         'vshoThisDotType: 3: right, 4: wrong, 5: corrected, otherwise: selected
