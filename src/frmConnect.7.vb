@@ -311,13 +311,15 @@ Partial Friend Class frmConnect
         CallPPP(vintIHalf, shoIWin, uct, False)
         blnTranslate = (mHalf(vintIHalf).meintCont = clsAbf.menuCont.Translation)
 
-        mVP(vintIHalf).Layout(picText(shoIPic).CreateGraphics, uct, _
-                                    picText(shoIPic).ClientRectangle.Width - 2 * mintInsetX_Px(0), _
-                                    picText(shoIPic).ClientRectangle.Height - 2 * mintInsetY_Px(0), _
+        Using gra As System.Drawing.Graphics = picText(shoIPic).CreateGraphics
+        mVP(vintIHalf).Layout(gra, uct, _
+                                    picText(shoIPic).ClientRectangle.Width - 2 * mintInsetX_Px(shoPicQA), _
+                                    picText(shoIPic).ClientRectangle.Height - 2 * mintInsetY_Px(shoPicQA), _
                                     mshoScAlX(uct), mshoScAlY(uct), _
                                     mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
                                     gVF.Stys.msngParaFact(3), Not blnTranslate, False, _
                                     gColors, 1.0!, 1.0!)
+        End Using
 
         mVP(vintIHalf).mblnVsbMade = True
 
@@ -404,13 +406,15 @@ Partial Friend Class frmConnect
 
         blnTranslate = (mHalf(vintIHalf).meintCont = clsAbf.menuCont.Translation)
 
-        mVP(vintIHalf).Layout(picText(shoIPic).CreateGraphics, uct, _
+        Using gra As System.Drawing.Graphics = picText(shoIPic).CreateGraphics
+        mVP(vintIHalf).Layout(gra, uct, _
                                     picText(shoIPic).ClientRectangle.Width - 2 * mintInsetX_Px(shoPicQA), _
                                     picText(shoIPic).ClientRectangle.Height - 2 * mintInsetY_Px(shoPicQA), _
                                     mshoScAlX(uct), mshoScAlY(uct), _
                                     mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
                                     gVF.Stys.msngParaFact(3), Not blnTranslate, False, _
                                     gColors, 1.0!, 1.0!)
+        End Using
 
 
         ' The scrollbar is built after Layout so its range fits the new text height.
@@ -560,11 +564,11 @@ Partial Friend Class frmConnect
 
                     ' mshoViewQA of 2 or more changes only the answer half, and 0 or 1 changes
                     ' only the question half.
-                    If mshoViewQA >= 2 Then
+                    If mshoViewQA >= 2 And hshoIAn > 0 Then
                         mblnViewGen(mshoThisConQu + hshoIAn) = blnIsViewQU
                         mblnViewNow(mshoThisConQu + hshoIAn) = blnIsViewQU
                     End If
-                    If mshoViewQA <= 1 Then
+                    If mshoViewQA <= 1 And hshoIAn > 0 Then
                         mblnViewGen(hshoIAn) = blnIsViewQU
                         mblnViewNow(hshoIAn) = blnIsViewQU
                     End If
