@@ -341,7 +341,9 @@ Partial Friend Class frmConnect
                 mshoLinkTo = -vshoPicNum
                 'draw second dot
                 'Fix bug from version 1.06
-                ConnectDrawDot(picConnect.CreateGraphics, 1, Math.Abs(mshoLinkTo), 0, True)
+                Using gDot As Graphics = picConnect.CreateGraphics
+                    ConnectDrawDot(gDot, 1, Math.Abs(mshoLinkTo), 0, True)
+                End Using
                 'Draw link if linkTo is set
                 mintMouseX_Px = mintDotMidX_Px(1)
                 mintMouseY_Px = mintDotMidY_Px(1)
@@ -483,8 +485,10 @@ Partial Friend Class frmConnect
         Col = IIfCol(vshoThisDotType = 1, gColors(clsColors.menuType.ConnectDotMove), gColors(clsColors.menuType.ConnectDotDown))
         ' Dot positions are in form coordinates and are shifted by picConnect's position before
         ' drawing.
-        g.FillRectangle(New System.Drawing.SolidBrush(Col), lngX - _
-         picConnect.Left, lngY - picConnect.Top, mintDotWidth_Px, mintDotHeight_Px)
+        Using brDot As New System.Drawing.SolidBrush(Col)
+            g.FillRectangle(brDot, lngX - _
+             picConnect.Left, lngY - picConnect.Top, mintDotWidth_Px, mintDotHeight_Px)
+        End Using
 
     End Sub
 
