@@ -287,10 +287,12 @@ Partial Friend Class frmCrossword
 		' max 9 this gives -2 and 4, so the layout starts at 1. Integer division truncates toward
 		' zero, so -3 \ 2 gives -1.
 		vintCNr = (vintCNrMin + vintCNrMax) \ 2
-		mVP(vshoIHalf).Layout(picText(mshoPicOfHalf(vshoIHalf)).CreateGraphics, mHalf(vshoIHalf).meintCT, _
+		Using vGraphics As System.Drawing.Graphics = picText(mshoPicOfHalf(vshoIHalf)).CreateGraphics
+		mVP(vshoIHalf).Layout(vGraphics, mHalf(vshoIHalf).meintCT, _
 		   picText(mshoPicOfHalf(vshoIHalf)).ClientRectangle.Width - 2 * mintInsetX_Px, picText(mshoPicOfHalf(vshoIHalf)).ClientRectangle.Height - 2 * mintInsetY_Px, _
 		   mshoScAlX(1), mshoScAlY(1), vintCNr, vintCNrMin, vintCNrMax, False, gVF.Stys.msngParaFact(4), _
 			 Not vblnTranslation, False, gColors, 1, 1)
+		End Using
 
 		'----
 		mVP(vshoIHalf).MakeVsbText(vsbText(vshoIPic), vsngVsbPosition)
@@ -414,7 +416,9 @@ Partial Friend Class frmCrossword
             If vchrSolution <> mField.FieldText(mState.mintCurX, mState.mintCurY) Then
                 mField.FieldText(mState.mintCurX, mState.mintCurY) = vchrSolution
                 mField.FieldStatus(mState.mintCurX, mState.mintCurY) = clsCrossField.menuStatus.Cursor
-                mDisplay.PaintField(picCrossword.CreateGraphics, mField, mState.mintCurX, mState.mintCurY, mmuShowMistakes.Checked, mState.mblnDeleteBridge)
+                Using vGraphics As System.Drawing.Graphics = picCrossword.CreateGraphics
+                    mDisplay.PaintField(vGraphics, mField, mState.mintCurX, mState.mintCurY, mmuShowMistakes.Checked, mState.mblnDeleteBridge)
+                End Using
                 For vshoTextView = 0 To 3
                     vintCharNoError = mState.mintDispText(vshoTextView)
                     ' Each clue shown in a text pane (a nonzero number) gets a mistake for the
