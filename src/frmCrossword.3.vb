@@ -323,7 +323,7 @@ Partial Friend Class frmCrossword
                             If .mintCPosX > 0 And .mintCPosY > 0 Then
                                 If Not .WordIsCorrect(mField, gUnitOpt.meintTrainType) Then
                                     ' Falschwörter mobil machen:
-                                    For j = 0 To lstFound.Items.Count - 1
+                                    For j = lstFound.Items.Count - 1 To 0 Step -1
                                         ' Rows are matched by question text, so every found row
                                         ' with that text is sent back to the search.
                                         If ObjStr(lstFound.Items(j), "", "") = .mstrQuestion Then
