@@ -298,6 +298,11 @@ Partial Friend Class frmCrossword
                         strAsk = strAsk & mVP(intVPNr).mPrePrin(Z).mstrText
                     End If
                 Next
+                If StrBeginsWith(strAsk, "[sty ") And Mid(strAsk, 7, 1) = "]" Then
+                    strPutzText = strPutzText & Mid(strAsk, 6, 1)
+                Else
+                    strPutzText = strPutzText & " "
+                End If
             End If
             '   <<---
             strHelp = ""
