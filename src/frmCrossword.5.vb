@@ -166,7 +166,7 @@ Partial Friend Class frmCrossword
 
         blnFound = False
 
-        ToolTip1.SetToolTip(lstToFind, ObjStr(lstToFind.Items.Item(lstToFind.SelectedIndex)))
+        If lstToFind.SelectedItem Is Nothing = False Then ToolTip1.SetToolTip(lstToFind, ObjStr(lstToFind.SelectedItem))
 
         If lstToFind.SelectedIndex < 0 Then
             gfrmFrame.BookVocID = 0
@@ -560,6 +560,7 @@ Partial Friend Class frmCrossword
 		Next i
 		
 		mState.RemoveFirstLights(intNLightOld)
+		dc.Dispose()
 		
 		If gUnitOpt.meintTrainType = genuTT.Search Then
 			mblnBusy = False
