@@ -39,9 +39,9 @@ Partial Friend Class frmCrossword
 					' Modes 1 and 2 play the same way. Any other mode only shows the speaker.
 					Select Case gOptionsOpt.mshoAudioPlayMode(11)
 						Case 1
-							PlayCrossAn(mState.DispTextOfCurDirec, False)
+							PlayCrossAn(intAbfIndex, False)
 						Case 2
-							PlayCrossAn(mState.DispTextOfCurDirec, False)
+							PlayCrossAn(intAbfIndex, False)
 					End Select
 				End If
 			End If
@@ -78,7 +78,9 @@ Partial Friend Class frmCrossword
             cSpeaker.mblnSpeakerVisible = True
         End If
 
-        mDisplay.PaintField(picCrossword.CreateGraphics, mField, intX, intY, False, False)
+        Using g As System.Drawing.Graphics = picCrossword.CreateGraphics
+            mDisplay.PaintField(g, mField, intX, intY, False, False)
+        End Using
     End Sub
 	
     '-Initialisieren Statuszeile Positionssuche.
