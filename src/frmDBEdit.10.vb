@@ -502,7 +502,6 @@ Partial Friend Class frmDBEdit
             Try
                 mintChanging += 1
                 SetChk(chkApplyFilter, gVFUserOpt.mblnApplyFilter)
-                mintChanging -= 1
             Catch ex As Exception
                 ' If applying the stored filter setting fails, the option is switched off in the
                 ' user options as well as on the checkbox, so the next refresh does not fail the
@@ -516,6 +515,8 @@ Partial Friend Class frmDBEdit
 
                     ErrorMsg(genuErrorLevel.Medium, ex, "", Ty("Fehler beim Filtern§00767§"))
                 End If
+            Finally
+                mintChanging -= 1
             End Try
 
             If BlnOfChk(chkApplyFilter) Then
@@ -538,6 +539,7 @@ Partial Friend Class frmDBEdit
             dgvVoc.ResumeLayout()
 
         Catch ex As Exception
+            dgvVoc.ResumeLayout()
             ErrorMsg(genuErrorLevel.Medium, ex, "", "")
         End Try
 
