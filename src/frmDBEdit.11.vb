@@ -340,10 +340,10 @@ Partial Friend Class frmDBEdit
             Try
                 If gWinOpt.mblnEditDelEmptyEntries Then
                     'alle leeren Einträge am Ende der Tabelle löschen
+                    i = gVF.mdtabVoc.Rows.Count - 1
                     Do
                         ' Rows are examined from the end only. The first non-empty row stops the
                         ' loop, and empty rows before it are kept.
-                        i = gVF.mdtabVoc.Rows.Count - 1
                         If i < 0 Then Exit Do
                         rowVocCurRow = gVF.mdtabVoc.Rows(i)
                         blnIsEmpty = True
@@ -359,9 +359,10 @@ Partial Friend Class frmDBEdit
                         Next intCOUNTER
 
                         'Sollte die Reihe nicht leer sein, dann abbrechen; eine Reihe muß stets erhalten bleiben.
-                        If Not blnIsEmpty Or gVF.mdtabVoc.Rows.Count <= 1 Then Exit Do
+                        If Not blnIsEmpty Or i <= 0 Then Exit Do
 
                         rowVocCurRow.Delete()
+                        i = i - 1
                     Loop
                     rowVocCurRow = Nothing
 
@@ -517,7 +518,7 @@ Partial Friend Class frmDBEdit
         End If
 
         'Get the field type of the column
-        strColName = dgvVoc.Columns(dgvVoc.CurrentCell.ColumnIndex).Name
+        strColName = dgvVoc.Columns(intCol).Name
         eintFT = mVirtualDgvVoc.ColumnOfName(strColName).meintFT
         Select Case eintFT
         Case genuFT.VocID, genuFT.VocEntry, genuFT.VocCapt
