@@ -341,7 +341,7 @@ Partial Friend Class frmDBEdit
 				End With
 			Case "txtVokSep_1", "txtVokSep_2", "txtAddSep_1", "txtAddSep_2", "txtMed_1", "txtMed_2", "txtSearch", "txtReplace"
 				With CType(ActiveControl, TextBox)
-					Clipboard.SetText(.SelectedText, TextDataFormat.UnicodeText)
+					If Not String.IsNullOrEmpty(.SelectedText) Then Clipboard.SetText(.SelectedText, TextDataFormat.UnicodeText)
 				End With
 			Case Else
 		End Select
@@ -361,7 +361,7 @@ Partial Friend Class frmDBEdit
 			Case "txtVokSep_1", "txtVokSep_2", "txtAddSep_1", "txtAddSep_2", "txtMed_1", "txtMed_2", "txtSearch", "txtReplace"
 				Dim txt As TextBox = CType(ActiveControl, TextBox)
 				With txt
-					Clipboard.SetText(.SelectedText, TextDataFormat.UnicodeText)
+					If Not String.IsNullOrEmpty(.SelectedText) Then Clipboard.SetText(.SelectedText, TextDataFormat.UnicodeText)
 					.SelectedText = ""
 					CutOrPastePerformed(txt)
 				End With
