@@ -58,7 +58,7 @@ Partial Friend Class frmDBEdit
 			ResetVirtualDgvs()
 			
 			gVFUserOpt.mblnApplyFilter = BlnOfChk(chkApplyFilter)
-			If Not gVFUserOpt.mblnApplyFilter Then
+			If gVFUserOpt.mblnApplyFilter Then
 				'the filter may hide the selected entries so that a freeform sort is no
 				'longer possible; therefore, set the sortby to freeform to the default value:
 				gVFUserOpt.mblnEditSortByUserOrder = False
