@@ -287,7 +287,9 @@ Partial Friend Class frmDBEdit
                     mVPView(vintIPart).Compose(genuCT.Irrelevant, vobjComposeFormat, clsVP.menuGapWizard.CreateFillIns, 0, clsAbf.menuCont.Translation, False)
                     ' The layout area is the client rectangle less the inset on both sides. For
                     ' example, 300 px wide with a 4 px inset gives 292 px.
-                    mVPView(vintIPart).Layout(picView(vintIPart).CreateGraphics, genuCT.QU, picView(vintIPart).ClientRectangle.Width - 2 * mintInsetX_Px, picView(vintIPart).ClientRectangle.Height - 2 * mintInsetY_Px, mshoAlX, mshoAlY, mintExpNorm, mintExpMin, mintExpMax, False, gVF.Stys.msngParaFact(1), False, False, gColors)
+                    Using vGr As Graphics = picView(vintIPart).CreateGraphics
+                        mVPView(vintIPart).Layout(vGr, genuCT.QU, picView(vintIPart).ClientRectangle.Width - 2 * mintInsetX_Px, picView(vintIPart).ClientRectangle.Height - 2 * mintInsetY_Px, mshoAlX, mshoAlY, mintExpNorm, mintExpMin, mintExpMax, False, gVF.Stys.msngParaFact(1), False, False, gColors)
+                    End Using
                 End If
 
             Next
@@ -446,6 +448,8 @@ Partial Friend Class frmDBEdit
 
         Catch ex As Exception
             mintChanging = vintSaveChanging
+            mblnChangingCboCatEntry = False
+            ErrorMsg(genuErrorLevel.Medium, ex, "", "")
         End Try
     End Sub
 
