@@ -86,7 +86,7 @@ Partial Friend Class frmDBEdit
 
         'Treat all other keys
         Select Case e.KeyCode
-            Case Keys.Enter, Keys.Up, Keys.Down
+            Case Keys.Enter, Keys.Up, Keys.Down, Keys.Tab
                 ' With IME support, KeyPress does not read the text, so it is read here before
                 ' the navigation moves focus away.
                 If gVF.IMESupport(lblIndex) Then
