@@ -109,9 +109,15 @@ Friend Class clsExportDBOpt
         GetFromFile(clsOptFile.FromText(vstrText))
     End Sub
 
-    Friend Sub LoadVT3(ByVal vstrPathFile As String)
-        GetFromFile(clsOptFile.Load(vstrPathFile))
-    End Sub
+    Friend Function LoadVT3(ByVal vstrPathFile As String) As Integer
+        Try
+            GetFromFile(clsOptFile.Load(vstrPathFile))
+            Return 0
+        Catch exc As Exception
+            ErrorMsg(genuErrorLevel.High, exc, vstrPathFile, "")
+            Return -1
+        End Try
+    End Function
 
     Friend Function SaveVT3(ByVal vstrPathFile As String) As Integer
         Return ToFile().Save(vstrPathFile)

@@ -263,7 +263,7 @@ Partial Friend Class frmExportDB
 	End Sub
 
 	Friend Function LoadVT3Settings(ByVal vstrPathFile As String) As Integer
-		Call mOpt.LoadVT3(vstrPathFile)
+		LoadVT3Settings = mOpt.LoadVT3(vstrPathFile)
 		gfrmOutputFrame.txtSettingsDescription.Text = mOpt.mstrFileDescription
 		Call mOpt.SetToFrm(Me)
 	End Function
