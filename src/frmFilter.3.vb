@@ -300,11 +300,11 @@ Continue_NextRow:
             'Kontrollieren, ob nur Text- oder Andere Felder zu ändern.
 
             For intChange = 1 To mintNChange
-                ' Only these four field names set blnOtherField. Every other name counts as a
-                ' text field.
-                Select Case mChange(intChange).mstrField
+                ' Only the field types held in gResults set blnOtherField. Every other type
+                ' counts as a text field.
+                Select Case mChange(intChange).meintFieldType
                     'For these fields a change is possible - I use case for optimization and clearity
-                    Case "*Value*", "*FirstLearned*", "*LastLearned*", "*Book*"
+                    Case genuFT.Units, genuFT.TutBox, genuFT.Book, genuFT.Value, genuFT.LastLearned, genuFT.FirstLearned, genuFT.Age
                         blnOtherField = True
                     Case Else : blnTextField = True
                 End Select
@@ -466,6 +466,8 @@ SkipLine:
             FilterShowCount(IIfSho(BlnOfChk(chkFilterCount), 2, 0))
 
         Catch ex As Exception
+
+            ErrorMsg(genuErrorLevel.High, ex, "", "")
 
         Finally
 
@@ -702,10 +704,10 @@ SkipLine:
 
             gStatus.Show()
 
-            If intNVocAuswahl = 1 Then
+            If intNVocDoubledHere = 1 Then
                 MsgBox(Ty("1 Vokabel wurde verdoppelt.§01559§"))
             Else
-                MsgBox(Tx(Ty("~1 Vokabeln wurden verdoppelt.§01560§"), CultStr(intNVocAuswahl)))
+                MsgBox(Tx(Ty("~1 Vokabeln wurden verdoppelt.§01560§"), CultStr(intNVocDoubledHere)))
             End If
 
             ' Recomputed after the loop so mintVocIDMax includes the last copy.
