@@ -218,8 +218,8 @@ Partial Friend Class frmFilter
 
         Dim intInRange As Integer
         Dim strWarn As String
-        ' Exceptions are swallowed. The count is still read from gResults.intFilterCount
-        ' afterwards, so a failed selection ends in the empty-selection path.
+        ' On an exception the error is shown and False is returned without reading
+        ' gResults.intFilterCount.
         Try
             ValidateControls(Me)
             MousePointerHourglass()
@@ -244,6 +244,9 @@ Partial Friend Class frmFilter
                 gAct.SaveVT3VFUser(gVF, gUser, gVFUserOpt, gResults, Nothing)
             End If
         Catch excep As System.Exception
+            MousePointerDefault()
+            ErrorMsg(genuErrorLevel.Medium, excep, "", "")
+            Return False
         End Try
         MousePointerDefault()
         gVFUserOpt.mintFiltered = gResults.intFilterCount
