@@ -196,7 +196,11 @@ Partial Friend Class frmFilter
 
         Catch ex As Exception
 
+            Me.mblnChanging = False
+
             MousePointerDefault()
+
+            ErrorMsg(genuErrorLevel.Medium, ex, "", "")
 
         End Try
 
