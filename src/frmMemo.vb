@@ -568,7 +568,9 @@ Friend Class frmMemo
                     End If
                 End With
 				mHalf(lintIHalf).Clear()
-                DrawCard(picCard.CreateGraphics, mintCardOfHalf(lintIHalf))
+                Using lgfxCard As System.Drawing.Graphics = picCard.CreateGraphics
+                    DrawCard(lgfxCard, mintCardOfHalf(lintIHalf))
+                End Using
             Next lintIHalf
             mintNHalf = 0
             gfrmFrame.BookVocID = 0
@@ -803,7 +805,6 @@ Friend Class frmMemo
                 End Select
             End If
         End If
-		lblnLearningSeen = (gUnitOpt.mintLearned > 0) And Not lblnSaveUnit
 		''
 		If Not lblnSaveUnit Then
 			MousePointerHourglass()
@@ -816,14 +817,13 @@ Friend Class frmMemo
                 gUnitOpt.mintTimeSum = gUnitOpt.mintTimeSum + mPlayer.mintTimeSumUser(lshoIPlayer)
             Next lshoIPlayer
             EvaluateMemo()
-            ' The pairs found are counted by EvaluateMemo
-            lblnLearningSeen = gUnitOpt.mintLearned > 0
             For lshoIPlayer As Short = 0 To mshoM_PLAYER - 1
                 If Not cmdPlayer(lshoIPlayer).Visible Then
                     mPlayer.GivePoints(lshoIPlayer, CultInt(lblFound(lshoIPlayer).Text, 0), CultInt(lblPoints(lshoIPlayer).Text, 0), gUnitOpt)
                 End If
             Next
 		End If
+		lblnLearningSeen = (gUnitOpt.mintLearned > 0) And Not lblnSaveUnit
 		clsMedia.StopAudio()
 		clsMedia.StopVideo()
         If frmMedShow.Visible Then
@@ -1202,10 +1202,14 @@ Friend Class frmMemo
             lclsCard = mCards.mCard(lintCard)
 
             CallPPP(mVPMini(vintIHalf), vintIHalf, True, False)
-            mVPMini(vintIHalf).Layout(picCard.CreateGraphics(), mHalf(vintIHalf).meintCT, lclsCard.mintFWidth - 2 * mintSmInsetX_Px, lclsCard.mintFHeight - 2 * mintSmInsetY_Px, mshoSmScAlX, mshoSmScAlY, mintSmExpNorm, mintSmExpMin, mintSmExpMax, False, msngSmParaFact, Not lblnUseVsb, False, gColors, 1, 1)
+            Using lgfxLayout As System.Drawing.Graphics = picCard.CreateGraphics()
+                mVPMini(vintIHalf).Layout(lgfxLayout, mHalf(vintIHalf).meintCT, lclsCard.mintFWidth - 2 * mintSmInsetX_Px, lclsCard.mintFHeight - 2 * mintSmInsetY_Px, mshoSmScAlX, mshoSmScAlY, mintSmExpNorm, mintSmExpMin, mintSmExpMax, False, msngSmParaFact, Not lblnUseVsb, False, gColors, 1, 1)
+            End Using
             mblnPicTextMiniClear(vintIHalf) = False
             If vblnDraw Then
-                DrawCard(picCard.CreateGraphics, lintCard)
+                Using lgfxCard As System.Drawing.Graphics = picCard.CreateGraphics
+                    DrawCard(lgfxCard, lintCard)
+                End Using
             End If
         End If
     End Sub
@@ -1320,10 +1324,10 @@ Friend Class frmMemo
                         lclsCardICard.meintState = clsMemoCard.menuState.Invisible
                         DrawCard(picCard.CreateGraphics, lintICard)
                         lclsCardICard.mintPosX = -1
-                        mCards.mintNPairs = mCards.mintNPairs - 1
-                        ShowPairs()
                     End If
                 Next lintICard
+                mCards.mintNPairs = mCards.mintNPairs - 1
+                ShowPairs()
                 Exit Sub
             End If
             ''
