@@ -148,8 +148,14 @@ Friend Class clsPrintCardOpt
         dud.Text = CultStr(vsngSize)
     End Sub
 
-    Friend Sub LoadVT3(ByVal vstrPathFile As String)
-        Dim objFile As clsOptFile = clsOptFile.Load(vstrPathFile)
+    Friend Function LoadVT3(ByVal vstrPathFile As String) As Integer
+        Dim objFile As clsOptFile
+        Try
+            objFile = clsOptFile.Load(vstrPathFile)
+        Catch exc As Exception
+            ErrorMsg(genuErrorLevel.High, exc, vstrPathFile, "")
+            Return -1
+        End Try
         SetPrefs()
         With objFile
             mstrFileDescription = .Str("Description", "")
@@ -172,7 +178,8 @@ Friend Class clsPrintCardOpt
             Next
         End With
         CalcVocsPerPage()
-    End Sub
+        Return 0
+    End Function
 
     Friend Function SaveVT3(ByVal vstrPathFile As String) As Integer
         Dim objFile As New clsOptFile
