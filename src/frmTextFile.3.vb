@@ -540,6 +540,8 @@ Partial Friend Class frmTextFile
 						'NOP
 					End Try
 					ts = New StreamReader(fs, True)
+					' The byte order mark is only evaluated on the first read.
+					ts.Peek()
 					If ts.CurrentEncoding Is System.Text.Encoding.UTF8 And Not blnUTF8 Then
 						'in diesem Falle wieder alles zurückdrehen und ohne BOM die Standard-Codepage verwenden
 						ts.Close()
