@@ -331,6 +331,7 @@ ErrHand:
 		
 		
 ErrMsgSub: 
+		MousePointerDefault()
 		MsgBox(strErrFile, MsgBoxStyle.OkOnly, Ty("Aufbaufehler im Hauptteil§03471§"))
 		' Selects the body text so the user can correct it directly.
 		If Me.txtCont.Visible Then
