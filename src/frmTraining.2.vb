@@ -108,7 +108,9 @@ Partial Friend Class frmTraining
                         gUnitOpt.mintLastAsked = mToAsk.LeadingEntry
                     Case 1   'Exam running
                         mExam.intCurTask = gUnitOpt.mintAskNext
-                        mExam.PaintCurTask(picBox.CreateGraphics(), picBox, ToolTip1)
+                        Using grBox As System.Drawing.Graphics = picBox.CreateGraphics()
+                            mExam.PaintCurTask(grBox, picBox, ToolTip1)
+                        End Using
 
                         mintAbfIndex = gUnitOpt.mintAskNext
                         mAbfCur = gAbfs.mAbf(mintAbfIndex)
@@ -272,18 +274,22 @@ JumpPoint1:
                 CallPPP(mHalfAN, meintWinOfCT(genuCT.AN), genuCT.AN, True)
                 EqualizeScale()
                 With mVP(genuCT.QU)
-                    .Layout(picText(mshoPicQU).CreateGraphics, genuCT.QU,
+                    Using grQU As System.Drawing.Graphics = picText(mshoPicQU).CreateGraphics
+                    .Layout(grQU, genuCT.QU,
                             picText(mshoPicQU).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicQU),
                             picText(mshoPicQU).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicQU),
                             mshoScAlX(genuCT.QU), mshoScAlY(genuCT.QU), mintCurExpNorm, mintCurExpMin, mintCurExpMax,
                             False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
+                    End Using
                 End With
                 With mVP(genuCT.AN)
-                    .Layout(picText(mshoPicAN).CreateGraphics(), genuCT.AN,
+                    Using grAN As System.Drawing.Graphics = picText(mshoPicAN).CreateGraphics()
+                    .Layout(grAN, genuCT.AN,
                             picText(mshoPicAN).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicAN),
                             picText(mshoPicAN).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicAN),
                             mshoScAlX(genuCT.AN), mshoScAlY(genuCT.AN), mintCurExpNorm, mintCurExpMin, mintCurExpMax,
                             False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
+                    End Using
 
                 End With
 
