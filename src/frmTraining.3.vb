@@ -97,7 +97,7 @@ Partial Friend Class frmTraining
             If gUnitOpt.mshoLearnMode = 1 And Not gUnitOpt.mblnExamRunning Then
                 gAbfs.RestoreExamResult()
                 gUnitOpt.mintLearned = gAbfs.PrepareEvalForTrainingExam()
-                intTranslated = gUnitOpt.mintLearned > 0
+                intTranslated = gUnitOpt.mintLearned > 0 And Not blnSaveMade
             End If
 
             If intTranslated Then
@@ -612,6 +612,7 @@ ErrorHandler:
                 AddKeyTime()
             End If
         Catch ex As Exception
+            ErrorMsg(genuErrorLevel.High, ex, "", "")
         End Try
     End Sub
 
@@ -677,8 +678,10 @@ ErrorHandler:
 
             ' The available size is the client area minus the inset on both sides, e.g. a width of
             ' 500 with an inset of 8 gives 484.
-            mVP(1).Layout(picText(mshoPicQU).CreateGraphics(), genuCT.QU, picText(mshoPicQU).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicQU), picText(mshoPicQU).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicQU), mshoScAlX(1), mshoScAlY(1), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
-            mVP(2).Layout(picText(mshoPicAN).CreateGraphics(), genuCT.AN, picText(mshoPicAN).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicAN), picText(mshoPicAN).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicAN), mshoScAlX(2), mshoScAlY(2), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
+            Using grfQU As System.Drawing.Graphics = picText(mshoPicQU).CreateGraphics(), grfAN As System.Drawing.Graphics = picText(mshoPicAN).CreateGraphics()
+                mVP(1).Layout(grfQU, genuCT.QU, picText(mshoPicQU).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicQU), picText(mshoPicQU).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicQU), mshoScAlX(1), mshoScAlY(1), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
+                mVP(2).Layout(grfAN, genuCT.AN, picText(mshoPicAN).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicAN), picText(mshoPicAN).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicAN), mshoScAlX(2), mshoScAlY(2), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
+            End Using
             AdjustPhrYPos()
 
             If meintExactTrainType <> menuExactTrainType.Dictation Then
