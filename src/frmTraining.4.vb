@@ -181,13 +181,13 @@ Partial Friend Class frmTraining
 				'zunächst erhalten bleiben.).
 				If mLearnSys.RBox(intCurBox) = (mLearnSys.mintNBox + 1) Then
 					strTotFate = SReplace(strTotFate, "r", "l")
-					strVocTask = SReplace(strTotFate, "r", "l")
-					strSentTask = SReplace(strTotFate, "r", "l")
+					strVocTask = SReplace(strVocTask, "r", "l")
+					strSentTask = SReplace(strSentTask, "r", "l")
 				End If
 				If mLearnSys.WBox(intCurBox, gOptionsOpt.mblnMisThrowBack) = (mLearnSys.mintNBox + 1) Then
 					strTotFate = SReplace(strTotFate, "w", "l")
-					strVocTask = SReplace(strTotFate, "w", "l")
-					strSentTask = SReplace(strTotFate, "w", "l")
+					strVocTask = SReplace(strVocTask, "w", "l")
+					strSentTask = SReplace(strSentTask, "w", "l")
 				End If
 				' The letters w, r and l set these flags independently, so one answer can be
 				' wrong, moved and learned at once.
@@ -413,7 +413,7 @@ Partial Friend Class frmTraining
 					intDelay = CInt(Int(mLearnSys.RDelay(intCurBox)))
 					mToAsk.DelayEntry(1, intDelay, intRecentEntry, gUnitOpt.meintTrainType)
 					intMoveOldBox = intCurBox
-					intMoveNewBox = intCurBox + 1
+					intMoveNewBox = mLearnSys.RBox(intCurBox)
 				End If
 				
 				intLearnedOldBox = 0
