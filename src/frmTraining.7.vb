@@ -220,7 +220,9 @@ Partial Friend Class frmTraining
         ' answer time, break time nor exam time.
         lngBreakLen = Now.Subtract(mdtmPauseBeginDate)
         mdtmLastBreakDate = mdtmLastBreakDate.Add(lngBreakLen)
-        mdtmLastKeyDate = mdtmLastKeyDate.Add(lngBreakLen)
+        If mdtmLastKeyDate > DtmMinValue() Then
+            mdtmLastKeyDate = mdtmLastKeyDate.Add(lngBreakLen)
+        End If
         gUnitOpt.ExamOffsetAdd(lngBreakLen.TotalSeconds)
 
         If gUnitOpt.meintTrainType = genuTT.Super Then
@@ -327,20 +329,24 @@ Partial Friend Class frmTraining
         ' learn mode 1 is running.
         If gOptionsOpt.mshoEqualizeScale Then
             'Question
-            mVP(1).Layout(picText(mshoPicQU).CreateGraphics, genuCT.QU, _
-                picText(mshoPicQU).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicQU), _
-                picText(mshoPicQU).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicQU), _
-                mshoScAlX(1), mshoScAlY(1), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
-                gVF.Stys.msngParaFact(2), Not mblnTransTask, , gColors)
+            Using grQU As System.Drawing.Graphics = picText(mshoPicQU).CreateGraphics
+                mVP(1).Layout(grQU, genuCT.QU, _
+                    picText(mshoPicQU).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicQU), _
+                    picText(mshoPicQU).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicQU), _
+                    mshoScAlX(1), mshoScAlY(1), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
+                    gVF.Stys.msngParaFact(2), Not mblnTransTask, , gColors)
+            End Using
             mintCurExpMax = MinInt(mintCurExpMax, mVP(1).mintScaleAdd)
             mintCurExpNorm = MinInt(mintCurExpNorm, mintCurExpMax)
             'Answer
             If Not (gUnitOpt.mshoLearnMode = 1 And gUnitOpt.mblnExamRunning) Then
-                mVP(2).Layout(picText(mshoPicAN).CreateGraphics, genuCT.AN, _
-                    picText(mshoPicAN).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicAN), _
-                    picText(mshoPicAN).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicAN), _
-                    mshoScAlX(2), mshoScAlY(2), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
-                    gVF.Stys.msngParaFact(2), Not mblnTransTask, , gColors)
+                Using grAN As System.Drawing.Graphics = picText(mshoPicAN).CreateGraphics
+                    mVP(2).Layout(grAN, genuCT.AN, _
+                        picText(mshoPicAN).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicAN), _
+                        picText(mshoPicAN).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicAN), _
+                        mshoScAlX(2), mshoScAlY(2), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
+                        gVF.Stys.msngParaFact(2), Not mblnTransTask, , gColors)
+                End Using
                 mintCurExpMax = MinInt(mintCurExpMax, mVP(2).mintScaleAdd)
                 mintCurExpNorm = MinInt(mintCurExpNorm, mintCurExpMax)
             End If
@@ -578,7 +584,9 @@ Partial Friend Class frmTraining
 
         ' There is no box animation in Super mode or while the box is hidden.
         If gOptionsOpt.mblnBoxAnim And picBox.Visible And gUnitOpt.meintTrainType <> genuTT.Super Then
-            mGraphStateLearn.Jump(picBox.CreateGraphics, mGraphData, gGraphStyleLearn, gOptionsOpt.mblnBoxShowNums, vintBoxFrom, vintBoxTo, 1, vblnDoubleCard, gOptionsOpt.msngBoxAnimLen)
+            Using grBox As System.Drawing.Graphics = picBox.CreateGraphics
+                mGraphStateLearn.Jump(grBox, mGraphData, gGraphStyleLearn, gOptionsOpt.mblnBoxShowNums, vintBoxFrom, vintBoxTo, 1, vblnDoubleCard, gOptionsOpt.msngBoxAnimLen)
+            End Using
         End If
 
     End Sub
@@ -608,7 +616,7 @@ Partial Friend Class frmTraining
 
                 ' Modifier keys alone must not reset the key date. Otherwise Shift before a
                 ' capital would split the typing gap.
-                Case System.Windows.Forms.Keys.ShiftKey, System.Windows.Forms.Keys.ControlKey, System.Windows.Forms.Keys.Alt
+                Case System.Windows.Forms.Keys.ShiftKey, System.Windows.Forms.Keys.ControlKey, System.Windows.Forms.Keys.Menu
                     '----Do not change last KeyTime!-----------------------------------------------------------
 
                 Case Else
