@@ -533,7 +533,9 @@ Partial Friend Class frmTraining
             mVP(genuCT.MC).Compose(genuCT.MC, vVPComp, clsVP.menuGapWizard.DontUse, 0, clsAbf.menuCont.Translation, False)
             vintScaleAdd = vIFillIn.mintScaleAddOfCT(1)
             ' The layout area is the client size minus the inset on both sides of each axis.
-            mVP(genuCT.MC).Layout(picText(vshoPic).CreateGraphics, genuCT.MC, picText(vshoPic).ClientRectangle.Width - 2 * mintInsetX_Px(vshoPic), picText(vshoPic).ClientRectangle.Height - 2 * mintInsetY_Px(vshoPic), mshoScAlX(genuCT.MC), mshoScAlY(genuCT.MC), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, 1, Not mblnTransTask, False, gColors, 1, 1)
+            Using vGraphics As System.Drawing.Graphics = picText(vshoPic).CreateGraphics
+                mVP(genuCT.MC).Layout(vGraphics, genuCT.MC, picText(vshoPic).ClientRectangle.Width - 2 * mintInsetX_Px(vshoPic), picText(vshoPic).ClientRectangle.Height - 2 * mintInsetY_Px(vshoPic), mshoScAlX(genuCT.MC), mshoScAlY(genuCT.MC), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, 1, Not mblnTransTask, False, gColors, 1, 1)
+            End Using
             ' The current choice is clamped to 0 through the number of lines in the list.
             mintActiveMChoice = MinMaxInt(vIFillIn.mintCurChoice, 0, mVP(genuCT.MC).VEntry.mintNVLin)
             mVP(genuCT.MC).MakeVsbText(Me.vsbText(mshoPicMC), 0)
@@ -556,7 +558,7 @@ Partial Friend Class frmTraining
             Dim vsngPercent As Single
 
             ' Re-entry guard. A second call made while a check is running returns at once. The
-            ' flag is cleared only at the end of the Try block.
+            ' flag is cleared at the end of the Try block or in the Catch block.
             If mblnShowSpChEngaged Then Exit Sub
             mblnShowSpChEngaged = True
 
@@ -612,6 +614,7 @@ Partial Friend Class frmTraining
             mblnShowSpChEngaged = False
 
         Catch ex As Exception
+            mblnShowSpChEngaged = False
             ErrorMsg(genuErrorLevel.High, ex, "", "")
         End Try
     End Sub
