@@ -113,6 +113,7 @@ Partial Friend Class frmTutUnit
             ' Every exit of ActivateForm must undo the increment above. A left-over count makes
             ' all guarded buttons and text boxes ignore input.
             mintChanging -= 1 'Aktivieren kann wieder ausgeführt werden
+            MousePointerDefault()
             Exit Sub
         End If
 
