@@ -630,8 +630,10 @@ Partial Friend Class frmConnect
         'Prevent Exam form from constant repaint when no graph is shown any more
 
         If gOptionsOpt.mblnBoxAnim = True And picBox.Visible = True Then
-            mGraphStateLearn.Jump(picBox.CreateGraphics, mGraphData, gGraphStyleLearn, _
-             gOptionsOpt.mblnBoxShowNums, vintBoxFrom, vintBoxTo, gUnitOpt.mshoNConQuR, False, gOptionsOpt.msngBoxAnimLen)
+            Using gJump As Graphics = picBox.CreateGraphics
+                mGraphStateLearn.Jump(gJump, mGraphData, gGraphStyleLearn, _
+                 gOptionsOpt.mblnBoxShowNums, vintBoxFrom, vintBoxTo, gUnitOpt.mshoNConQuR, False, gOptionsOpt.msngBoxAnimLen)
+            End Using
 
         End If
     End Sub

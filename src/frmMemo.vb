@@ -1178,7 +1178,9 @@ Friend Class frmMemo
                 End If
         End Select
         CallPPP(mVP(vintIHalf), vintIHalf, vblnFirstTime, True)
-        mVP(vintIHalf).Layout(picText(lshoIPicture).CreateGraphics(), mHalf(vintIHalf).meintCT, picText(lshoIPicture).ClientRectangle.Width - 2 * mintInsetX_Px(lshoIPicture), picText(lshoIPicture).ClientRectangle.Height - 2 * mintInsetY_Px(lshoIPicture), mshoScAlX(lshoIPicture), mshoScAlY(lshoIPicture), mintExpNorm, mintExpMin, mintExpMax, False, gVF.Stys.msngParaFact(clsSty.menuPara.Trn), Not lblnUseVsb, False, gColors, 1, 1)
+        Using lgfxLayout As System.Drawing.Graphics = picText(lshoIPicture).CreateGraphics()
+            mVP(vintIHalf).Layout(lgfxLayout, mHalf(vintIHalf).meintCT, picText(lshoIPicture).ClientRectangle.Width - 2 * mintInsetX_Px(lshoIPicture), picText(lshoIPicture).ClientRectangle.Height - 2 * mintInsetY_Px(lshoIPicture), mshoScAlX(lshoIPicture), mshoScAlY(lshoIPicture), mintExpNorm, mintExpMin, mintExpMax, False, gVF.Stys.msngParaFact(clsSty.menuPara.Trn), Not lblnUseVsb, False, gColors, 1, 1)
+        End Using
         mVP(vintIHalf).MakeVsbText(vsbText(lshoIPicture), lsngVsbPosition)
         If vblnCallPrintVoc Then
             mblnPicTextClear(vintIHalf) = False
@@ -1322,7 +1324,9 @@ Friend Class frmMemo
                     lclsCardICard = mCards.mCard(lintICard)
                     If lclsCardICard.mintAbfNum = lclsCardIBlock.mintAbfNum Then
                         lclsCardICard.meintState = clsMemoCard.menuState.Invisible
-                        DrawCard(picCard.CreateGraphics, lintICard)
+                        Using lgfxCard As System.Drawing.Graphics = picCard.CreateGraphics
+                            DrawCard(lgfxCard, lintICard)
+                        End Using
                         lclsCardICard.mintPosX = -1
                     End If
                 Next lintICard
@@ -1343,8 +1347,10 @@ Friend Class frmMemo
                     mCards.mCard(mintCardOfHalf(mintHALF_1)).meintState = clsMemoCard.menuState.TurnedAndRight
                     mCards.mCard(mintCardOfHalf(mintHALF_2)).meintState = clsMemoCard.menuState.TurnedAndRight
                     TurnCardText(mintCardOfHalf(mintHALF_1), mintHALF_1)
-                    DrawCard(picCard.CreateGraphics, mintCardOfHalf(mintHALF_1))
-                    DrawCard(picCard.CreateGraphics, mintCardOfHalf(mintHALF_2))
+                    Using lgfxCard As System.Drawing.Graphics = picCard.CreateGraphics
+                        DrawCard(lgfxCard, mintCardOfHalf(mintHALF_1))
+                        DrawCard(lgfxCard, mintCardOfHalf(mintHALF_2))
+                    End Using
                     ' The first found pair fixes the image set. After this, mmuCardsWmf_Click only
                     ' redraws and no longer deals again.
                     frmMemoImages.Wmfs.mblnGameStarted = True
@@ -1393,7 +1399,9 @@ Friend Class frmMemo
             lclsCardIBlock.mintTry = lclsCardIBlock.mintTry + 1
             mblnCheating = False
             TurnCardText(vintICard, mintNHalf)
-            DrawCard(picCard.CreateGraphics, vintICard)
+            Using lgfxCard As System.Drawing.Graphics = picCard.CreateGraphics
+                DrawCard(lgfxCard, vintICard)
+            End Using
             If lclsCardIBlock.mintAbfNum > 0 Then
                 gfrmFrame.BookVocID = gAbfs.mAbf(lclsCardIBlock.mintAbfNum).mintVocID
                 gfrmFrame.CorrectVocID = gAbfs.mAbf(lclsCardIBlock.mintAbfNum).mintVocID
