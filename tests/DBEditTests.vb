@@ -418,6 +418,16 @@ Public Class DBEditTests
     End Sub
 
     <Fact>
+    Public Sub Save_WithTheOptionOn_DropsEveryEmptyEntryAtTheEnd()
+        AddRow(4, "", "", "")
+        AddRow(5, "", "", "")
+        Assert.True(gVF.Save(mstrFile))
+        OpenEditor()
+        gWinOpt.mblnEditDelEmptyEntries = True
+        Assert.Equal(3, SavedByOK().mdtabVoc.Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub CategoryDialog_RowDeletedByKey_NewRowTypedWithReturn_GetsTheNextID()
         Dim tab As DataTable = gVF.mdset.Tables("Thema")
         Dim blnDone As Boolean

@@ -151,6 +151,18 @@ Public Class VFTests
         Assert.True(gUser.Login("Ben", "Ben"))
         Assert.Equal(genuVFOpenError.None, Open(strFile))
         Assert.Equal(0, gResults.bytValue(3))
+
+        ' Results of a newer version, opened first after a start: every entry starts anew, and
+        ' the file is not overwritten.
+        Dim strResults As String = gAct.PathFileUser(gUser, clsAct.mstrSUFFIX_RESULTS)
+        Dim abytNewer() As Byte = {&H52, &H75, 0, 0, 0, 0, 0, 0}
+        File.WriteAllBytes(strResults, abytNewer)
+        CreateGlobals()
+        Assert.True(gUser.Login("Ben", "Ben"))
+        Assert.Equal(genuVFOpenError.None, Open(strFile))
+        Assert.Equal(clsResults.mbytTUT_BOX_NEW, gResults.bytTutBox(12))
+        gAct.SaveVT3VFUser(gVF, gUser, gVFUserOpt, gResults, gTutorial)
+        Assert.Equal(abytNewer, File.ReadAllBytes(strResults))
     End Sub
 
     <Fact>
