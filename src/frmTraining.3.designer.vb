@@ -1,4 +1,0 @@
-Partial Class frmTraining
-	Inherits System.Windows.Forms.Form
-	
-End Class
