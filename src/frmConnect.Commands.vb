@@ -383,8 +383,8 @@ Partial Friend Class frmConnect
         Dim vbTranslation As Boolean
         Dim vtyCT As genuCT
         Dim vshoIQ As Short
-        Dim vshoScAlX, vshoScAlY As Short
-        Call GetValues(vintIHalf, vshoIQ, vtyCT, vshoScAlX, vshoScAlY)
+        Dim vshoIWin, vshoPicQA As Short
+        Call GetValues(vintIHalf, vshoIQ, vtyCT, vshoIWin, vshoPicQA)
         mVP(vintIHalf).VEntry = New clsVEntry(mHalf(vintIHalf).mshoLang, mHalf(vintIHalf).mstrText, True, True, True, True, gVF, gOptionsOpt.mshoDispInfoCon, False, gUnitOpt.mstrHapiInitSum)
         mVP(vintIHalf).FillIns = New clsFillIns
         mblnAnswerVisible = True
@@ -393,7 +393,7 @@ Partial Friend Class frmConnect
         ' Width and height lose the inset on both sides. Example: 400 px with an 8 px inset leaves
         ' 384 px.
         Using grfLayout As System.Drawing.Graphics = picText(vshoIQ).CreateGraphics()
-            mVP(vintIHalf).Layout(grfLayout, vtyCT, picText(vshoIQ).ClientRectangle.Width - 2 * mintInsetX_Px(vshoScAlY), picText(vshoIQ).ClientRectangle.Height - 2 * mintInsetY_Px(vshoScAlY), mshoScAlX(vtyCT), mshoScAlY(vtyCT), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(3), Not vbTranslation, False, gColors, 1, 1)
+            mVP(vintIHalf).Layout(grfLayout, vtyCT, picText(vshoIQ).ClientRectangle.Width - 2 * mintInsetX_Px(vshoPicQA), picText(vshoIQ).ClientRectangle.Height - 2 * mintInsetY_Px(vshoPicQA), mshoScAlX(vtyCT), mshoScAlY(vtyCT), mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, gVF.Stys.msngParaFact(3), Not vbTranslation, False, gColors, 1, 1)
         End Using
     End Sub
 

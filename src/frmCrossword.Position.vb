@@ -166,7 +166,7 @@ Partial Friend Class frmCrossword
 
         blnFound = False
 
-        If lstToFind.SelectedItem Is Nothing = False Then ToolTip1.SetToolTip(lstToFind, ObjStr(lstToFind.SelectedItem))
+        If lstToFind.SelectedItem IsNot Nothing Then ToolTip1.SetToolTip(lstToFind, ObjStr(lstToFind.SelectedItem))
 
         If lstToFind.SelectedIndex < 0 Then
             gfrmFrame.BookVocID = 0

@@ -23,7 +23,7 @@ Partial Friend Class frmTraining
             PreserveData(mintAbfIndex)
         End If
 
-        Dim intTranslated As Boolean
+        Dim blnLearningSeen As Boolean
         Dim blnSaveMade As Boolean = False
 
         Dim Frame_mAction As clsFrameAction = gNotify.Frame_mAction
@@ -57,9 +57,9 @@ Partial Friend Class frmTraining
             End If
         End If
 
-        ' Despite its prefix, this is a Boolean. It is true only when something was learned and no
-        ' save was made, and it controls the points, the evaluation and the final menu below.
-        intTranslated = gUnitOpt.mintLearned > 0 And Not blnSaveMade
+        ' True only when something was learned and no save was made; it controls the points, the
+        ' evaluation and the final menu below.
+        blnLearningSeen = gUnitOpt.mintLearned > 0 And Not blnSaveMade
 
         If gOptionsOpt.mblnSysChange Then
             If gOptionsOpt.mblnSysChangeSave Then
@@ -97,10 +97,10 @@ Partial Friend Class frmTraining
             If gUnitOpt.mshoLearnMode = 1 And Not gUnitOpt.mblnExamRunning Then
                 gAbfs.RestoreExamResult()
                 gUnitOpt.mintLearned = gAbfs.PrepareEvalForTrainingExam()
-                intTranslated = gUnitOpt.mintLearned > 0 And Not blnSaveMade
+                blnLearningSeen = gUnitOpt.mintLearned > 0 And Not blnSaveMade
             End If
 
-            If intTranslated Then
+            If blnLearningSeen Then
                 If meintExactTrainType = menuExactTrainType.Super Then
                     'Add points
                     gUnitOpt.mintPoints = _
@@ -112,7 +112,7 @@ Partial Friend Class frmTraining
         End If
 
         'Show evaluation but not if cancelled ***without learning*** or ***saved***
-        If intTranslated And Not gNotify.Frame_mblnShutDown Then
+        If blnLearningSeen And Not gNotify.Frame_mblnShutDown Then
             gNotify.Evaluate_mblnEvaluationMade = False
             gNotify.Evaluate_mintLearnSysNBox = mLearnSys.mintNBox
             gfrmFrame.ShowWithCmdGen(frmEvaluate, genuForm.Evaluate)
@@ -161,7 +161,7 @@ Partial Friend Class frmTraining
                 gfrmFrame.ShowMenu(clsFrameAction.menuType.ContEnsure)
             End If
         Else
-            If intTranslated Then
+            If blnLearningSeen Then
                 gfrmFrame.ShowMenu(clsFrameAction.menuType.ContEnsure)
             Else
                 If gUnitOpt.mblnThisIsTutUnit Then
