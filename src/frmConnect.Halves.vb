@@ -312,13 +312,13 @@ Partial Friend Class frmConnect
         blnTranslate = (mHalf(vintIHalf).meintCont = clsAbf.menuCont.Translation)
 
         Using gra As System.Drawing.Graphics = picText(shoIPic).CreateGraphics
-        mVP(vintIHalf).Layout(gra, uct, _
-                                    picText(shoIPic).ClientRectangle.Width - 2 * mintInsetX_Px(shoPicQA), _
-                                    picText(shoIPic).ClientRectangle.Height - 2 * mintInsetY_Px(shoPicQA), _
-                                    mshoScAlX(uct), mshoScAlY(uct), _
-                                    mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
-                                    gVF.Stys.msngParaFact(3), Not blnTranslate, False, _
-                                    gColors, 1.0!, 1.0!)
+            mVP(vintIHalf).Layout(gra, uct, _
+                                        picText(shoIPic).ClientRectangle.Width - 2 * mintInsetX_Px(shoPicQA), _
+                                        picText(shoIPic).ClientRectangle.Height - 2 * mintInsetY_Px(shoPicQA), _
+                                        mshoScAlX(uct), mshoScAlY(uct), _
+                                        mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
+                                        gVF.Stys.msngParaFact(3), Not blnTranslate, False, _
+                                        gColors, 1.0!, 1.0!)
         End Using
 
         mVP(vintIHalf).mblnVsbMade = True
@@ -407,13 +407,13 @@ Partial Friend Class frmConnect
         blnTranslate = (mHalf(vintIHalf).meintCont = clsAbf.menuCont.Translation)
 
         Using gra As System.Drawing.Graphics = picText(shoIPic).CreateGraphics
-        mVP(vintIHalf).Layout(gra, uct, _
-                                    picText(shoIPic).ClientRectangle.Width - 2 * mintInsetX_Px(shoPicQA), _
-                                    picText(shoIPic).ClientRectangle.Height - 2 * mintInsetY_Px(shoPicQA), _
-                                    mshoScAlX(uct), mshoScAlY(uct), _
-                                    mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
-                                    gVF.Stys.msngParaFact(3), Not blnTranslate, False, _
-                                    gColors, 1.0!, 1.0!)
+            mVP(vintIHalf).Layout(gra, uct, _
+                                        picText(shoIPic).ClientRectangle.Width - 2 * mintInsetX_Px(shoPicQA), _
+                                        picText(shoIPic).ClientRectangle.Height - 2 * mintInsetY_Px(shoPicQA), _
+                                        mshoScAlX(uct), mshoScAlY(uct), _
+                                        mintCurExpNorm, mintCurExpMin, mintCurExpMax, False, _
+                                        gVF.Stys.msngParaFact(3), Not blnTranslate, False, _
+                                        gColors, 1.0!, 1.0!)
         End Using
 
 

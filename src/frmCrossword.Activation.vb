@@ -288,10 +288,10 @@ Partial Friend Class frmCrossword
 		' zero, so -3 \ 2 gives -1.
 		vintCNr = (vintCNrMin + vintCNrMax) \ 2
 		Using vGraphics As System.Drawing.Graphics = picText(mshoPicOfHalf(vshoIHalf)).CreateGraphics
-		mVP(vshoIHalf).Layout(vGraphics, mHalf(vshoIHalf).meintCT, _
-		   picText(mshoPicOfHalf(vshoIHalf)).ClientRectangle.Width - 2 * mintInsetX_Px, picText(mshoPicOfHalf(vshoIHalf)).ClientRectangle.Height - 2 * mintInsetY_Px, _
-		   mshoScAlX(1), mshoScAlY(1), vintCNr, vintCNrMin, vintCNrMax, False, gVF.Stys.msngParaFact(4), _
-			 Not vblnTranslation, False, gColors, 1, 1)
+			mVP(vshoIHalf).Layout(vGraphics, mHalf(vshoIHalf).meintCT, _
+			   picText(mshoPicOfHalf(vshoIHalf)).ClientRectangle.Width - 2 * mintInsetX_Px, picText(mshoPicOfHalf(vshoIHalf)).ClientRectangle.Height - 2 * mintInsetY_Px, _
+			   mshoScAlX(1), mshoScAlY(1), vintCNr, vintCNrMin, vintCNrMax, False, gVF.Stys.msngParaFact(4), _
+				 Not vblnTranslation, False, gColors, 1, 1)
 		End Using
 
 		'----

@@ -275,20 +275,20 @@ JumpPoint1:
                 EqualizeScale()
                 With mVP(genuCT.QU)
                     Using grQU As System.Drawing.Graphics = picText(mshoPicQU).CreateGraphics
-                    .Layout(grQU, genuCT.QU,
-                            picText(mshoPicQU).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicQU),
-                            picText(mshoPicQU).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicQU),
-                            mshoScAlX(genuCT.QU), mshoScAlY(genuCT.QU), mintCurExpNorm, mintCurExpMin, mintCurExpMax,
-                            False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
+                        .Layout(grQU, genuCT.QU,
+                                picText(mshoPicQU).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicQU),
+                                picText(mshoPicQU).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicQU),
+                                mshoScAlX(genuCT.QU), mshoScAlY(genuCT.QU), mintCurExpNorm, mintCurExpMin, mintCurExpMax,
+                                False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
                     End Using
                 End With
                 With mVP(genuCT.AN)
                     Using grAN As System.Drawing.Graphics = picText(mshoPicAN).CreateGraphics()
-                    .Layout(grAN, genuCT.AN,
-                            picText(mshoPicAN).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicAN),
-                            picText(mshoPicAN).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicAN),
-                            mshoScAlX(genuCT.AN), mshoScAlY(genuCT.AN), mintCurExpNorm, mintCurExpMin, mintCurExpMax,
-                            False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
+                        .Layout(grAN, genuCT.AN,
+                                picText(mshoPicAN).ClientRectangle.Width - 2 * mintInsetX_Px(mshoPicAN),
+                                picText(mshoPicAN).ClientRectangle.Height - 2 * mintInsetY_Px(mshoPicAN),
+                                mshoScAlX(genuCT.AN), mshoScAlY(genuCT.AN), mintCurExpNorm, mintCurExpMin, mintCurExpMax,
+                                False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
                     End Using
 
                 End With

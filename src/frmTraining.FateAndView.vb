@@ -663,11 +663,11 @@ Partial Friend Class frmTraining
 
             ' The layout area is the client size minus the inset on both sides.
             Using grLayout As System.Drawing.Graphics = picText(mshoPicOfCT(CInt(veintCT))).CreateGraphics()
-            mVP(CInt(veintCT)).Layout(grLayout, veintCT, _
-            picText(mshoPicOfCT(CInt(veintCT))).ClientRectangle.Width - 2 * mintInsetX_Px(CInt(mshoPicOfCT(CInt(veintCT)))), _
-            picText(mshoPicOfCT(CInt(veintCT))).ClientRectangle.Height - 2 * mintInsetY_Px(CInt(mshoPicOfCT(CInt(veintCT)))), _
-            mshoScAlX(CInt(veintCT)), mshoScAlY(CInt(veintCT)), mintCurExpNorm, mintCurExpMin, mintCurExpMax, _
-            False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
+                mVP(CInt(veintCT)).Layout(grLayout, veintCT, _
+                picText(mshoPicOfCT(CInt(veintCT))).ClientRectangle.Width - 2 * mintInsetX_Px(CInt(mshoPicOfCT(CInt(veintCT)))), _
+                picText(mshoPicOfCT(CInt(veintCT))).ClientRectangle.Height - 2 * mintInsetY_Px(CInt(mshoPicOfCT(CInt(veintCT)))), _
+                mshoScAlX(CInt(veintCT)), mshoScAlY(CInt(veintCT)), mintCurExpNorm, mintCurExpMin, mintCurExpMax, _
+                False, gVF.Stys.msngParaFact(2), Not mblnTransTask, False, gColors, 1, 1)
             End Using
 
             blnIsAdjustPhrYPos = AdjustPhrYPos()
