@@ -415,7 +415,6 @@ Friend Class clsResults
             If 30033 < intVersion Then
                 VersionError(vstrPathFile, intVersion)
                 Clear(True)
-                mblnActive = False
                 mblnLoadRefused = True
                 Return
             End If

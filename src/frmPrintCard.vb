@@ -139,11 +139,10 @@ Friend Class frmPrintCard
     End Sub
 
     Friend Function LoadVT3Settings(ByVal vstrPathFile As String) As Integer
-        Dim intResult As Integer = mOpt.LoadVT3(vstrPathFile)
+        LoadVT3Settings = mOpt.LoadVT3(vstrPathFile)
         gfrmOutputFrame.txtSettingsDescription.Text = mOpt.mstrFileDescription
         mOpt.SetToFrm(Me)
         RefreshArgs()
-        Return intResult
     End Function
 
     Friend Function SaveVT3Settings(ByVal vstrPathFile As String) As Integer
