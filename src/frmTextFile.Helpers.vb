@@ -241,7 +241,7 @@ Partial Friend Class frmTextFile
 								intMaxGroupLevel = nextElem.mintGroupLevel
 								' Runs to the end of the deeper group, then steps back one so the
 								' index stays on the group's last element.
-								Do While nextElem.mintGroupLevel >= intMaxGroupLevel And rintJElem <= intGroMaInd
+								Do While rintJElem <= intGroMaInd AndAlso mElem(rintJElem).mintGroupLevel >= intMaxGroupLevel
 									rintJElem = rintJElem + 1
 								Loop
 								rintJElem = rintJElem - 1

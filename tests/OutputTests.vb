@@ -160,6 +160,20 @@ Public Class OutputTests
         Dim vf As New clsVF
         Assert.Equal(genuVFOpenError.None, vf.Load(gAct.PathFile))
         Assert.Equal(intN0 + 2, vf.mdtabVoc.Rows.Count)
+
+        ' A repeated group whose first prefixed element lies in an inner group: after "/" a
+        ' further "/" still starts another translation, not only an inner "-".
+        IO.File.WriteAllText(strFile, "Maus/mouse/rat" & vbCrLf, Text.Encoding.UTF8)
+        RunTask(clsTaskFrame.menuType.TextImport, Selection(1), _
+                Sub()
+                    Child(Of frmTextFile)().txtCont.Text = "[Deutsch: Stichwörter]{{-[Deutsch: Stichwörter]}/[Englisch: Stichwörter]}<ENTER>"
+                    Using ans As New DialogAnswerer(strFile)
+                        gfrmOutputFrame.cmdStart.PerformClick()
+                    End Using
+                End Sub)
+        drow = gVF.mdtabVoc.Rows.Find(mintN_VOC + 3)
+        Assert.Contains("]rat[", CStr(drow("L2")))
+        Assert.DoesNotContain("mouse/rat", CStr(drow("L2")))
     End Sub
 
     <Fact>
