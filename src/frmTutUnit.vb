@@ -682,7 +682,7 @@ Partial Friend Class frmTutUnit
     End Sub
 
     ''' <summary>
-    ''' Errors while loading or saving are caught and dropped. HideForm runs in every case.
+    ''' Errors while loading or saving are reported (by gAct, or here). HideForm runs in every case.
     ''' </summary>
     Friend Sub CloseForm()
 		Dim lngResult As Integer
@@ -694,6 +694,7 @@ Partial Friend Class frmTutUnit
 			gNotify.TutUnit_mblnNextUnit = False
 
 		Catch objException As Exception
+			ErrorMsg(genuErrorLevel.Medium, objException)
 		Finally
 			HideForm()
 		End Try
